@@ -1,0 +1,57 @@
+Partial Class FrmFichaDoCliente
+    Inherits System.Windows.Forms.Form
+    
+    Friend WithEvents imprimirNotaPromissoriaDasParcelasSelecionadasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents visualizarObservacoesDaContaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents visualizarAOrigemDesteLancamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents criarNotificacaoDeCobrancaDasContasSelecionadasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents visualizarNotificacoesDeCobrancaDesseClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Grid5 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid4 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid3 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid2 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents button13 As System.Windows.Forms.Button
+    Friend WithEvents button12 As System.Windows.Forms.Button
+    Friend WithEvents button11 As System.Windows.Forms.Button
+    Friend WithEvents button10 As System.Windows.Forms.Button
+    Friend WithEvents button8 As System.Windows.Forms.Button
+    Friend WithEvents button9 As System.Windows.Forms.Button
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnVendedo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnHora As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnData As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnTotal1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnPreco As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnQtde As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnPeca As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents button7 As System.Windows.Forms.Button
+    Friend WithEvents button5 As System.Windows.Forms.Button
+    Friend WithEvents button6 As System.Windows.Forms.Button
+    Friend WithEvents ColumnTipo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnHoraBaixa As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnDataBaixa As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnValorPago1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnParcela1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnNumeroDocto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnValorOriginal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents toolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents imprimirEnvelopeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,60 @@
+Partial Class FrmFichaDoCliente
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents toolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents visualizarReparcelamentoDeContasDoClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents alterarAContaSelecionadaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents atualizarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents selecionarTudoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents excluirContasSelecionadasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents excluirJurosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents visualizarBaixasDaContaSelecionadaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents recalcularSaldoCredorDoClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents consultarCadastroDoClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents imprimirAFichaSelecionadaDoClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents imprimirAFichaDoClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents relatórioDeComprasDoClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents contextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents button4 As System.Windows.Forms.Button
+    Friend WithEvents button1 As System.Windows.Forms.Button
+    Friend WithEvents button2 As System.Windows.Forms.Button
+    Friend WithEvents button3 As System.Windows.Forms.Button
+    Friend WithEvents ColumnObs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnDataUltimoPagamento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnParcela As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnDocto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnTotal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnJuros As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnValorBase As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnValorPago As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnValoriginal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnVencto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnEmiss As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnNome As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Command1 As System.Windows.Forms.Button
+    Friend WithEvents Text5 As System.Windows.Forms.TextBox
+    Friend WithEvents Text4 As System.Windows.Forms.TextBox
+    Friend WithEvents Text11 As System.Windows.Forms.TextBox
+    Friend WithEvents _SSTab1_TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents Text8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents _SSTab1_TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents _SSTab1_TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Text9 As System.Windows.Forms.TextBox
+    Friend WithEvents Text10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Text3 As System.Windows.Forms.TextBox
+    Friend WithEvents Text7 As System.Windows.Forms.TextBox
+    Friend WithEvents Text6 As System.Windows.Forms.TextBox
+
+End Class

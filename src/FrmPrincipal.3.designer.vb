@@ -1,0 +1,53 @@
+Partial Class FrmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Separdor015 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuFichaContasPagas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFichaContasPendentes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFinanceiros As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuMercadoriaComDefeito As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuPesquisarConfEstoque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuIncluirConferenciaEstoque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuConfEstoque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents s00001 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuBloquearClientes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents separadorBloqueioClientes As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuLocalizarAjusteEstoque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuIncluirAjusteEstoque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuAjusteEstoque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLocalizarLanctoContaPagar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuIncluirLanctoContasPagar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLanctoContasPagar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparadorMov01 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuLocalizarDevolucaoCompra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuDevolucaoCompra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DevolucaoCompra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLocalizarCompra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuIncluirCompras As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCompras As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separador007 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuDevolucao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLocalizarProvas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuIncluirProvas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuProvas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Sep11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuLocalizarDevVenda As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuIncluirDevVendas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuDevVendas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLocalizarVendas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuIncluirVendas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuVendas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuMovimentação As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents menuLocalizarMotivosAjusteEstoque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuIncluirMotivosAjusteEstoque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuMotivosAjusteEstoque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuAlterarProduto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadastrarProdutos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuProdutos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separa1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuLocalizarFuncionario As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadastrarFuncionário As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadFuncionario As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLocalizarVendedores As System.Windows.Forms.ToolStripMenuItem
+End Class

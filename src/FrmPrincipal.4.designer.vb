@@ -1,0 +1,53 @@
+Partial Class FrmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents menuIncluirVendedores As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuVendedores As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuAlterarFornecedores As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadastrarFornecedores As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFornecedores As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparStatus As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuLocalizarClassificacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadastrarClassificacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuClassificacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLocalizarStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuStatusCliente As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuAlterarCidade As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuCadastrarCidades As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCidades As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separador20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuCadEmpresa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuCadastros As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separador21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparaStatus As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuAlterarCliente As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separador2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuClientes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuAlterarLimiteCredito As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separador016 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuCadastraClientes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadBancos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadastrarBanco As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuSubGrupo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuAlterarGrupo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadastrarGrupo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuGrupo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadastrarSubGrupos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separador017 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuAlterarSubGrupos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadastrarMarcas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuMarcas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuAlterarMarcas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuColecao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuConsultaColecao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuCadColecao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuCondicoesPagamento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLocalizarTipoDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuIncluirTipoDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuTipoDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuCadastrarCondicaoPagto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuConsultarBanco As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuAlterarCondicaoPago As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuAlterarConta As System.Windows.Forms.ToolStripMenuItem
+End Class
