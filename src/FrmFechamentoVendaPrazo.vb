@@ -18,7 +18,7 @@ Public Class FrmFechamentoVendaPrazo
                 If condicao = "Entrada" Then
                     aDocto(1) = dataAtual()
                 Else
-                    If DateAdd(DateInterval.Day, vParcelas(ni), CDate(data_base)).DayOfWeek = DayOfWeek.Sunday Then
+                    If DateAdd(DateInterval.Day, CDbl(vParcelas(ni)), CDate(data_base)).DayOfWeek = DayOfWeek.Sunday Then
                         aDocto(1) = formatarData(DateAdd(DateInterval.Day, CInt(vParcelas(ni)) - 1, CDate(data_base)).ToString)
                     Else
                         aDocto(1) = formatarData(DateAdd(DateInterval.Day, CInt(vParcelas(ni)), CDate(data_base)).ToString)

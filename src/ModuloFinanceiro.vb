@@ -549,7 +549,7 @@ Module ModuloFinanceiro
         If IsDate(dataVencimento) And (IsDate(dataUltimoPagamento)) Then
             'Se o pagadamento for pelo menos no dia seguinte pode calcular juros
             If CDate(dataUltimoPagamento) = CDate(dataVencimento) Then
-                Meses = DateDiff(DateInterval.Day, dataUltimoPagamento, dataDePagamento)
+                Meses = DateDiff(DateInterval.Day, CDate(dataUltimoPagamento), CDate(dataDePagamento))
                 If Meses > config.nqtde_dias_carencia Then
                     If config.utilizarJurosCompostos Then
                         Return calcularJurosComposto(valorAtual, juros, Meses)
@@ -560,7 +560,7 @@ Module ModuloFinanceiro
                     Return 0
                 End If
             Else
-                Meses = DateDiff(DateInterval.Day, dataUltimoPagamento, dataDePagamento)
+                Meses = DateDiff(DateInterval.Day, CDate(dataUltimoPagamento), CDate(dataDePagamento))
                 If config.utilizarJurosCompostos Then
                     Return calcularJurosComposto(valorAtual, juros, Meses)
                 Else

@@ -476,4 +476,101 @@ Public Module ModuloGeradorXmlSAT
         ' 0 gives 31.45.
         Return ((valorLiquido * (aliquotaNacional)) + (valorLiquido * (aliquotaEstadual)) + (valorLiquido * (aliquotaMunicipal))) / 100
     End Function
+
+    ''' <summary>
+    ''' Stores the device's reply to an accepted sale. The reprint and cancellation paths read it back.
+    ''' </summary>
+    Public Sub executarUpdateVendaSAT(venda As String, retornoSAT As String)
+        executarUpdateRetornoSAT("update venda set cretorno_venda_sat = @retorno where ncodigo = @venda", venda, retornoSAT)
+    End Sub
+
+    Public Sub executarUpdateCancelamentoSAT(venda As String, retornoCancelamento As String)
+        executarUpdateRetornoSAT("update venda set cretorno_cancelamento_sat = @retorno where ncodigo = @venda", venda, retornoCancelamento)
+    End Sub
+
+    Private Sub executarUpdateRetornoSAT(sql As String, venda As String, retorno As String)
+        Dim conexao As Common.DbConnection = Nothing
+
+        Try
+            conexao = ModuloDataBase.getConexao()
+            Dim comando As Common.DbCommand = conexao.CreateCommand()
+            comando.CommandText = sql
+            adicionarParametro(comando, "@retorno", retorno)
+            adicionarParametro(comando, "@venda", CInt(venda))
+            comando.ExecuteNonQuery()
+        Catch ex As Exception
+            ModuloValidacoes.mostrarErro(ex)
+            Throw ex
+        Finally
+            If conexao IsNot Nothing Then conexao.Close()
+        End Try
+    End Sub
+
+    Private Sub adicionarParametro(comando As Common.DbCommand, nome As String, valor As Object)
+        Dim parametro As Common.DbParameter = comando.CreateParameter()
+        parametro.ParameterName = nome
+        parametro.Value = valor
+        comando.Parameters.Add(parametro)
+    End Sub
+
+    ''' <summary>
+    ''' The CFeCanc request for a sale. The SAT fills emit and total from the sale being cancelled, so
+    ''' the request sends them empty, and dest must carry the same CPF or CNPJ the sale was sent with.
+    ''' </summary>
+    Public Function gerarCancelamentoXmlSAT(venda As String, retornoVenda As String) As String
+        Dim stringwriter As New System.IO.StringWriter
+        Dim xml As New Xml.XmlTextWriter(stringwriter)
+        Dim conexao As Common.DbConnection = Nothing
+
+        Try
+            ModuloInicial.carregarParametrosUsuario()
+
+            ' The document is read as carregarVariaveisVenda reads it and written by criarTagDest, so
+            ' the same CPF or CNPJ (or none) as in the sale goes out. The name is not part of the request.
+            conexao = ModuloDataBase.getConexao()
+            Dim comando As Common.DbCommand = conexao.CreateCommand()
+            comando.CommandText = "select venda.ccnpj_cliente from venda where venda.ncodigo = @venda"
+            adicionarParametro(comando, "@venda", CInt(venda))
+            cpfCnpjCliente = ModuloValidacoes.extrairNumeros(Convert.ToString(comando.ExecuteScalar()))
+            razaoSocialDestinatario = ""
+
+            xml.WriteStartElement("CFeCanc")
+
+            xml.WriteStartElement("infCFe")
+
+            ' Field 8 of the sale reply is the key with its "CFe" prefix, which chCanc takes as it is.
+            xml.WriteAttributeString("chCanc", ModuloUteisSAT.getCampo(retornoVenda, 8))
+
+            criarTagIde(xml)
+
+            xml.WriteStartElement("emit")
+            xml.WriteEndElement()
+
+            criarTagDest(xml)
+
+            xml.WriteStartElement("total")
+            xml.WriteEndElement()
+
+            xml.WriteStartElement("infAdic")
+            xml.WriteEndElement()
+
+            xml.WriteEndElement()
+
+            xml.WriteEndElement()
+
+            xml.Flush()
+
+            Dim strXML As String = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "UTF-8" & Chr(34) & "?>" + stringwriter.ToString()
+
+            stringwriter.Close()
+            xml.Close()
+
+            Return strXML
+        Catch ex As Exception
+            ModuloValidacoes.mostrarErro(ex)
+            Throw ex
+        Finally
+            If conexao IsNot Nothing Then conexao.Close()
+        End Try
+    End Function
 End Module

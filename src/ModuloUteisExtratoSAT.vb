@@ -7,7 +7,7 @@ Imports iTextSharp.text.pdf.qrcode
 Public Module ModuloUteisExtratoSAT
 
     Private venda As Boolean
-    Private diretorio As String = Environment.CurrentDirectory & "\relatorio\"
+    Private diretorio As String = Path.Combine(Environment.CurrentDirectory, "relatorio") & Path.DirectorySeparatorChar
     Public conseguiuGerarQrCode As Boolean
 
     ''' <summary>
@@ -38,7 +38,7 @@ Public Module ModuloUteisExtratoSAT
     Public Sub gerarCodigoBarras(ByVal chaveSat As String, ByVal isVenda As Boolean)
         Dim code As Barcode128 = New Barcode128
         code.Code = chaveSat
-        Dim bm As Bitmap = New Bitmap(code.CreateDrawingImage(Color.Black, Color.White))
+        Dim bm As Bitmap = New Bitmap(New MemoryStream(code.CreateDrawingImage(Color.Black, Color.White).Encode(SkiaSharp.SKEncodedImageFormat.Png, 100).ToArray()))
 
         If isVenda Then
             bm.Save(diretorio & "codigobarras_venda.png", ImageFormat.Png)

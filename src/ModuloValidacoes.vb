@@ -377,7 +377,7 @@ Module ModuloValidacoes
             Throw ex
         End Try
     End Function
-    Function CvDataFB(ByRef data As String) As String
+    Function CvDataFB(ByVal data As String) As String
         ' CDate parses with the current culture. The result is ISO yyyy-MM-dd for SQL literals,
         ' and empty or Nothing gives "".
         If Not IsNothing(data) And Trim(data) <> "" Then

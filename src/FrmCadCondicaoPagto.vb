@@ -1,0 +1,129 @@
+Imports System.Data.Common
+Public Class FrmCadCondicaoPagto
+
+    ''' <summary>
+    ''' True inserts a new condition; False edits the condition whose code is in codigo
+    ''' (FrmConsultaCondicaoPagto hands it in). Both are set before ShowDialog.
+    ''' </summary>
+    Public binclusao As Boolean
+    Public codigo As String
+
+    ''' <summary>
+    ''' Where a condition is offered, by nsituacao: FrmConsulta lists 0 and 2 for sales and 1 and 2
+    ''' for bills to pay.
+    ''' </summary>
+    Public Shared ReadOnly utilizacoes() As String = {"Vendas", "Contas a pagar", "Vendas e contas a pagar"}
+
+    ''' <summary>
+    ''' A command on the given connection whose values go in as parameters @p0, @p1, ... in the
+    ''' order given.
+    ''' </summary>
+    Private Function criarComando(ByVal conexao As DbConnection, ByVal sql As String, ByVal ParamArray valores() As Object) As DbCommand
+        Dim comando As DbCommand = conexao.CreateCommand()
+        comando.CommandText = sql
+        For i As Integer = 0 To valores.Length - 1
+            Dim parametro As DbParameter = comando.CreateParameter()
+            parametro.ParameterName = "@p" & i
+            parametro.Value = valores(i)
+            comando.Parameters.Add(parametro)
+        Next
+        Return comando
+    End Function
+
+    ''' <summary>
+    ''' The description is the installment plan the sale and payable closings split: "A Vista", or
+    ''' terms separated by "\" that are each "Entrada" or a number of days, e.g. Entrada\30\60.
+    ''' </summary>
+    Private Function parcelasValidas(ByVal descricao As String) As Boolean
+        If UCase(descricao) = "A VISTA" Then Return True
+        For Each termo As String In Split(descricao, "\")
+            If Trim(termo) <> "Entrada" AndAlso Not IsNumeric(Trim(termo)) Then Return False
+        Next
+        Return True
+    End Function
+
+    Private Sub mostra_dados()
+        Dim conexao As DbConnection = getConexao()
+        Try
+            Dim reader As DbDataReader = criarComando(conexao, "select * from condicao_pagto where ncodigo = @p0", CInt(codigo)).ExecuteReader()
+            If reader.Read() Then
+                Text1.Text = reader("ncodigo").ToString
+                Text2.Text = reader("cdescricao").ToString
+                Text3.Text = FormatNumber(reader("ncorrecao"), 2)
+                Combo1.SelectedIndex = CInt(reader("nsituacao"))
+            End If
+            reader.Close()
+        Finally
+            conexao.Close()
+        End Try
+    End Sub
+
+    Private Sub CmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOk.Click
+        Dim conexao As DbConnection = Nothing
+        Try
+            If Not validacao(Me) Then Exit Sub
+            ' Kept in proper case, which is how FrmConsulta searches and how "Entrada" is matched.
+            Dim descricao As String = StrConv(Trim(Text2.Text), vbProperCase)
+            If Not parcelasValidas(descricao) Then
+                MsgBox("Informe as parcelas como A Vista ou como os dias separados por \ (ex.: Entrada\30\60)!", MsgBoxStyle.Information, "Controle de lojas")
+                Text2.Focus()
+                Exit Sub
+            End If
+            If Not binclusao AndAlso Not possuiPermissao("Cadastros", "Alterar condições de pagamento") Then Exit Sub
+
+            If binclusao Then
+                Dim novoCodigo As Integer = CInt(nextId("condicao_pagto"))
+                conexao = getConexao()
+                criarComando(conexao, "insert into condicao_pagto (ncodigo, cdescricao, ncorrecao, nsituacao) values (@p0, @p1, @p2, @p3)", _
+                             novoCodigo, descricao, CDbl(Text3.Text), Combo1.SelectedIndex).ExecuteNonQuery()
+            Else
+                conexao = getConexao()
+                criarComando(conexao, "update condicao_pagto set cdescricao = @p1, ncorrecao = @p2, nsituacao = @p3 where ncodigo = @p0", _
+                             CInt(codigo), descricao, CDbl(Text3.Text), Combo1.SelectedIndex).ExecuteNonQuery()
+            End If
+
+            Me.Close()
+        Catch ex As Exception
+            mostrarErro(ex)
+        Finally
+            If conexao IsNot Nothing Then conexao.Close()
+        End Try
+    End Sub
+
+    Private Sub CmdSair_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdSair.Click
+        Me.Close()
+    End Sub
+
+    Private Sub FrmCadCondicaoPagto_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+        tratarTeclas(eventArgs)
+    End Sub
+
+    Private Sub FrmCadCondicaoPagto_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        CentralizaForm(Me)
+        Limpa_Text(Me)
+        Combo1.Items.Clear()
+        Combo1.Items.AddRange(utilizacoes)
+        Try
+            If binclusao Then
+                Text1.Text = nextId("condicao_pagto")
+                Text3.Text = FormatNumber(0, 2)
+                Combo1.SelectedIndex = 2
+            Else
+                mostra_dados()
+            End If
+        Catch ex As Exception
+            mostrarErro(ex)
+        End Try
+        Me.ActiveControl = Text2
+    End Sub
+
+    Private Sub Text3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text3.KeyPress
+        ' Digits, comma and minus: a negative correction is a discount.
+        tratarTextBox(Text3, 4, eventArgs)
+    End Sub
+
+    Private Sub Text3_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text3.Leave
+        trata_saida_foco(Text3, 4)
+    End Sub
+
+End Class
