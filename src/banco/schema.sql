@@ -1042,6 +1042,10 @@ on conflict do nothing;
 insert into estabelecimento (ncodigo, cfantasia, crazaosocial, ncidade) values (1, 'MINHA LOJA', 'MINHA LOJA', 1)
 on conflict do nothing;
 
+-- A purchase without a salesman points at salesman 1 (FrmCompra shows none for it).
+insert into vendedor (ncodigo, cnome) values (1, 'Não informado')
+on conflict do nothing;
+
 -- Account 1 is the cash box (nconta = 1 in the cash closing); bank 1 is its bank. Both are left
 -- out of the bank and account searches, which list codes above 1.
 insert into banco (ncodigo, cnome) values (1, 'Caixa')
@@ -1393,7 +1397,13 @@ with novos as (
            (226, 'Relatórios', 'Vendas totalizadas por mês'),
            (227, 'Relatórios', 'Índice de clientes'),
            (228, 'Utilitários', 'Agenda de telefones'),
-           (229, 'Utilitários', 'Anotação')
+           (229, 'Utilitários', 'Anotação'),
+           (230, 'Cadastros', 'Alterar vendedores'),
+           (231, 'Cadastros', 'Excluir bancos'),
+           (232, 'Cadastros', 'Excluir coleções'),
+           (233, 'Cadastros', 'Excluir motivos de ajuste de estoque'),
+           (234, 'Cadastros', 'Excluir tipos de documento'),
+           (235, 'Cadastros', 'Excluir vendedores')
            ) as v (ordem, cmodulo, cnome)
      where not exists (select 1 from processo p where p.cnome = v.cnome)
     returning ncodigo

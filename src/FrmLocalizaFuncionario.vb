@@ -1,0 +1,103 @@
+Imports System.Data.Common
+Public Class FrmLocalizaFuncionario
+
+    ''' <summary>
+    ''' A command on the given connection whose values go in as parameters @p0, @p1, ... in the
+    ''' order given.
+    ''' </summary>
+    Private Function criarComando(ByVal conexao As DbConnection, ByVal sql As String, ByVal ParamArray valores() As Object) As DbCommand
+        Dim comando As DbCommand = conexao.CreateCommand()
+        comando.CommandText = sql
+        For i As Integer = 0 To valores.Length - 1
+            Dim parametro As DbParameter = comando.CreateParameter()
+            parametro.ParameterName = "@p" & i
+            parametro.Value = valores(i)
+            comando.Parameters.Add(parametro)
+        Next
+        Return comando
+    End Function
+
+    Private Sub formata_Grid()
+        Grid1.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid1.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid1.Columns(3).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid1.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid1.Columns(0).Width = 67
+        Grid1.Columns(1).Width = 253
+        Grid1.Columns(2).Width = 120
+        Grid1.Columns(3).Width = 77
+        criarLinhasBranco(Grid1, 11)
+    End Sub
+
+    ''' <summary>
+    ''' Lists the employees whose name or login contains the text typed in Text1, keeping the
+    ''' selected position.
+    ''' </summary>
+    Private Sub mostra_dados()
+        Dim conexao As DbConnection = Nothing
+        Try
+            Dim linha As Integer = If(Grid1.CurrentRow Is Nothing, 0, Grid1.CurrentRow.Index)
+            Grid1.Rows.Clear()
+
+            conexao = getConexao()
+            Dim reader As DbDataReader = criarComando(conexao, "select ncodigo, cnome, clogin, nsituacao from funcionario where cnome ilike @p0 or clogin ilike @p0 order by cnome", "%" & Trim(Text1.Text) & "%").ExecuteReader()
+            While reader.Read
+                ' nsituacao 0 is an active employee, as in FrmCadFuncionario's list.
+                Grid1.Rows.Add(reader("ncodigo").ToString, reader("cnome").ToString, reader("clogin").ToString, If(CInt(reader("nsituacao")) = 0, "Ativo", "Inativo"))
+            End While
+            reader.Close()
+
+            criarLinhasBranco(Grid1, 11)
+            selecionarLinhaGrid(Grid1, linha)
+        Catch ex As Exception
+            mostrarErro(ex)
+        Finally
+            If conexao IsNot Nothing Then conexao.Close()
+        End Try
+    End Sub
+
+    Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+        chamarAlteracao()
+    End Sub
+
+    Private Sub chamarAlteracao()
+        ' A row with an empty code holds no record, so nothing is opened.
+        If Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
+        FrmCadFuncionario.binclusao = False
+        FrmCadFuncionario.codigo = Grid1.CurrentRow.Cells(0).Value.ToString
+        FrmCadFuncionario.ShowDialog()
+        FrmCadFuncionario.Dispose()
+        mostra_dados()
+    End Sub
+
+    Private Sub FrmLocalizaFuncionario_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+        tratarTeclas(eventArgs)
+    End Sub
+
+    Private Sub FrmLocalizaFuncionario_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        CentralizaForm(Me)
+        formata_Grid()
+        mostra_dados()
+        Me.ActiveControl = Text1
+    End Sub
+
+    Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.TextChanged
+        mostra_dados()
+    End Sub
+
+    Private Sub Grid1_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Grid1.DoubleClick
+        chamarAlteracao()
+    End Sub
+
+    Private Sub Grid1KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Grid1.KeyDown
+        ' Marking Enter handled keeps the grid from moving to the next row.
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+        End If
+    End Sub
+
+End Class
