@@ -59,9 +59,9 @@ Public Class FrmAlterarParametro
                 valortext = valortext.Replace("'", "''")
 
                 ' Parameter 64 keeps its value in cvalor_adicional, not cvalor; this must match
-                ' the column read in mostrarDados.
+                ' the column read in mostrarDados. Both updates use E'' for the doubled backslashes.
                 If CInt(codigoParametro) = 64 Then
-                    instrucaoSQL = "update config set cvalor_adicional = '" & valortext & "' where ncodigo = " & CInt(codigoParametro).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    instrucaoSQL = "update config set cvalor_adicional = E'" & valortext & "' where ncodigo = " & CInt(codigoParametro).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Else
                     ' E'' makes PostgreSQL read backslashes as escapes, which is why backslashes
                     ' were doubled above: they are stored as typed.

@@ -11,21 +11,6 @@ Public Class FrmCadContaBancaria
     ' Bank codes in the order of Combo1's items.
     Private codigosBanco As New List(Of Integer)
 
-    ''' <summary>
-    ''' A command on the given connection whose values go in as parameters @p0, @p1, ... in the
-    ''' order given.
-    ''' </summary>
-    Private Function criarComando(ByVal conexao As DbConnection, ByVal sql As String, ByVal ParamArray valores() As Object) As DbCommand
-        Dim comando As DbCommand = conexao.CreateCommand()
-        comando.CommandText = sql
-        For i As Integer = 0 To valores.Length - 1
-            Dim parametro As DbParameter = comando.CreateParameter()
-            parametro.ParameterName = "@p" & i
-            parametro.Value = valores(i)
-            comando.Parameters.Add(parametro)
-        Next
-        Return comando
-    End Function
 
     ''' <summary>
     ''' Bank 1 belongs to the cash box and is left out, as in the other bank lists.

@@ -9,21 +9,6 @@ Public Class FrmConciliacaoBancaria
     ' Account chosen through FrmConsulta; Text4 shows its bank and number.
     Private codigoConta As Integer = 0
 
-    ''' <summary>
-    ''' A command on the given connection whose values go in as parameters @p0, @p1, ... in the
-    ''' order given.
-    ''' </summary>
-    Private Function criarComando(ByVal conexao As DbConnection, ByVal sql As String, ByVal ParamArray valores() As Object) As DbCommand
-        Dim comando As DbCommand = conexao.CreateCommand()
-        comando.CommandText = sql
-        For i As Integer = 0 To valores.Length - 1
-            Dim parametro As DbParameter = comando.CreateParameter()
-            parametro.ParameterName = "@p" & i
-            parametro.Value = valores(i)
-            comando.Parameters.Add(parametro)
-        Next
-        Return comando
-    End Function
 
     ''' <summary>
     ''' Columns: 0 code, 1 cleared, 2 entry type, 3 entry date, 4 clearing date, 5 value, 6 Crédito

@@ -8,21 +8,6 @@ Public Class FrmLimiteCreditoCliente
     ''' </summary>
     Public chamadaVenda As Boolean
 
-    ''' <summary>
-    ''' A command on the given connection whose values go in as parameters @p0, @p1, ... in the
-    ''' order given.
-    ''' </summary>
-    Private Function criarComando(ByVal conexao As DbConnection, ByVal sql As String, ByVal ParamArray valores() As Object) As DbCommand
-        Dim comando As DbCommand = conexao.CreateCommand()
-        comando.CommandText = sql
-        For i As Integer = 0 To valores.Length - 1
-            Dim parametro As DbParameter = comando.CreateParameter()
-            parametro.ParameterName = "@p" & i
-            parametro.Value = valores(i)
-            comando.Parameters.Add(parametro)
-        Next
-        Return comando
-    End Function
 
     ''' <summary>
     ''' Shows the name and current limit of the registered client whose code is in Text4, and

@@ -119,7 +119,9 @@ Public Class FrmParametros
         mostrarDescricaoParametro()
     End Sub
     Private Sub mostrarDescricaoParametro()
-        Label1.Text = Grid1.CurrentRow.Cells.Item(1).Value.ToString
+        ' Mono raises SelectionChanged while rows are added or cleared, when there is no current
+        ' row yet or its cells still hold no value.
+        If Grid1.CurrentRow IsNot Nothing Then Label1.Text = Convert.ToString(Grid1.CurrentRow.Cells.Item(1).Value)
     End Sub
     Private Sub Grid1_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Grid1.DoubleClick
         alterarParametro()

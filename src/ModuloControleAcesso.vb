@@ -11,15 +11,7 @@ Module ModuloControleAcesso
     Private Const diasEntreSincronizacoes As Integer = 1
 
     Private Function executarComando(ByVal conexao As DbConnection, ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        Dim comando As DbCommand = conexao.CreateCommand()
-        comando.CommandText = sql
-        For i As Integer = 0 To valores.Length - 1
-            Dim parametro As DbParameter = comando.CreateParameter()
-            parametro.ParameterName = "@p" & i
-            parametro.Value = valores(i)
-            comando.Parameters.Add(parametro)
-        Next
-        Return comando.ExecuteScalar()
+        Return criarComando(conexao, sql, valores).ExecuteScalar()
     End Function
 
     ''' <summary>Creates the local access record the first time the program starts on a database.</summary>

@@ -59,6 +59,19 @@ Module ModuloDataBase
         End Try
     End Function
 
+    ''' <summary>A command on the given connection, its values bound in order to @p0, @p1, ...</summary>
+    Function criarComando(ByVal conexao As DbConnection, ByVal sql As String, ByVal ParamArray valores() As Object) As DbCommand
+        Dim comando As DbCommand = conexao.CreateCommand()
+        comando.CommandText = sql
+        For i As Integer = 0 To valores.Length - 1
+            Dim parametro As DbParameter = comando.CreateParameter()
+            parametro.ParameterName = "@p" & i
+            parametro.Value = valores(i)
+            comando.Parameters.Add(parametro)
+        Next
+        Return comando
+    End Function
+
     Sub executarSQL(ByVal sql As String)
         Using conexao As DbConnection = getConexao()
             Dim comando As DbCommand = conexao.CreateCommand()

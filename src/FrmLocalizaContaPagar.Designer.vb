@@ -1,0 +1,261 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmLocalizaContaPagar
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        MyBase.New()
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim CellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim CellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.Picture1 = New System.Windows.Forms.Panel()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Text1 = New System.Windows.Forms.TextBox()
+        Me.Grid1 = New System.Windows.Forms.DataGridView()
+        Me.Frame1 = New System.Windows.Forms.GroupBox()
+        Me.CmdSair = New System.Windows.Forms.Button()
+        Me.CmdOk = New System.Windows.Forms.Button()
+        Me.ColumnCodigo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColumnData = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColumnFornecedor = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColumnDocumento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColumnHistorico = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColumnValor = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Picture1.SuspendLayout()
+        CType(Me.Grid1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Picture1
+        '
+        Me.Picture1.BackColor = System.Drawing.Color.White
+        Me.Picture1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Picture1.Controls.Add(Me.Label14)
+        Me.Picture1.Location = New System.Drawing.Point(-3, -2)
+        Me.Picture1.Name = "Picture1"
+        Me.Picture1.Size = New System.Drawing.Size(693, 45)
+        Me.Picture1.TabIndex = 0
+        '
+        'Label14
+        '
+        Me.Label14.AutoSize = True
+        Me.Label14.BackColor = System.Drawing.Color.Transparent
+        Me.Label14.Font = New System.Drawing.Font("Arial", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label14.ForeColor = System.Drawing.Color.Black
+        Me.Label14.Location = New System.Drawing.Point(9, 6)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Lançamentos de contas a pagar"
+        Me.Label14.TabIndex = 1
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Location = New System.Drawing.Point(9, 53)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(500, 15)
+        Me.Label1.Text = "Entre com parte do nome do fornecedor, do histórico, o número do documento ou o código do lançamento"
+        Me.Label1.TabIndex = 2
+        '
+        'Text1
+        '
+        Me.Text1.AcceptsReturn = True
+        Me.Text1.BackColor = System.Drawing.SystemColors.Window
+        Me.Text1.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Text1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Text1.MaxLength = 60
+        Me.Text1.Location = New System.Drawing.Point(12, 70)
+        Me.Text1.Name = "Text1"
+        Me.Text1.Size = New System.Drawing.Size(657, 22)
+        Me.Text1.TabIndex = 3
+        '
+        'Grid1
+        '
+        Me.Grid1.AllowUserToAddRows = False
+        Me.Grid1.AllowUserToDeleteRows = False
+        Me.Grid1.AllowUserToResizeRows = False
+        Me.Grid1.BackgroundColor = System.Drawing.SystemColors.Control
+        Me.Grid1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        CellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        CellStyle1.BackColor = System.Drawing.SystemColors.Control
+        CellStyle1.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        CellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
+        CellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        CellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        CellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.Grid1.ColumnHeadersDefaultCellStyle = CellStyle1
+        Me.Grid1.ColumnHeadersHeight = 21
+        Me.Grid1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.Grid1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColumnCodigo, Me.ColumnData, Me.ColumnFornecedor, Me.ColumnDocumento, Me.ColumnHistorico, Me.ColumnValor})
+        CellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        CellStyle2.BackColor = System.Drawing.SystemColors.Window
+        CellStyle2.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        CellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
+        CellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        CellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        CellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.Grid1.DefaultCellStyle = CellStyle2
+        Me.Grid1.GridColor = System.Drawing.Color.Silver
+        Me.Grid1.MultiSelect = False
+        Me.Grid1.ReadOnly = True
+        Me.Grid1.RowHeadersVisible = False
+        Me.Grid1.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.Grid1.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
+        Me.Grid1.RowTemplate.Height = 19
+        Me.Grid1.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.Grid1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.Grid1.StandardTab = True
+        Me.Grid1.Location = New System.Drawing.Point(12, 98)
+        Me.Grid1.Name = "Grid1"
+        Me.Grid1.Size = New System.Drawing.Size(657, 298)
+        Me.Grid1.TabIndex = 4
+        '
+        'ColumnCodigo
+        '
+        Me.ColumnCodigo.HeaderText = "Código"
+        Me.ColumnCodigo.Name = "ColumnCodigo"
+        Me.ColumnCodigo.ReadOnly = True
+        Me.ColumnCodigo.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.ColumnCodigo.Width = 55
+        '
+        'ColumnData
+        '
+        Me.ColumnData.HeaderText = "Data"
+        Me.ColumnData.Name = "ColumnData"
+        Me.ColumnData.ReadOnly = True
+        Me.ColumnData.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.ColumnData.Width = 80
+        '
+        'ColumnFornecedor
+        '
+        Me.ColumnFornecedor.HeaderText = "Fornecedor"
+        Me.ColumnFornecedor.Name = "ColumnFornecedor"
+        Me.ColumnFornecedor.ReadOnly = True
+        Me.ColumnFornecedor.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.ColumnFornecedor.Width = 190
+        '
+        'ColumnDocumento
+        '
+        Me.ColumnDocumento.HeaderText = "Documento"
+        Me.ColumnDocumento.Name = "ColumnDocumento"
+        Me.ColumnDocumento.ReadOnly = True
+        Me.ColumnDocumento.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.ColumnDocumento.Width = 85
+        '
+        'ColumnHistorico
+        '
+        Me.ColumnHistorico.HeaderText = "Histórico"
+        Me.ColumnHistorico.Name = "ColumnHistorico"
+        Me.ColumnHistorico.ReadOnly = True
+        Me.ColumnHistorico.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.ColumnHistorico.Width = 140
+        '
+        'ColumnValor
+        '
+        Me.ColumnValor.HeaderText = "Valor"
+        Me.ColumnValor.Name = "ColumnValor"
+        Me.ColumnValor.ReadOnly = True
+        Me.ColumnValor.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.ColumnValor.Width = 90
+        '
+        'Frame1
+        '
+        Me.Frame1.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame1.Padding = New System.Windows.Forms.Padding(0)
+        Me.Frame1.TabStop = False
+        Me.Frame1.Location = New System.Drawing.Point(12, 405)
+        Me.Frame1.Name = "Frame1"
+        Me.Frame1.Size = New System.Drawing.Size(659, 8)
+        Me.Frame1.TabIndex = 5
+        '
+        'CmdSair
+        '
+        Me.CmdSair.BackColor = System.Drawing.SystemColors.Control
+        Me.CmdSair.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CmdSair.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.CmdSair.UseVisualStyleBackColor = False
+        Me.CmdSair.Location = New System.Drawing.Point(513, 422)
+        Me.CmdSair.Name = "CmdSair"
+        Me.CmdSair.Size = New System.Drawing.Size(79, 25)
+        Me.CmdSair.Text = "&Sair"
+        Me.CmdSair.TabIndex = 6
+        '
+        'CmdOk
+        '
+        Me.CmdOk.BackColor = System.Drawing.SystemColors.Control
+        Me.CmdOk.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CmdOk.UseVisualStyleBackColor = False
+        Me.CmdOk.Location = New System.Drawing.Point(593, 422)
+        Me.CmdOk.Name = "CmdOk"
+        Me.CmdOk.Size = New System.Drawing.Size(79, 25)
+        Me.CmdOk.Text = "&Abrir"
+        Me.CmdOk.TabIndex = 7
+        '
+        'FrmLocalizaContaPagar
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.CmdSair
+        Me.ClientSize = New System.Drawing.Size(683, 463)
+        Me.Controls.Add(Me.Picture1)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Text1)
+        Me.Controls.Add(Me.Grid1)
+        Me.Controls.Add(Me.Frame1)
+        Me.Controls.Add(Me.CmdSair)
+        Me.Controls.Add(Me.CmdOk)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "FrmLocalizaContaPagar"
+        Me.ShowInTaskbar = False
+        Me.Text = "Localizar lançamento de contas a pagar"
+        Me.Picture1.ResumeLayout(False)
+        Me.Picture1.PerformLayout()
+        CType(Me.Grid1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Picture1 As System.Windows.Forms.Panel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Text1 As System.Windows.Forms.TextBox
+    Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Frame1 As System.Windows.Forms.GroupBox
+    Friend WithEvents CmdSair As System.Windows.Forms.Button
+    Friend WithEvents CmdOk As System.Windows.Forms.Button
+    Friend WithEvents ColumnCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnData As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnFornecedor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnDocumento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnHistorico As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnValor As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class
