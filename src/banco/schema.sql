@@ -1073,6 +1073,10 @@ on conflict do nothing;
 insert into cliente (ncodigo, cfantasia, ncidade, csituacao_registro) values (0, '', 1, 'T')
 on conflict do nothing;
 
+-- Client 1 is the walk-in consumer: the sale takes its CPF at the counter (FrmAberturaVenda).
+insert into cliente (ncodigo, cfantasia, ncidade, csituacao_registro) values (1, 'CONSUMIDOR', 1, 'D')
+on conflict do nothing;
+
 -- Authorised person 0 stands for "none": sales and conditional sales store 0 and the
 -- conditional return joins it.
 insert into autorizado (ncodigo, ncliente, cnome, nsituacao) values (0, null, '', 0)
