@@ -42,6 +42,9 @@ Partial Class FrmMostraCondicoesPagamento
         Me.ColumnParcela = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ColumnVencimento = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ColumnValor = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColumnAuxiliar1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColumnAuxiliar2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColumnAuxiliar3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Frame2 = New System.Windows.Forms.GroupBox()
         Me.CmdOk = New System.Windows.Forms.Button()
         Me.CmdSair = New System.Windows.Forms.Button()
@@ -193,7 +196,7 @@ Partial Class FrmMostraCondicoesPagamento
         Me.Grid2.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.Grid2.ColumnHeadersHeight = 21
         Me.Grid2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-        Me.Grid2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColumnParcela, Me.ColumnVencimento, Me.ColumnValor})
+        Me.Grid2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColumnParcela, Me.ColumnVencimento, Me.ColumnValor, Me.ColumnAuxiliar1, Me.ColumnAuxiliar2, Me.ColumnAuxiliar3})
         Me.Grid2.DefaultCellStyle = DataGridViewCellStyle2
         Me.Grid2.GridColor = System.Drawing.Color.Silver
         Me.Grid2.Location = New System.Drawing.Point(8, 322)
@@ -232,6 +235,24 @@ Partial Class FrmMostraCondicoesPagamento
         Me.ColumnValor.ReadOnly = True
         Me.ColumnValor.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.ColumnValor.Width = 110
+        '
+        'ColumnAuxiliar1
+        '
+        Me.ColumnAuxiliar1.HeaderText = ""
+        Me.ColumnAuxiliar1.Name = "ColumnAuxiliar1"
+        Me.ColumnAuxiliar1.Visible = False
+        '
+        'ColumnAuxiliar2
+        '
+        Me.ColumnAuxiliar2.HeaderText = ""
+        Me.ColumnAuxiliar2.Name = "ColumnAuxiliar2"
+        Me.ColumnAuxiliar2.Visible = False
+        '
+        'ColumnAuxiliar3
+        '
+        Me.ColumnAuxiliar3.HeaderText = ""
+        Me.ColumnAuxiliar3.Name = "ColumnAuxiliar3"
+        Me.ColumnAuxiliar3.Visible = False
         '
         'Frame2
         '
@@ -305,6 +326,9 @@ Partial Class FrmMostraCondicoesPagamento
     Friend WithEvents ColumnParcela As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ColumnVencimento As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ColumnValor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnAuxiliar1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnAuxiliar2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnAuxiliar3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Frame2 As System.Windows.Forms.GroupBox
     Friend WithEvents CmdOk As System.Windows.Forms.Button
     Friend WithEvents CmdSair As System.Windows.Forms.Button

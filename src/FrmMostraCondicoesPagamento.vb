@@ -3,7 +3,8 @@ Imports System.Data.Common
 Public Class FrmMostraCondicoesPagamento
     ' Lists the sale conditions (condicao_pagto nsituacao 0 sales or 2 both) with the sale total
     ' corrected by each condition's ncorrecao and the value of each instalment; Grid2 shows the
-    ' instalments of the selected condition dated from today. The chosen condition goes
+    ' instalments of the selected condition dated from today (parcelamentoGrid fills six cells a
+    ' row, hence its three hidden columns). The chosen condition goes
     ' back in condicaoPagto, whose codigo stays "" when the user leaves without choosing.
     Public valorTotal As String
 
@@ -28,7 +29,7 @@ Public Class FrmMostraCondicoesPagamento
     Private Sub mostrarParcelas()
         Try
             Grid2.Rows.Clear()
-            If Grid1.CurrentRow IsNot Nothing Then
+            If Grid1.CurrentRow IsNot Nothing AndAlso Convert.ToString(Grid1.CurrentRow.Cells(4).Value) <> "" Then
                 parcelamentoGrid(Grid1.CurrentRow.Cells(1).Value.ToString, CStr(CDbl(Grid1.CurrentRow.Cells(4).Value)), dataAtual(), Grid2)
             End If
         Catch ex As Exception
