@@ -13,36 +13,6 @@ Public Class RegistrosTests
         carregarParametrosUsuario()
     End Sub
 
-    Private Shared ReadOnly Property principal As FrmPrincipal
-        Get
-            Return jalrovan.My.MyProject.Forms.FrmPrincipal
-        End Get
-    End Property
-
-    Private Shared Function clicar(ByVal menu As ToolStripMenuItem, ByVal roteiro As Roteiro) As List(Of String)
-        Using roteiro
-            menu.PerformClick()
-        End Using
-        Return roteiro.mensagens
-    End Function
-
-    Private Shared Sub apertar(ByVal janela As Form, ByVal botao As String)
-        Roteiro.Controle(Of Button)(janela, botao).PerformClick()
-    End Sub
-
-    Private Shared Function grade(ByVal janela As Form) As List(Of String)
-        Return Roteiro.Controle(Of DataGridView)(janela, "Grid1").Rows.Cast(Of DataGridViewRow)().SelectMany(Function(l) l.Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value))).ToList()
-    End Function
-
-    Private Shared Function valor(ByVal sql As String) As String
-        Return Convert.ToString(BancoDeTeste.consultar(sql))
-    End Function
-
-    Private Shared ReadOnly senhaManutencao As Action(Of Form) = Sub(j)
-        Roteiro.Controle(Of TextBox)(j, "Text1").Text = "manutencao"
-        apertar(j, "CmdOk")
-    End Sub
-
     <Fact>
     Public Sub TipoDeDocumentoIncluidoAlteradoEExcluidoComOCampoVazio()
         Dim mensagens = clicar(principal.menuIncluirTipoDocumento, New Roteiro().Quando("FrmCadTipoDocumento", Sub(j)
