@@ -18,7 +18,7 @@ Public Class FrmComparativoGraficoVendasPeriodo
 		Me.Grid1.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
 		
 		'*** tamanho das colunas
-		Me.Grid1.Columns(0).Width = 0
+		Me.Grid1.Columns(0).Width = Me.Grid1.Columns(0).MinimumWidth
 		Me.Grid1.Columns(1).Width = 270
 		Me.Grid1.Columns(2).Width = 80
 	End Sub

@@ -121,15 +121,15 @@ Public Class FrmCompra
         Grid1.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid1.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
-        Grid1.Columns(0).Width = 0
+        Grid1.Columns(0).Width = Grid1.Columns(0).MinimumWidth
         Grid1.Columns(1).Width = 354
         Grid1.Columns(2).Width = 68
         Grid1.Columns(3).Width = 68
-        Grid1.Columns(4).Width = 0
+        Grid1.Columns(4).Width = Grid1.Columns(4).MinimumWidth
         Grid1.Columns(5).Width = 53
         Grid1.Columns(6).Width = 82
         Grid1.Columns(7).Width = 105
-        Grid1.Columns(8).Width = 0
+        Grid1.Columns(8).Width = Grid1.Columns(8).MinimumWidth
         criarLinhasBranco(Grid1, 12)
 
     End Sub

@@ -86,16 +86,16 @@ Partial Public Class FrmDevolucaoConsignacao
         Grid1.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
         Grid1.Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
 
-        Grid1.Columns(0).Width = 0
+        Grid1.Columns(0).Width = Grid1.Columns(0).MinimumWidth
         Grid1.Columns(1).Width = 35
         Grid1.Columns(2).Width = 68
         Grid1.Columns(3).Width = 114
         Grid1.Columns(4).Width = 232
         Grid1.Columns(5).Width = 89
-        Grid1.Columns(6).Width = 0
-        Grid1.Columns(7).Width = 0
+        Grid1.Columns(6).Width = Grid1.Columns(6).MinimumWidth
+        Grid1.Columns(7).Width = Grid1.Columns(7).MinimumWidth
         Grid1.Columns(8).Width = 104
-        Grid1.Columns(9).Width = 0
+        Grid1.Columns(9).Width = Grid1.Columns(9).MinimumWidth
         Grid1.Columns(10).Width = 134
 
         ' Loops over the grid stop at the first row whose column 0 is empty, so these filler rows

@@ -373,6 +373,8 @@ Public Class FrmFechamentoVendaPrazo
 
     Private Sub tratarSelecaoGrid()
 
+        ' Under Mono the grid raises SelectionChanged while a row is still being added.
+        If Grid1.CurrentRow Is Nothing OrElse Grid1.CurrentRow.Cells(1).Value Is Nothing Then Exit Sub
         If Grid1.CurrentRow.Cells(1).Value.ToString <> "" Then
             Label7.Text = StrConv(Format(CDate(Grid1.CurrentRow.Cells(1).Value.ToString), "dddd"), VbStrConv.ProperCase)
         Else

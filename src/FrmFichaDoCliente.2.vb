@@ -8,6 +8,10 @@ Imports iTextSharp.text
 Partial Public Class FrmFichaDoCliente
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Sub mostrarContasRecebidas()
         readerContasRecebidas = Nothing
         Try
@@ -88,8 +92,8 @@ Partial Public Class FrmFichaDoCliente
         Grid1.Columns(8).Width = 88 'total com juros
         Grid1.Columns(9).Width = 57 'cheque
         Grid1.Columns(10).Width = 54 'parcela
-        ' Width 0 hides the last-payment date column, but the column still holds the value.
-        Grid1.Columns(11).Width = 0 'ultimo pagamento
+        ' The narrowest width hides the last-payment date column, but the column still holds the value.
+        Grid1.Columns(11).Width = Grid1.Columns(11).MinimumWidth 'ultimo pagamento
         Grid1.Columns(12).Width = 100 'observação
         ' The selection totals are reset here before the first listing fills them.
         Text7.Text = FormatCurrency(0)
@@ -203,7 +207,7 @@ Partial Public Class FrmFichaDoCliente
         End Try
     End Sub
 
-    Private Sub FrmFichaDoClienteLoad(sender As Object, e As EventArgs)
+    Private Sub FrmFichaDoClienteLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         Limpa_Text(Me)
         CentralizaForm(Me)
         ' This must run before Combo3.SelectedIndex is set, because it adds the items that index 0
@@ -315,7 +319,7 @@ Partial Public Class FrmFichaDoCliente
         End Try
     End Sub
 
-    Private Sub Combo3_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Combo3_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo3.SelectedIndexChanged
         readerAutorizado = Nothing
         Try
 
@@ -346,19 +350,19 @@ Partial Public Class FrmFichaDoCliente
         End Try
     End Sub
 
-    Private Sub Combo2SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Combo2SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo2.SelectedIndexChanged
         If telaCarrega = True Then
             mostrarContasReceber()
         End If
     End Sub
 
-    Private Sub DTPicker1CloseUp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DTPicker1CloseUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DTPicker1.CloseUp
         If telaCarrega = True Then
             mostrarContasReceber()
         End If
     End Sub
 
-    Private Sub DTPicker2CloseUp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DTPicker2CloseUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DTPicker2.CloseUp
         If telaCarrega = True Then
             mostrarContasReceber()
         End If

@@ -306,6 +306,7 @@ Partial Public Class FrmFichaDoCliente
                             .codigoCliente = Me.codigo_cliente
                             .ShowDialog()
                             .Dispose()
+                            mostrarContasReceber()
 
                         End With
 
@@ -426,6 +427,7 @@ Partial Public Class FrmFichaDoCliente
                 .codigoCliente = Me.codigo_cliente
                 .ShowDialog()
                 .Dispose()
+                mostrarContasReceber()
 
             End With
 

@@ -39,6 +39,7 @@ Partial Class FrmLevantamentoDeCusto
         Me.Text2 = New System.Windows.Forms.TextBox()
         Me.Frame2 = New System.Windows.Forms.GroupBox()
         Me.Command3 = New System.Windows.Forms.Button()
+        Me.Command1 = New System.Windows.Forms.Button()
         Me.CmdSair = New System.Windows.Forms.Button()
         Me.Grid1 = New System.Windows.Forms.DataGridView()
         Me.ColumnCodigo = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -236,6 +237,17 @@ Partial Class FrmLevantamentoDeCusto
         Me.Command3.UseVisualStyleBackColor = False
         Me.Command3.TabIndex = 11
         '
+        'Command1
+        '
+        Me.Command1.BackColor = System.Drawing.SystemColors.Control
+        Me.Command1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Command1.Location = New System.Drawing.Point(467, 452)
+        Me.Command1.Name = "Command1"
+        Me.Command1.Size = New System.Drawing.Size(79, 25)
+        Me.Command1.Text = "&Imprimir"
+        Me.Command1.UseVisualStyleBackColor = False
+        Me.Command1.TabIndex = 12
+        '
         'CmdSair
         '
         Me.CmdSair.BackColor = System.Drawing.SystemColors.Control
@@ -246,7 +258,7 @@ Partial Class FrmLevantamentoDeCusto
         Me.CmdSair.Size = New System.Drawing.Size(79, 25)
         Me.CmdSair.Text = "&Sair"
         Me.CmdSair.UseVisualStyleBackColor = False
-        Me.CmdSair.TabIndex = 12
+        Me.CmdSair.TabIndex = 13
         '
         'FrmLevantamentoDeCusto
         '
@@ -265,6 +277,7 @@ Partial Class FrmLevantamentoDeCusto
         Me.Controls.Add(Me.Text2)
         Me.Controls.Add(Me.Frame2)
         Me.Controls.Add(Me.Command3)
+        Me.Controls.Add(Me.Command1)
         Me.Controls.Add(Me.CmdSair)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.KeyPreview = True
@@ -291,6 +304,7 @@ Partial Class FrmLevantamentoDeCusto
     Friend WithEvents Text2 As System.Windows.Forms.TextBox
     Friend WithEvents Frame2 As System.Windows.Forms.GroupBox
     Friend WithEvents Command3 As System.Windows.Forms.Button
+    Friend WithEvents Command1 As System.Windows.Forms.Button
     Friend WithEvents CmdSair As System.Windows.Forms.Button
     Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
     Friend WithEvents ColumnCodigo As System.Windows.Forms.DataGridViewTextBoxColumn

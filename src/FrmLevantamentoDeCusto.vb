@@ -87,6 +87,14 @@ Public Class FrmLevantamentoDeCusto
         totalizar()
     End Sub
 
+    Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
+        Try
+            relatorioLenvantamentoCusto(Me)
+        Catch ex As Exception
+            mostrarErro(ex)
+        End Try
+    End Sub
+
     Private Sub CmdSair_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdSair.Click
         Me.Close()
     End Sub

@@ -44,6 +44,7 @@ Partial Class FrmLocalizaProva
         Me.ColumnVenda = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Frame1 = New System.Windows.Forms.GroupBox()
         Me.CmdSair = New System.Windows.Forms.Button()
+        Me.CmdOk = New System.Windows.Forms.Button()
         Me.Picture2.SuspendLayout()
         CType(Me.Grid1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -207,12 +208,23 @@ Partial Class FrmLocalizaProva
         Me.CmdSair.BackColor = System.Drawing.SystemColors.Control
         Me.CmdSair.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.CmdSair.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CmdSair.Location = New System.Drawing.Point(552, 422)
+        Me.CmdSair.Location = New System.Drawing.Point(472, 422)
         Me.CmdSair.Name = "CmdSair"
         Me.CmdSair.Size = New System.Drawing.Size(79, 25)
         Me.CmdSair.Text = "&Sair"
         Me.CmdSair.UseVisualStyleBackColor = False
         Me.CmdSair.TabIndex = 6
+        '
+        'CmdOk
+        '
+        Me.CmdOk.BackColor = System.Drawing.SystemColors.Control
+        Me.CmdOk.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CmdOk.Location = New System.Drawing.Point(552, 422)
+        Me.CmdOk.Name = "CmdOk"
+        Me.CmdOk.Size = New System.Drawing.Size(79, 25)
+        Me.CmdOk.Text = "&Aceitar"
+        Me.CmdOk.UseVisualStyleBackColor = False
+        Me.CmdOk.TabIndex = 7
         '
         'FrmLocalizaProva
         '
@@ -226,6 +238,7 @@ Partial Class FrmLocalizaProva
         Me.Controls.Add(Me.Grid1)
         Me.Controls.Add(Me.Frame1)
         Me.Controls.Add(Me.CmdSair)
+        Me.Controls.Add(Me.CmdOk)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.KeyPreview = True
         Me.MaximizeBox = False
@@ -255,4 +268,5 @@ Partial Class FrmLocalizaProva
     Friend WithEvents ColumnVenda As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Frame1 As System.Windows.Forms.GroupBox
     Friend WithEvents CmdSair As System.Windows.Forms.Button
+    Friend WithEvents CmdOk As System.Windows.Forms.Button
 End Class

@@ -46,6 +46,28 @@ Public Class FrmLocalizaProva
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Opens the chosen conditional sale as its menu opens a new one, through
+    ''' FrmAberturaDeCondicional in edit mode, and refreshes the list afterwards.
+    ''' </summary>
+    Private Sub selecionarGrid()
+        ' A row with an empty code holds no conditional sale, so nothing is opened.
+        If Grid1.CurrentRow Is Nothing OrElse Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
+        FrmAberturaDeCondicional.binclusao = False
+        FrmAberturaDeCondicional.codigoProva = Grid1.CurrentRow.Cells(0).Value.ToString
+        FrmAberturaDeCondicional.ShowDialog()
+        FrmAberturaDeCondicional.Dispose()
+        mostra_dados()
+    End Sub
+
+    Private Sub CmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOk.Click
+        selecionarGrid()
+    End Sub
+
+    Private Sub Grid1_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Grid1.DoubleClick
+        selecionarGrid()
+    End Sub
+
     Private Sub CmdSair_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdSair.Click
         Me.Close()
     End Sub

@@ -2,9 +2,10 @@ Imports System.Data.Common
 Public Class FrmLocalizaVenda
 
     ''' <summary>
-    ''' True when opened from the menu: the sale found is opened in FrmImpressosVenda. False when a
-    ''' caller picks a sale (the sale return): Aceitar returns its code in nRetorno and its client
-    ''' in cRetorno, and nRetorno stays 0 when nothing is chosen.
+    ''' True when opened from the menu: Aceitar opens the sale found as the menu opens a new one,
+    ''' through FrmAberturaVenda in edit mode, and Impressos opens it in FrmImpressosVenda. False
+    ''' when a caller picks a sale (the sale return): Aceitar returns its code in nRetorno and its
+    ''' client in cRetorno, and nRetorno stays 0 when nothing is chosen.
     ''' </summary>
     Public chamadaCadastro As Boolean
 
@@ -75,6 +76,14 @@ Public Class FrmLocalizaVenda
     Private Sub selecionarGrid()
         ' Rows whose code is empty are ignored and the form stays open.
         If Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
+        If chamadaCadastro Then
+            FrmAberturaVenda.binclusao = False
+            FrmAberturaVenda.codigoVenda = Grid1.CurrentRow.Cells(0).Value.ToString
+            FrmAberturaVenda.ShowDialog()
+            FrmAberturaVenda.Dispose()
+            mostra_dados()
+            Exit Sub
+        End If
         nRetorno = CInt(Grid1.CurrentRow.Cells(0).Value)
         cRetorno = Grid1.CurrentRow.Cells(1).Value.ToString
         Me.Close()
@@ -89,7 +98,6 @@ Public Class FrmLocalizaVenda
         ' Reset so the caller sees 0 when the form is closed without choosing a sale.
         nRetorno = 0
         Command4.Visible = chamadaCadastro
-        CmdOk.Visible = Not chamadaCadastro
         formata_Grid()
         mostra_dados()
         Me.ActiveControl = Text1
@@ -100,11 +108,7 @@ Public Class FrmLocalizaVenda
     End Sub
 
     Private Sub Grid1_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Grid1.DoubleClick
-        If chamadaCadastro Then
-            chamarImpressos()
-        Else
-            selecionarGrid()
-        End If
+        selecionarGrid()
     End Sub
 
     Private Sub Grid1KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Grid1.KeyDown

@@ -81,9 +81,9 @@ Public Class FrmMostraBaixaContaPaga
         Grid1.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
 
 
-        ' Column 0 stays zero-width and is never shown, but it must stay first because other code
+        ' Column 0 stays at its narrowest width and is never shown, but it must stay first because other code
         ' reads the code from Cells(0).
-        Grid1.Columns(0).Width = 0
+        Grid1.Columns(0).Width = Grid1.Columns(0).MinimumWidth
         Grid1.Columns(1).Width = 95
         Grid1.Columns(2).Width = 78
         Grid1.Columns(3).Width = 80

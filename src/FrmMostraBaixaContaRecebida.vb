@@ -37,8 +37,8 @@ Public Class FrmMostraBaixaContaRecebida
         Grid1.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
         Grid1.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
 
-        ' Width 0 keeps the code column out of view; it still holds the key.
-        Grid1.Columns(0).Width = 0 'codigo
+        ' The narrowest width keeps the code column out of view; it still holds the key.
+        Grid1.Columns(0).Width = Grid1.Columns(0).MinimumWidth 'codigo
         Grid1.Columns(1).Width = 81 'data
         Grid1.Columns(2).Width = 79 'descontos
         Grid1.Columns(3).Width = 84 'acrescimos

@@ -29,9 +29,9 @@ Partial Public Class FrmPrincipal
     Private Sub AjustarMargensDosRelatóriosToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ajustarMargensDosRelatóriosToolStripMenuItem.Click
         If (MsgBox("Essa opção vai ajustar todas as margens de impressão do Internet Explorer para 1 centímetro(10mm) e remover os itens do cabeçalho. Deseja continuar? ", MsgBoxStyle.YesNo, "Controle de lojas") = MsgBoxResult.Yes) Then
             Dim endereco As String = "Software\Microsoft\Internet Explorer\PageSetup"
-            ' The True argument opens the key for writing. The values are per Windows user, under
+            ' CreateSubKey opens the key for writing, creating it when missing. The values are per user, under
             ' HKEY_CURRENT_USER.
-            Dim registry As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(endereco, True)
+            Dim registry As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(endereco)
             ' An empty header removes all header items. In the footer, &d is the date, &b moves
             ' the following text to the right, and &p / &P are the page number and the page count.
             registry.SetValue("header", "")

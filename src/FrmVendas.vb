@@ -147,14 +147,14 @@ Public Class FrmVendas
         Grid1.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
         Grid1.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
-        Grid1.Columns(0).Width = 0
+        Grid1.Columns(0).Width = Grid1.Columns(0).MinimumWidth
         Grid1.Columns(1).Width = 293
         Grid1.Columns(2).Width = 55
         Grid1.Columns(3).Width = 81
         Grid1.Columns(4).Width = 81
         Grid1.Columns(5).Width = 104
         Grid1.Columns(6).Width = 110
-        Grid1.Columns(7).Width = 0
+        Grid1.Columns(7).Width = Grid1.Columns(7).MinimumWidth
         criarLinhasBranco(Grid1, 15)
     End Sub
 

@@ -76,12 +76,17 @@ Public Class RegistrosTests
             If Not achou OrElse mensagens.Any() Then faltas.Add(caso.Item2 & ": " & String.Join(" / ", mensagens))
         Next
         Assert.Empty(faltas)
-        ' The salespeople's search menu is handled in frmPrincipal.4.vb, not yet in the build.
         Assert.Empty(clicar(p.menuIncluirVendedores, New Roteiro().Quando("FrmCadVendedor", Sub(j)
             Roteiro.Controle(Of TextBox)(j, "Text2").Text = "vendedor do registro"
             apertar(j, "CmdOk")
         End Sub)))
-        Assert.Equal("1", valor("select count(*) from vendedor where cnome = 'Vendedor Do Registro'"))
+        Dim vendedores As New List(Of String)
+        Assert.Empty(clicar(p.menuLocalizarVendedores, New Roteiro().Quando("FrmConsultaVendedores", Sub(j)
+            Roteiro.Controle(Of TextBox)(j, "Text1").Text = "do registro"
+            vendedores.AddRange(grade(j))
+            j.Close()
+        End Sub)))
+        Assert.Contains("Vendedor Do Registro", vendedores)
 
         BancoDeTeste.consultar("insert into funcionario (ncodigo, cnome, clogin) select max(ncodigo) + 1, 'Caixa Do Registro', 'cxregistro' from funcionario")
         Dim funcionarios As New List(Of String)

@@ -650,7 +650,7 @@ create table if not exists saldo (
     nfuncionario integer references funcionario
 );
 
--- ntipo: the index picked in FrmAjusteEstoque (0 entry, 1 exit).
+-- ntipo: the index picked in FrmAjusteEstoque (0 Saida = exit, 1 Entrada = entry).
 create table if not exists ajuste_estoque (
     ncodigo integer primary key,
     npeca integer not null references peca,
@@ -710,6 +710,100 @@ create or replace trigger item_compra_estoque_insert after insert on item_da_com
 
 create or replace trigger item_compra_estoque_alteracao after update or delete on item_da_compra
     for each row execute function item_compra_estoque();
+
+---------------------------------------------------------------------------------------------------
+-- Stock on sales, returns, adjustments and conditional sales
+---------------------------------------------------------------------------------------------------
+
+-- The program never writes peca.nqtde_atual / nconsignacao itself (FrmVendas, FrmProva and
+-- FrmAjusteEstoque check stock as nqtde_atual - nconsignacao), so the rows below move it.
+
+-- Sale items take the piece out of stock; cancelling a sale deletes its items and puts it back.
+create or replace function item_venda_estoque() returns trigger language plpgsql as $$
+begin
+    if tg_op in ('UPDATE', 'DELETE') then
+        update peca set nqtde_atual = nqtde_atual + old.nqtde where ncodigo = old.npeca;
+    end if;
+    if tg_op in ('INSERT', 'UPDATE') then
+        update peca set nqtde_atual = nqtde_atual - new.nqtde where ncodigo = new.npeca;
+    end if;
+    return null;
+end;
+$$;
+
+create or replace trigger item_venda_estoque after insert or update of npeca, nqtde or delete on item_da_venda
+    for each row execute function item_venda_estoque();
+
+-- Returned sale items go back into stock (FrmDevolucaoVenda).
+create or replace function peca_devolucao_venda_estoque() returns trigger language plpgsql as $$
+begin
+    if tg_op in ('UPDATE', 'DELETE') then
+        update peca set nqtde_atual = nqtde_atual - old.nqtde
+         where ncodigo = (select npeca from item_da_venda where ncodigo = old.nitem_da_venda);
+    end if;
+    if tg_op in ('INSERT', 'UPDATE') then
+        update peca set nqtde_atual = nqtde_atual + new.nqtde
+         where ncodigo = (select npeca from item_da_venda where ncodigo = new.nitem_da_venda);
+    end if;
+    return null;
+end;
+$$;
+
+create or replace trigger peca_devolucao_venda_estoque after insert or update or delete on peca_devolucao_venda
+    for each row execute function peca_devolucao_venda_estoque();
+
+-- Pieces returned to the supplier leave stock (FrmDevolucaoCompra).
+create or replace function peca_devolucao_compra_estoque() returns trigger language plpgsql as $$
+begin
+    if tg_op in ('UPDATE', 'DELETE') then
+        update peca set nqtde_atual = nqtde_atual + old.nqtde
+         where ncodigo = (select npeca from item_da_compra where ncodigo = old.nitem_da_compra);
+    end if;
+    if tg_op in ('INSERT', 'UPDATE') then
+        update peca set nqtde_atual = nqtde_atual - new.nqtde
+         where ncodigo = (select npeca from item_da_compra where ncodigo = new.nitem_da_compra);
+    end if;
+    return null;
+end;
+$$;
+
+create or replace trigger peca_devolucao_compra_estoque after insert or update or delete on peca_devolucao_compra
+    for each row execute function peca_devolucao_compra_estoque();
+
+-- Adjustments: ntipo 0 (Saida) takes nqtde off, 1 (Entrada) adds it (FrmAjusteEstoque).
+create or replace function ajuste_estoque_estoque() returns trigger language plpgsql as $$
+begin
+    if tg_op in ('UPDATE', 'DELETE') then
+        update peca set nqtde_atual = nqtde_atual + case when old.ntipo = 0 then old.nqtde else -old.nqtde end
+         where ncodigo = old.npeca;
+    end if;
+    if tg_op in ('INSERT', 'UPDATE') then
+        update peca set nqtde_atual = nqtde_atual + case when new.ntipo = 0 then -new.nqtde else new.nqtde end
+         where ncodigo = new.npeca;
+    end if;
+    return null;
+end;
+$$;
+
+create or replace trigger ajuste_estoque_estoque after insert or update or delete on ajuste_estoque
+    for each row execute function ajuste_estoque_estoque();
+
+-- A piece is out on approval (nconsignacao) while its conditional item is pending (ndevolvido 0);
+-- returning it (1) or selling it (2, the sale item then takes it out of stock) frees it.
+create or replace function item_prova_consignacao() returns trigger language plpgsql as $$
+begin
+    if tg_op in ('UPDATE', 'DELETE') and old.ndevolvido = 0 then
+        update peca set nconsignacao = nconsignacao - old.nqtde where ncodigo = old.npeca;
+    end if;
+    if tg_op in ('INSERT', 'UPDATE') and new.ndevolvido = 0 then
+        update peca set nconsignacao = nconsignacao + new.nqtde where ncodigo = new.npeca;
+    end if;
+    return null;
+end;
+$$;
+
+create or replace trigger item_prova_consignacao after insert or update or delete on item_da_prova
+    for each row execute function item_prova_consignacao();
 
 ---------------------------------------------------------------------------------------------------
 -- Views and functions read by forms and reports
