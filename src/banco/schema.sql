@@ -1234,7 +1234,7 @@ insert into config (ncodigo, cnome, cmodulo, ctipo, cvalor, cvalor_adicional, ce
     (50, 'Exibir o campo quantidade no cadastro de peças', 'Preferencia', 'Boolean', 'Sim', '', 'S'),
     (51, 'Mensagem da ficha do cliente', 'Impressao', 'Texto', '', '', 'S'),
     (52, 'Caminho do programa de cópia de segurança', 'Outros', 'Texto', '', '', 'S'),
-    (53, 'Série da NF-e', 'NF-e', 'Inteiro', '1', '', 'S'),
+    (53, 'Série da NF-e', 'NF-e', 'Inteiro', '001', '', 'S'),
     (54, 'Ambiente da NF-e (1 produção, 2 homologação)', 'NF-e', 'Inteiro', '2', '', 'S'),
     (55, 'Informações adicionais da NF-e', 'NF-e', 'Texto', '', '', 'S'),
     (56, 'Versão do banco de dados', 'Outros', 'Texto', '6.0.810', '', 'N'),
