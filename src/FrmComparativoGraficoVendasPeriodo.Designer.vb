@@ -39,6 +39,7 @@ Partial Class FrmComparativoGraficoVendasPeriodo
 		Me.chart1 = New System.Windows.Forms.DataVisualization.Charting.Chart()
 		Me.label3 = New System.Windows.Forms.Label()
 		CType(Me.Grid1,System.ComponentModel.ISupportInitialize).BeginInit
+		CType(Me.chart1,System.ComponentModel.ISupportInitialize).BeginInit
 		Me.SuspendLayout
 		'
 		'button1
@@ -231,6 +232,7 @@ Partial Class FrmComparativoGraficoVendasPeriodo
 		Me.ShowInTaskbar = false
 		Me.Text = "Comparativo gráfico de vendas por período"
 		CType(Me.Grid1,System.ComponentModel.ISupportInitialize).EndInit
+		CType(Me.chart1,System.ComponentModel.ISupportInitialize).EndInit
 		Me.ResumeLayout(false)
 	End Sub
 	Friend WithEvents label3 As System.Windows.Forms.Label

@@ -249,4 +249,28 @@ Public Class EstoqueRelatoriosTests
         Assert.Empty(faltas)
     End Sub
 
+    <Fact>
+    Public Sub GraficoComparativoSomaAsVendasDoMesEMostraAImagem()
+        Dim cliente = inserir("cliente", "cfantasia", "'Cliente Do Grafico'")
+        inserir("venda", "ncliente, ncondicao, ddata, ctipo, nfaturamento", cliente & ", 1, '2003-02-10', 'V', 40.5")
+        inserir("venda", "ncliente, ncondicao, ddata, ctipo, nfaturamento", cliente & ", 1, '2003-02-20', 'V', 59.5")
+        Directory.CreateDirectory("temp")
+        Dim total As Double = -1, html As String = ""
+        Assert.Empty(clicar(principal.toolStripMenuItem5, New Roteiro().Quando("FrmComparativoGraficoVendasPeriodo", Sub(j)
+            Dim grafico = CType(j, FrmComparativoGraficoVendasPeriodo)
+            grafico.comboBox1.SelectedIndex = 1
+            grafico.comboBox2.Text = "2003"
+            grafico.button1.PerformClick()
+            grafico.button2.PerformClick()
+            total = grafico.chart1.Series(0).Points(0).YValues(0)
+            j.Close()
+        End Sub).Quando("FrmBrowser", Sub(j)
+            html = CType(j, FrmBrowser).html
+            j.Close()
+        End Sub)))
+        Assert.Equal(100.0, total)
+        Dim imagem = Text.RegularExpressions.Regex.Match(html, "src=(\S+\.bmp)").Groups(1).Value
+        Assert.True(File.Exists(imagem.Replace("\", "/")), html)
+    End Sub
+
 End Class

@@ -1246,7 +1246,7 @@ insert into config (ncodigo, cnome, cmodulo, ctipo, cvalor, cvalor_adicional, ce
     (62, 'Caminho das fotos dos vendedores', 'Outros', 'Texto', '', '', 'S'),
     (63, 'Código de ativação do SAT', 'CF-e-SAT', 'Texto', '', '', 'S'),
     (64, 'Assinatura de vinculação do SAT', 'CF-e-SAT', 'Texto', '', '', 'S'),
-    (65, 'Caminho da DLL principal do SAT', 'CF-e-SAT', 'Texto', '', '', 'S'),
+    (65, 'Caminho da DLL principal do SAT', 'CF-e-SAT', 'Texto', 'sat.dll', '', 'S'),
     (66, 'Caminho da DLL auxiliar do SAT', 'CF-e-SAT', 'Texto', '', '', 'S'),
     (67, 'CNPJ da software house', 'CF-e-SAT', 'Texto', '', '', 'S'),
     (68, 'Exibir mensagem de prazo da condicional vencido', 'Preferencia', 'Boolean', 'Sim', '', 'S'),
