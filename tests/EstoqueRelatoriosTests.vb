@@ -273,4 +273,15 @@ Public Class EstoqueRelatoriosTests
         Assert.True(File.Exists(imagem.Replace("\", "/")), html)
     End Sub
 
+    <Fact>
+    Public Sub MargensDosRelatoriosGravadasAindaSemAChave()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Microsoft\Internet Explorer\PageSetup", False)
+        Dim mensagens = clicar(principal.ajustarMargensDosRelatóriosToolStripMenuItem, New Roteiro With {.respostaMensagem = DialogResult.Yes})
+        Assert.Single(mensagens)
+        Using chave = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\PageSetup")
+            Assert.Equal("0.39370", chave.GetValue("margin_top"))
+            Assert.Equal("", chave.GetValue("header"))
+        End Using
+    End Sub
+
 End Class
