@@ -141,7 +141,7 @@ Public Class FrmProdutosDaCompra
 
     Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
         FrmCadPeca.binclusao = True
-        FrmCadPeca.Text6.Text = nmargem_lucro
+        FrmCadPeca.margemLucro = nmargem_lucro
         FrmCadPeca.ShowDialog()
         FrmCadPeca.Dispose()
         dados_da_grid()
@@ -210,7 +210,7 @@ Public Class FrmProdutosDaCompra
     End Sub
 
     Private Sub tratarSelecaoGrid()
-        If Grid1.CurrentRow Is Nothing OrElse CBool(Grid1.CurrentRow.Cells(0).Value.ToString = "") Then
+        If Grid1.CurrentRow Is Nothing OrElse Convert.ToString(Grid1.CurrentRow.Cells(0).Value) = "" Then
             Command3.Enabled = False 'botao excluir desabilitado
             Command6.Enabled = False 'botao alterar desabilitado
             Command7.Enabled = False 'botao duplicar desabilitado
