@@ -6,37 +6,6 @@ Public Class FrmBaixaContaReceberGrupo
     ' bank, account and document. realizarBaixa records each payment.
     Public codigoCliente As String
 
-    Private Sub preencherListas()
-        Dim conexao As DbConnection = Nothing
-        Try
-            conexao = getConexao()
-            Dim reader As DbDataReader = criarComando(conexao, "select ncodigo, cdescricao from forma_pagto order by cdescricao").ExecuteReader()
-            While reader.Read
-                Combo1.Items.Add(reader("cdescricao").ToString)
-                If CInt(reader("ncodigo")) = 1 Then Combo1.Text = reader("cdescricao").ToString
-            End While
-            reader.Close()
-            Combo2.Items.Add("")
-            reader = criarComando(conexao, "select cnome from banco where ncodigo > 1 order by cnome").ExecuteReader()
-            While reader.Read
-                Combo2.Items.Add(reader("cnome").ToString)
-            End While
-            reader.Close()
-            reader = criarComando(conexao, "select cnumero_conta from conta_bancaria where nativo = 1 order by ncodigo").ExecuteReader()
-            While reader.Read
-                Combo3.Items.Add(reader("cnumero_conta").ToString)
-            End While
-            reader.Close()
-            If Combo1.SelectedIndex < 0 And Combo1.Items.Count > 0 Then Combo1.SelectedIndex = 0
-            Combo2.SelectedIndex = 0
-            If Combo3.Items.Count > 0 Then Combo3.SelectedIndex = 0
-        Catch ex As Exception
-            mostrarErro(ex)
-        Finally
-            If conexao IsNot Nothing Then conexao.Close()
-        End Try
-    End Sub
-
     Private Sub mostrarParcelas()
         ' The client's file keeps blank padding rows after the data rows, so the first empty code
         ' ends the list.
@@ -96,7 +65,7 @@ Public Class FrmBaixaContaReceberGrupo
     Private Sub FrmBaixaContaReceberGrupo_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         CentralizaForm(Me)
         Image1.Image = SystemIcons.Information.ToBitmap()
-        preencherListas()
+        FrmFechamentoVendaVista.preencherListas(Combo1, Combo2, Combo3)
         If avisoDeSaldoCredorDeCliente(codigoCliente, Label10, Image1) Then
             Combo1.Text = config.formaDePagamentoCredito
         End If

@@ -84,4 +84,39 @@ Public Class FrmCadCidades
         Me.ActiveControl = Text2
     End Sub
 
+
+    ''' <summary>
+    ''' Shows in nome the city whose code is in codigo. An unknown code is cleared, so the
+    ''' required field stops the save.
+    ''' </summary>
+    Friend Shared Sub localizarCidade(ByVal codigo As TextBox, ByVal nome As TextBox)
+        Dim conexao As DbConnection = Nothing
+        Try
+            nome.Text = ""
+            If Trim(codigo.Text) = "" Then Exit Sub
+            conexao = getConexao()
+            Dim reader As DbDataReader = criarComando(conexao, "select cnome, cuf from cidade where ncodigo = @p0", CInt(codigo.Text)).ExecuteReader()
+            If reader.Read() Then
+                nome.Text = reader("cnome").ToString & " - " & reader("cuf").ToString
+            Else
+                codigo.Text = ""
+                msgReg(codigo)
+            End If
+            reader.Close()
+        Catch ex As Exception
+            mostrarErro(ex)
+        Finally
+            If conexao IsNot Nothing Then conexao.Close()
+        End Try
+    End Sub
+
+    Friend Shared Sub chamarProcuraCidade(ByVal codigo As TextBox, ByVal nome As TextBox)
+        FrmConsulta.cTipoConsula = "Cidades"
+        FrmConsulta.ShowDialog()
+        FrmConsulta.Dispose()
+        If nRetorno <> 0 Then
+            codigo.Text = nRetorno
+            localizarCidade(codigo, nome)
+        End If
+    End Sub
 End Class

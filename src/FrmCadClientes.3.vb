@@ -93,39 +93,12 @@ Partial Public Class FrmCadClientes
         dadosDaGridCrianca()
     End Sub
 
-    ''' <summary>
-    ''' Shows the name of the city whose code is in Text3. An unknown code is cleared, so the
-    ''' required field stops the save.
-    ''' </summary>
     Private Sub localizarCidade()
-        Dim conexao As DbConnection = Nothing
-        Try
-            Textcidade.Text = ""
-            If Trim(Text3.Text) = "" Then Exit Sub
-            conexao = getConexao()
-            Dim reader As DbDataReader = criarComando(conexao, "select cnome, cuf from cidade where ncodigo = @p0", CInt(Text3.Text)).ExecuteReader()
-            If reader.Read() Then
-                Textcidade.Text = reader("cnome").ToString & " - " & reader("cuf").ToString
-            Else
-                Text3.Text = ""
-                msgReg(Text3)
-            End If
-            reader.Close()
-        Catch ex As Exception
-            mostrarErro(ex)
-        Finally
-            If conexao IsNot Nothing Then conexao.Close()
-        End Try
+        FrmCadCidades.localizarCidade(Text3, Textcidade)
     End Sub
 
     Private Sub chamarProcuraCidade()
-        FrmConsulta.cTipoConsula = "Cidades"
-        FrmConsulta.ShowDialog()
-        FrmConsulta.Dispose()
-        If nRetorno <> 0 Then
-            Text3.Text = nRetorno
-            localizarCidade()
-        End If
+        FrmCadCidades.chamarProcuraCidade(Text3, Textcidade)
     End Sub
 
     ''' <summary>

@@ -43,39 +43,12 @@ Public Class FrmCadFornecedores
         reader.Close()
     End Sub
 
-    ''' <summary>
-    ''' Shows the name of the city whose code is in Text9. An unknown code is cleared, so the
-    ''' required field stops the save.
-    ''' </summary>
     Private Sub localizarCidade()
-        Dim conexao As DbConnection = Nothing
-        Try
-            Text10.Text = ""
-            If Trim(Text9.Text) = "" Then Exit Sub
-            conexao = getConexao()
-            Dim reader As DbDataReader = criarComando(conexao, "select cnome, cuf from cidade where ncodigo = @p0", CInt(Text9.Text)).ExecuteReader()
-            If reader.Read() Then
-                Text10.Text = reader("cnome").ToString & " - " & reader("cuf").ToString
-            Else
-                Text9.Text = ""
-                msgReg(Text9)
-            End If
-            reader.Close()
-        Catch ex As Exception
-            mostrarErro(ex)
-        Finally
-            If conexao IsNot Nothing Then conexao.Close()
-        End Try
+        FrmCadCidades.localizarCidade(Text9, Text10)
     End Sub
 
     Private Sub chamarProcuraCidade()
-        FrmConsulta.cTipoConsula = "Cidades"
-        FrmConsulta.ShowDialog()
-        FrmConsulta.Dispose()
-        If nRetorno <> 0 Then
-            Text9.Text = nRetorno
-            localizarCidade()
-        End If
+        FrmCadCidades.chamarProcuraCidade(Text9, Text10)
     End Sub
 
     Private Sub CmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOk.Click

@@ -24,39 +24,12 @@ Public Class FrmEstabelecimento
         reader.Close()
     End Sub
 
-    ''' <summary>
-    ''' Shows the name of the city whose code is in Text10. An unknown code is cleared, so the
-    ''' required field stops the save.
-    ''' </summary>
     Private Sub localizarCidade()
-        Dim conexao As DbConnection = Nothing
-        Try
-            Text11.Text = ""
-            If Trim(Text10.Text) = "" Then Exit Sub
-            conexao = getConexao()
-            Dim reader As DbDataReader = criarComando(conexao, "select cnome, cuf from cidade where ncodigo = @p0", CInt(Text10.Text)).ExecuteReader()
-            If reader.Read() Then
-                Text11.Text = reader("cnome").ToString & " - " & reader("cuf").ToString
-            Else
-                Text10.Text = ""
-                msgReg(Text10)
-            End If
-            reader.Close()
-        Catch ex As Exception
-            mostrarErro(ex)
-        Finally
-            If conexao IsNot Nothing Then conexao.Close()
-        End Try
+        FrmCadCidades.localizarCidade(Text10, Text11)
     End Sub
 
     Private Sub chamarProcuraCidade()
-        FrmConsulta.cTipoConsula = "Cidades"
-        FrmConsulta.ShowDialog()
-        FrmConsulta.Dispose()
-        If nRetorno <> 0 Then
-            Text10.Text = nRetorno
-            localizarCidade()
-        End If
+        FrmCadCidades.chamarProcuraCidade(Text10, Text11)
     End Sub
 
     Private Sub CmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOk.Click

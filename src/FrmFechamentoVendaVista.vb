@@ -11,7 +11,12 @@ Public Class FrmFechamentoVendaVista
     Public codigoCliente As String
     Private formaDinheiro As String
 
-    Private Sub preencherListas()
+    ''' <summary>
+    ''' Fills the payment forms (the cash form chosen), banks and active accounts; the payment
+    ''' screens of receivables share it. Returns the cash form's name.
+    ''' </summary>
+    Friend Shared Function preencherListas(ByVal Combo1 As ComboBox, ByVal Combo2 As ComboBox, ByVal Combo3 As ComboBox) As String
+        Dim formaDinheiro As String = ""
         Dim conexao As DbConnection = Nothing
         Try
             conexao = getConexao()
@@ -41,7 +46,8 @@ Public Class FrmFechamentoVendaVista
         Finally
             If conexao IsNot Nothing Then conexao.Close()
         End Try
-    End Sub
+        Return formaDinheiro
+    End Function
 
     Private Function totalPorForma(ByVal forma As String) As Double
         totalPorForma = 0
@@ -187,7 +193,7 @@ Public Class FrmFechamentoVendaVista
     Private Sub FrmFechamentoVendaVista_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         CentralizaForm(Me)
         Image1.Image = SystemIcons.Information.ToBitmap()
-        preencherListas()
+        formaDinheiro = preencherListas(Combo1, Combo2, Combo3)
         Text8.Text = FormatCurrency(condicaoPagto.valorCorrigido, 2)
         Text9.Text = condicaoPagto.correcao & "%"
         If avisoDeSaldoCredorDeCliente(codigoCliente, Label8, Image1) Then
