@@ -186,4 +186,51 @@ Public Class ClientesTests
         Assert.Contains("Avisado Por Telefone", notificacoes)
     End Sub
 
+    <Fact>
+    Public Sub AutorizacaoImpressaDoCadastroComOAutorizadoEOCliente()
+        Dim cliente = valor("insert into cliente (ncodigo, cfantasia, ncidade) select max(ncodigo) + 1, 'Cliente Da Autorizacao', 1 from cliente returning ncodigo")
+        BancoDeTeste.consultar("insert into autorizado (ncodigo, ncliente, cnome) select coalesce(max(ncodigo), 0) + 1, " & cliente & ", 'Comprador Da Autorizacao' from autorizado")
+        Dim html As String = ""
+        Dim mensagens = clicar(principal.menuAlterarCliente, New Roteiro().Quando("FrmConsultaClientes", Sub(j)
+            digitar(j, "Text1", "cliente da autorizacao")
+            apertar(j, "Command4")
+            j.Close()
+        End Sub).Quando("FrmCadClientes", Sub(j)
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Roteiro.Controle(Of Label)(j, "Label37"), {EventArgs.Empty})
+            apertar(j, "CmdSair")
+        End Sub).Quando("FrmBrowser", Sub(j)
+            html = CType(j, FrmBrowser).html
+            j.Close()
+        End Sub))
+        Assert.Empty(mensagens)
+        Assert.Contains("Comprador Da Autorizacao", html)
+        Assert.Contains("Cliente Da Autorizacao", html)
+    End Sub
+
+    <Fact>
+    Public Sub FichaLancaCreditoEContatoDoCliente()
+        Dim cliente = valor("insert into cliente (ncodigo, cfantasia, ncidade) select max(ncodigo) + 1, 'Cliente Do Credito', 1 from cliente returning ncodigo")
+        Dim creditos As New List(Of String), contatos As New List(Of String)
+        Dim mensagens = abrirFicha("cliente do credito", New Roteiro().Quando("FrmFichaDoCliente", Sub(j)
+            Dim ficha = CType(j, FrmFichaDoCliente)
+            ficha.SSTab1.SelectedTab = ficha._SSTab1_TabPage3
+            ficha.button8.PerformClick()
+            ficha.SSTab1.SelectedTab = ficha._SSTab1_TabPage4
+            ficha.button13.PerformClick()
+            creditos.AddRange(ficha.Grid4.Rows.Cast(Of DataGridViewRow)().Select(Function(l) Convert.ToString(l.Cells(4).Value) & "|" & Convert.ToString(l.Cells(5).Value)))
+            contatos.AddRange(ficha.Grid5.Rows.Cast(Of DataGridViewRow)().Select(Function(l) Convert.ToString(l.Cells(3).Value)))
+            j.Close()
+        End Sub).Quando("FrmLancamentoCredito", Sub(j)
+            digitar(j, "Text4", "Credito Da Ficha", "Text5", "25,00")
+            apertar(j, "CmdOk")
+        End Sub).Quando("FrmContatoCliente", Sub(j)
+            digitar(j, "Text4", "Ligou Para A Loja")
+            apertar(j, "CmdOk")
+        End Sub))
+        Assert.Empty(mensagens)
+        Assert.Equal("25,00", valor("select nsaldo_credor from cliente where ncodigo = " & cliente))
+        Assert.Contains("Credito Da Ficha|" & FormatCurrency(25), creditos)
+        Assert.Contains("Ligou Para A Loja", contatos)
+    End Sub
+
 End Class

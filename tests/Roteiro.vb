@@ -11,6 +11,7 @@ Public Class Roteiro
     Public respostaMensagem As DialogResult = DialogResult.No
     Private ReadOnly passos As New Dictionary(Of String, Action(Of Form))
     Private ReadOnly vistos As New HashSet(Of Form)
+    Private ReadOnly falhas As New List(Of Exception)
     Private WithEvents relogio As New Timer With {.Interval = 150}
 
     Public Sub New()
@@ -32,7 +33,16 @@ Public Class Roteiro
             ElseIf passos.ContainsKey(janela.GetType().Name) Then
                 vistos.Add(janela)
                 ' Run after this tick returns, so the timer goes on answering the dialogs the step opens.
-                janela.BeginInvoke(passos(janela.GetType().Name), janela)
+                ' A step that fails closes its form, so the program's code returns and the test fails.
+                Dim passo = passos(janela.GetType().Name)
+                janela.BeginInvoke(New Action(Sub()
+                    Try
+                        passo(janela)
+                    Catch ex As Exception
+                        falhas.Add(ex)
+                        janela.Close()
+                    End Try
+                End Sub))
             End If
         Next
     End Sub
@@ -45,6 +55,7 @@ Public Class Roteiro
     Public Sub Dispose() Implements IDisposable.Dispose
         relogio.Stop()
         relogio.Dispose()
+        If falhas.Count > 0 Then Throw New AggregateException(falhas)
     End Sub
 
 End Class

@@ -192,4 +192,41 @@ Public Class VendasTests
         Assert.Contains(FormatCurrency(80, 2), achadas)
     End Sub
 
+    <Fact>
+    Public Sub VendaAPrazoRecusaClienteSemLimiteEDescontoProibido()
+        Dim cliente = inserir("cliente", "cfantasia, ncidade, nlimite", "'Cliente Do Limite', 1, 100")
+        Dim p = peca("LIMITE-A", 5, 150)
+        inserir("condicao_pagto", "cdescricao, ncorrecao, nsituacao", "'45', 0, 0")
+        BancoDeTeste.consultar("update config set cvalor = 'Não' where ncodigo = 11")
+        Dim mensagens As List(Of String)
+        Try
+            mensagens = clicar(principal.menuIncluirVendas, New Roteiro With {.respostaMensagem = DialogResult.Yes}.Quando("FrmAberturaVenda", Sub(j)
+                digitar(j, "Text4", cliente.ToString(), "Text8", "Cliente Do Limite")
+                apertar(j, "CmdOk")
+            End Sub).Quando("FrmVendas", Sub(j)
+                digitar(j, "Text10", p.ToString(), "Combo1", "ADMINISTRADOR")
+                apertar(j, "Command3")
+                apertar(j, "Command6")
+                ' The limit raised from the sale lets it reach the closing.
+                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Roteiro.Controle(Of Label)(j, "Label24"), {EventArgs.Empty})
+                apertar(j, "Command6")
+                j.Close()
+            End Sub).Quando("FrmMostraCondicoesPagamento", Sub(j) escolherCondicao(j, "45")).Quando("FrmLimiteCreditoCliente", Sub(j)
+                digitar(j, "Text3", "500,00")
+                apertar(j, "CmdOk")
+            End Sub).Quando("FrmFechamentoVendaPrazo", Sub(j)
+                Roteiro.Controle(Of DataGridView)(j, "Grid1").Rows(0).Cells(2).Value = FormatCurrency(120)
+                digitar(j, "Text6", FormatCurrency(120))
+                apertar(j, "CmdOk")
+                j.Close()
+            End Sub))
+        Finally
+            BancoDeTeste.consultar("update config set cvalor = 'Sim' where ncodigo = 11")
+            carregarParametrosUsuario()
+        End Try
+        Assert.Equal({"O cliente não possui limite de crédito suficiente!", "Confirma o fechamento desta venda?", "Não é permitido dar descontos no valor total da venda!"}, mensagens)
+        ' Neither refusal closed the sale: no receivable, the condition still the opening one.
+        Assert.Equal("0|1", valor("select count(c.ncodigo) || '|' || v.ncondicao from venda v left join conta_receber c on c.nvenda = v.ncodigo where v.ncliente = " & cliente & " group by v.ncondicao"))
+    End Sub
+
 End Class
