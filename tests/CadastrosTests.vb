@@ -24,11 +24,6 @@ Public Class CadastrosTests
         End With
     End Sub
 
-    ''' <summary>A row with the next free code; returns the code.</summary>
-    Private Shared Function inserir(ByVal tabela As String, ByVal colunas As String, ByVal valores As String) As Integer
-        Return CInt(BancoDeTeste.consultar("insert into " & tabela & " (ncodigo, " & colunas & ") select coalesce(max(ncodigo), 0) + 1, " & valores & " from " & tabela & " returning ncodigo"))
-    End Function
-
     <Fact>
     Public Sub AberturaMostraUsuarioEServidorEOPainelComAContaVencida()
         Dim cliente = inserir("cliente", "cfantasia, ncidade", "'Cliente Do Painel', 1")

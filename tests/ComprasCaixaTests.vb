@@ -12,11 +12,6 @@ Public Class ComprasCaixaTests
         carregarParametrosUsuario()
     End Sub
 
-    ''' <summary>A row with the next free code; returns the code.</summary>
-    Private Shared Function inserir(ByVal tabela As String, ByVal colunas As String, ByVal valores As String) As Integer
-        Return CInt(BancoDeTeste.consultar("insert into " & tabela & " (ncodigo, " & colunas & ") select coalesce(max(ncodigo), 0) + 1, " & valores & " from " & tabela & " returning ncodigo"))
-    End Function
-
     Private Shared Function fornecedor(ByVal nome As String) As Integer
         Return inserir("fornecedor", "cfantasia", "'" & nome & "'")
     End Function

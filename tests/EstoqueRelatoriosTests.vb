@@ -12,10 +12,6 @@ Public Class EstoqueRelatoriosTests
         carregarParametrosUsuario()
     End Sub
 
-    Private Shared Function inserir(ByVal tabela As String, ByVal colunas As String, ByVal valores As String) As Integer
-        Return CInt(BancoDeTeste.consultar("insert into " & tabela & " (ncodigo, " & colunas & ") select coalesce(max(ncodigo), 0) + 1, " & valores & " from " & tabela & " returning ncodigo"))
-    End Function
-
     ''' <summary>A product of its own brand with one piece; returns the piece code.</summary>
     Private Shared Function peca(ByVal nome As String, ByVal barras As String, ByVal qtde As Integer, ByVal custo As String) As Integer
         Dim grupo = inserir("grupo", "cdescricao", "'Grupo " & nome & "'")
@@ -25,13 +21,6 @@ Public Class EstoqueRelatoriosTests
         Dim produto = inserir("produto", "cmodelo, nsubgrupo, nmarca, ncolecao", "'Modelo " & nome & "', " & subgrupo & ", " & marca & ", " & colecao)
         Return inserir("peca", "nproduto, ccor, ctamanho, nqtde_atual, npreco_custo, npreco_venda_vista, cidentificacao", produto & ", 'Azul', 'M', " & qtde & ", " & custo & ", 99, '" & barras & "'")
     End Function
-
-    ''' <summary>Types into a field and presses Enter there, as a barcode reader does.</summary>
-    Private Shared Sub ler(ByVal janela As Form, ByVal campo As String, ByVal texto As String)
-        Dim caixa = Roteiro.Controle(Of TextBox)(janela, campo)
-        caixa.Text = texto
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(caixa, {New KeyPressEventArgs(ChrW(13))})
-    End Sub
 
     Private Shared Sub configurar(ByVal ean13 As String, ByVal incrementar As String)
         BancoDeTeste.consultar("update config set cvalor = case ncodigo when 70 then '" & ean13 & "' else '" & incrementar & "' end where ncodigo in (70, 58)")

@@ -7,8 +7,8 @@ Module Telas
         End Get
     End Property
 
-    ''' <summary>Clicks a menu of the main window and plays the roteiro until the menu's code returns.</summary>
-    Function clicar(ByVal menu As ToolStripMenuItem, ByVal roteiro As Roteiro) As List(Of String)
+    ''' <summary>Clicks a menu or toolbar button of the main window and plays the roteiro until its code returns.</summary>
+    Function clicar(ByVal menu As ToolStripItem, ByVal roteiro As Roteiro) As List(Of String)
         Using roteiro
             menu.PerformClick()
         End Using
@@ -37,6 +37,18 @@ Module Telas
     Friend ReadOnly senhaManutencao As Action(Of Form) = Sub(j)
         digitar(j, "Text1", "manutencao")
         apertar(j, "CmdOk")
+    End Sub
+
+    ''' <summary>A row with the next free code; returns the code.</summary>
+    Function inserir(ByVal tabela As String, ByVal colunas As String, ByVal valores As String) As Integer
+        Return CInt(BancoDeTeste.consultar("insert into " & tabela & " (ncodigo, " & colunas & ") select coalesce(max(ncodigo), 0) + 1, " & valores & " from " & tabela & " returning ncodigo"))
+    End Function
+
+    ''' <summary>Types into a field and presses Enter there, as a barcode reader does.</summary>
+    Sub ler(ByVal janela As Form, ByVal campo As String, ByVal texto As String)
+        Dim caixa = Roteiro.Controle(Of TextBox)(janela, campo)
+        caixa.Text = texto
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(caixa, {New KeyPressEventArgs(ChrW(13))})
     End Sub
 
 End Module

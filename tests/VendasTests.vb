@@ -12,10 +12,6 @@ Public Class VendasTests
         carregarParametrosUsuario()
     End Sub
 
-    Private Shared Function inserir(ByVal tabela As String, ByVal colunas As String, ByVal valores As String) As Integer
-        Return CInt(BancoDeTeste.consultar("insert into " & tabela & " (ncodigo, " & colunas & ") select coalesce(max(ncodigo), 0) + 1, " & valores & " from " & tabela & " returning ncodigo"))
-    End Function
-
     ''' <summary>A piece with its product, group, brand and unit; returns the piece code.</summary>
     Private Shared Function peca(ByVal codigoDeBarras As String, ByVal quantidade As Integer, ByVal preco As Integer) As Integer
         Dim subgrupo = inserir("subgrupo", "ngrupo, cdescricao", inserir("grupo", "cdescricao", "'Grupo " & codigoDeBarras & "'") & ", 'Subgrupo " & codigoDeBarras & "'")
@@ -96,9 +92,7 @@ Public Class VendasTests
             itens.AddRange(grade(j))
             apertar(j, "CmdSair")
         End Sub)).Concat(clicar(principal.menuLocalizarVendaPeca, New Roteiro().Quando("FrmLocalizarVendaPeca", Sub(j)
-            Dim codigo = Roteiro.Controle(Of TextBox)(j, "Text13")
-            codigo.Text = "localizar-a"
-            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(codigo, {New KeyPressEventArgs(ChrW(13))})
+            ler(j, "Text13", "localizar-a")
             porPeca.AddRange(grade(j))
             apertar(j, "Command1")
         End Sub))).Concat(clicar(principal.relVendas, New Roteiro().Quando("FrmSelecionaTipoVenda", Sub(j)
