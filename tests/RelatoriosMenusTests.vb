@@ -42,7 +42,7 @@ Public Class RelatoriosMenusTests
         {"Formas de pagamento", "Cheque T7"}, {"Colecoes", "Colecao T7"}, {"Marcas", "Marca T7"}, {"Funcionarios", "Joao T7"},
         {"Status", "Normal"}, {"Contas", "Banco T7"}, {"Cidades", "Cidade T7"}, {"Grupos", "Roupas T7"}}
 
-    ''' <summary>Fields typed and buttons pressed in each parameter screen, after its dates are set to June 2012.</summary>
+    ''' <summary>Fields typed and buttons pressed in each parameter screen, after its dates are set to the month asked.</summary>
     Private Shared ReadOnly telas As New Dictionary(Of String, String()) From {
         {"FrmSelecionaPeriodo", {"CmdOk"}}, {"FrmConsultaFornecedores", {"Text1", "Fornecedor T7", "CmdOk"}},
         {"FrmConsultaClassificacao", {"Text1", "Camisas T7", "CmdOk"}}, {"FrmExplicacaoInconsistenciasTotalizacaoFormasPagto", {"CmdOk"}},
