@@ -11,18 +11,6 @@ Public Class ConsultasTests
         carregarParametrosUsuario()
     End Sub
 
-    Private Shared Function inserir(ByVal tabela As String, ByVal colunas As String, ByVal valores As String) As Integer
-        Return CInt(BancoDeTeste.consultar("insert into " & tabela & " (ncodigo, " & colunas & ") select coalesce(max(ncodigo), 0) + 1, " & valores & " from " & tabela & " returning ncodigo"))
-    End Function
-
-    ''' <summary>Clicks a toolbar button of the main window and plays the roteiro.</summary>
-    Private Shared Function barra(ByVal botao As ToolStripItem, ByVal roteiro As Roteiro) As List(Of String)
-        Using roteiro
-            botao.PerformClick()
-        End Using
-        Return roteiro.mensagens
-    End Function
-
     Private Shared Function relatorio(ByVal html As List(Of String)) As Action(Of Form)
         Return Sub(j)
             html.Add(CType(j, FrmBrowser).html)
@@ -48,7 +36,7 @@ Public Class ConsultasTests
         Dim banco = inserir("banco", "cnome", "'Banco Da Conciliacao'")
         Dim conta = inserir("conta_bancaria", "nbanco, cnumero_conta", banco & ", 'CONC-1'")
         Dim tipo = inserir("tipo_lancamento", "cdescricao, ctipo", "'Deposito Da Conciliacao', 'C'")
-        Assert.Empty(barra(principal._Toolbar1_Button18, New Roteiro().Quando("FrmLanctoCaixa", Sub(j)
+        Assert.Empty(clicar(principal._Toolbar1_Button18, New Roteiro().Quando("FrmLanctoCaixa", Sub(j)
             Roteiro.Controle(Of ComboBox)(j, "Combo1").SelectedValue = conta
             Roteiro.Controle(Of ComboBox)(j, "Combo2").SelectedValue = tipo
             digitar(j, "Text2", "321,45", "Text4", "deposito a conciliar")
@@ -127,7 +115,7 @@ Public Class ConsultasTests
             depois.AddRange(grade(j))
             j.Close()
         End Sub)))
-        Assert.Empty(barra(principal._Toolbar1_Button14, New Roteiro().Quando("FrmLocalizaChequePreCliente", Sub(j)
+        Assert.Empty(clicar(principal._Toolbar1_Button14, New Roteiro().Quando("FrmLocalizaChequePreCliente", Sub(j)
             CType(j, FrmLocalizaChequePreCliente).Combo1.SelectedIndex = 2
             digitar(j, "Text1", "cliente do cheque")
             apertar(j, "Command1")
