@@ -3,8 +3,6 @@
 ' built as cmd.exe and found on the PATH that ./iniciar sets, this carries out that one command by
 ' copying the file's bytes, unchanged, into the folder "impressora" of the current directory (the
 ' program's folder), one file per print job. Any other command is refused with exit code 1.
-Imports System
-Imports System.IO
 Imports System.Text.RegularExpressions
 
 Module Cmd
