@@ -7,10 +7,6 @@ Public Class FrmAnaliseVendaVendedor
 
     Private Sub CmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOk.Click
         If validacao(Me) Then
-            If DTPicker1.Value.Date > DTPicker2.Value.Date Then
-                MsgBox("A data inicial não pode ser maior que a final!", MsgBoxStyle.Information, "Controle de lojas")
-                Exit Sub
-            End If
             ' The report lets the form repaint while it runs, so a second click must not start it again.
             CmdOk.Enabled = False
             relatorioAnaliseVendaVendedor(Me)

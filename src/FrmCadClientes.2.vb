@@ -88,7 +88,7 @@ Partial Public Class FrmCadClientes
 
     End Sub
 
-    Private Sub FrmCadClientes_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmCadClientes_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         cancelarInclusao()
     End Sub
 

@@ -2,8 +2,6 @@ Imports System.Data.Common
 Partial Public Class FrmCadClientes
 
     Private Sub FrmCadClientes_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        ' Closing a new client that was never saved removes its 'T' row (cancelarInclusao).
-        AddHandler Me.FormClosing, AddressOf FrmCadClientes_FormClosing
         prepararTela()
     End Sub
 

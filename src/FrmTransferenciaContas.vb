@@ -1,9 +1,9 @@
 Imports System.Data.Common
 ''' <summary>
 ''' Moves money from one account to another: a debit in the origin and a credit in the destination
-''' (movimento_conta), both of the entry type 'Transferência entre contas', which is created the
-''' first time it is needed. As in FrmLanctoCaixa, cash (account 1) entries are cleared at once
-''' and bank entries wait for the bank reconciliation.
+''' (movimento_conta), both of the entry type 'Transferência entre contas' (seeded by the
+''' schema). As in FrmLanctoCaixa, cash (account 1) entries are cleared at once and bank entries
+''' wait for the bank reconciliation.
 ''' </summary>
 Public Class FrmTransferenciaContas
 
@@ -31,18 +31,10 @@ Public Class FrmTransferenciaContas
                 MsgBox("A conta de destino deve ser diferente da conta de origem!", MsgBoxStyle.Information, "Controle de lojas")
                 Exit Sub
             End If
-            If CDec(Text1.Text) <= 0 Then
-                MsgBox("O valor deve ser maior que zero!", MsgBoxStyle.Information, "Controle de lojas")
-                Exit Sub
-            End If
 
             Dim data As Date = DTPicker1.Value.Date.Add(TimeOfDay.TimeOfDay)
             Dim obs As String = If(Trim(Text3.Text) = "", "", " - " & Trim(Text3.Text))
             conexao = getConexao()
-            For Each natureza As String In New String() {"D", "C"}
-                criarComando(conexao, "insert into tipo_lancamento (ncodigo, cdescricao, ctipo) select (select coalesce(max(ncodigo), 0) + 1 from tipo_lancamento), @p0, @p1 " & _
-                             "where not exists (select 1 from tipo_lancamento where cdescricao = @p0 and ctipo = @p1)", descricaoTipo, natureza).ExecuteNonQuery()
-            Next
             ' Both entries go in one statement, so the transfer is never left half done.
             criarComando(conexao, "insert into movimento_conta (ncodigo, nconta, ntipo_lancamento, ddata, nvalor, cnumero_docto, cobs, nfuncionario, ddata_prevista, ncompensado, ddata_compensacao) values " & _
                          "(@p0, @p1, (select ncodigo from tipo_lancamento where cdescricao = @p8 and ctipo = 'D'), @p3, @p4, @p5, @p6, @p7, cast(@p3 as date), case when @p1 = 1 then 1 else 0 end, case when @p1 = 1 then @p3 end), " & _

@@ -1162,6 +1162,12 @@ on conflict do nothing;
 insert into tipo_documento (ncodigo, cdescricao) values (1, 'Não informado')
 on conflict do nothing;
 
+-- The entry types of a transfer between accounts (FrmTransferenciaContas), debit and credit.
+insert into tipo_lancamento (ncodigo, cdescricao, ctipo)
+select (select coalesce(max(ncodigo), 0) from tipo_lancamento) + n, 'Transferência entre contas', t
+  from (values (1, 'D'), (2, 'C')) as v (n, t)
+ where not exists (select 1 from tipo_lancamento where cdescricao = 'Transferência entre contas' and ctipo = v.t);
+
 -- FrmCadClientes writes a new client as (select max(ncodigo) + 1 from cliente), which is null on
 -- an empty table; client 0 gives it a start. Kept as 'T' (unfinished) so searches leave it out.
 insert into cliente (ncodigo, cfantasia, ncidade, csituacao_registro) values (0, '', 1, 'T')
