@@ -481,11 +481,11 @@ Public Module ModuloGeradorXmlSAT
     ''' Stores the device's reply to an accepted sale. The reprint and cancellation paths read it back.
     ''' </summary>
     Public Sub executarUpdateVendaSAT(venda As String, retornoSAT As String)
-        executarUpdateRetornoSAT("update venda set cretorno_venda_sat = @retorno where ncodigo = @venda", venda, retornoSAT)
+        executarUpdateRetornoSAT("update venda set cretorno_venda_sat = @p0 where ncodigo = @p1", venda, retornoSAT)
     End Sub
 
     Public Sub executarUpdateCancelamentoSAT(venda As String, retornoCancelamento As String)
-        executarUpdateRetornoSAT("update venda set cretorno_cancelamento_sat = @retorno where ncodigo = @venda", venda, retornoCancelamento)
+        executarUpdateRetornoSAT("update venda set cretorno_cancelamento_sat = @p0 where ncodigo = @p1", venda, retornoCancelamento)
     End Sub
 
     Private Sub executarUpdateRetornoSAT(sql As String, venda As String, retorno As String)
@@ -493,24 +493,13 @@ Public Module ModuloGeradorXmlSAT
 
         Try
             conexao = ModuloDataBase.getConexao()
-            Dim comando As Common.DbCommand = conexao.CreateCommand()
-            comando.CommandText = sql
-            adicionarParametro(comando, "@retorno", retorno)
-            adicionarParametro(comando, "@venda", CInt(venda))
-            comando.ExecuteNonQuery()
+            ModuloDataBase.criarComando(conexao, sql, retorno, CInt(venda)).ExecuteNonQuery()
         Catch ex As Exception
             ModuloValidacoes.mostrarErro(ex)
             Throw ex
         Finally
             If conexao IsNot Nothing Then conexao.Close()
         End Try
-    End Sub
-
-    Private Sub adicionarParametro(comando As Common.DbCommand, nome As String, valor As Object)
-        Dim parametro As Common.DbParameter = comando.CreateParameter()
-        parametro.ParameterName = nome
-        parametro.Value = valor
-        comando.Parameters.Add(parametro)
     End Sub
 
     ''' <summary>
@@ -528,10 +517,7 @@ Public Module ModuloGeradorXmlSAT
             ' The document is read as carregarVariaveisVenda reads it and written by criarTagDest, so
             ' the same CPF or CNPJ (or none) as in the sale goes out. The name is not part of the request.
             conexao = ModuloDataBase.getConexao()
-            Dim comando As Common.DbCommand = conexao.CreateCommand()
-            comando.CommandText = "select venda.ccnpj_cliente from venda where venda.ncodigo = @venda"
-            adicionarParametro(comando, "@venda", CInt(venda))
-            cpfCnpjCliente = ModuloValidacoes.extrairNumeros(Convert.ToString(comando.ExecuteScalar()))
+            cpfCnpjCliente = ModuloValidacoes.extrairNumeros(Convert.ToString(ModuloDataBase.criarComando(conexao, "select venda.ccnpj_cliente from venda where venda.ncodigo = @p0", CInt(venda)).ExecuteScalar()))
             razaoSocialDestinatario = ""
 
             xml.WriteStartElement("CFeCanc")

@@ -7,8 +7,7 @@ Public Class CadastrosTests
     Implements IDisposable
 
     Public Sub New(ByVal banco As BancoDeTeste)
-        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
-        carregarParametrosUsuario()
+        entrarComoAdministrador()
     End Sub
 
     ''' <summary>

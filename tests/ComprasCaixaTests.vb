@@ -8,8 +8,7 @@ Imports System.Reflection
 Public Class ComprasCaixaTests
 
     Public Sub New(ByVal banco As BancoDeTeste)
-        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
-        carregarParametrosUsuario()
+        entrarComoAdministrador()
     End Sub
 
     Private Shared Function fornecedor(ByVal nome As String) As Integer

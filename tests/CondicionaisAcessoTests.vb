@@ -5,12 +5,7 @@ Imports System.Reflection
 Public Class CondicionaisAcessoTests
 
     Public Sub New(ByVal banco As BancoDeTeste)
-        administrador()
-        carregarParametrosUsuario()
-    End Sub
-
-    Private Shared Sub administrador()
-        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
+        entrarComoAdministrador()
     End Sub
 
     ''' <summary>An employee whose password is "segredo".</summary>
@@ -149,7 +144,7 @@ Public Class CondicionaisAcessoTests
             Assert.Empty(clicar(principal.menuiCadPermissões, configurar(Sub(tela) tela.Command8.PerformClick())))
             Assert.Empty(usarMenu())
         Finally
-            administrador()
+            entrarComoAdministrador()
         End Try
         Assert.Equal(1, abriu)
     End Sub

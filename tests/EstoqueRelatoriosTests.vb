@@ -8,8 +8,7 @@ Imports System.Reflection
 Public Class EstoqueRelatoriosTests
 
     Public Sub New(ByVal banco As BancoDeTeste)
-        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
-        carregarParametrosUsuario()
+        entrarComoAdministrador()
     End Sub
 
     ''' <summary>A product of its own brand with one piece; returns the piece code.</summary>

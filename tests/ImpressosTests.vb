@@ -30,9 +30,8 @@ Public Class ImpressosTests
     Private ReadOnly pasta As String = Path.Combine(Path.GetTempPath(), "nfe-impressos")
 
     Public Sub New(ByVal banco As BancoDeTeste)
-        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
         BancoDeTeste.consultar(dados)
-        carregarParametrosUsuario()
+        entrarComoAdministrador()
         Directory.CreateDirectory(pasta)
     End Sub
 

@@ -9,8 +9,7 @@ Imports System.Reflection
 Public Class RegistrosTests
 
     Public Sub New(ByVal banco As BancoDeTeste)
-        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
-        carregarParametrosUsuario()
+        entrarComoAdministrador()
     End Sub
 
     <Fact>

@@ -32,8 +32,7 @@ Public Class RelatoriosMenusTests
         "insert into devolucao_compra values (8001,8001,'2012-06-05','DV1',null,'5202',40),(8002,8002,'2012-06-06','DV2',null,'5202',60);insert into peca_devolucao_compra values (8001,8001,1,'defeito',40,8001,40),(8002,8002,1,'defeito',60,8003,60);"
 
     Public Sub New(ByVal banco As BancoDeTeste)
-        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
-        carregarParametrosUsuario()
+        entrarComoAdministrador()
         If valor("select count(*) from cliente where ncodigo = 8001") = "0" Then BancoDeTeste.consultar(dados)
     End Sub
 

@@ -20,8 +20,8 @@ Public Class SatTests
         "insert into peca (ncodigo, nproduto, ccor, ctamanho, npreco_venda_vista) values (7301, 7301, 'VERDE', 'P', 80), (7302, 7301, 'ROSA', 'M', 40) on conflict do nothing;"
 
     Public Sub New(ByVal banco As BancoDeTeste)
-        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
         BancoDeTeste.consultar(dados)
+        entrarComoAdministrador()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -51,4 +51,10 @@ Module Telas
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(caixa, {New KeyPressEventArgs(ChrW(13))})
     End Sub
 
+    ''' <summary>User 1, as the login leaves it, with the settings read again.</summary>
+    Sub entrarComoAdministrador()
+        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
+        carregarParametrosUsuario()
+    End Sub
+
 End Module

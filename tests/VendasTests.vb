@@ -8,8 +8,7 @@ Imports System.Reflection
 Public Class VendasTests
 
     Public Sub New(ByVal banco As BancoDeTeste)
-        ModuloValidacoes.user = New ModuloValidacoes.usuario With {.nCodigo = 1, .clogin = "admin", .cNome = "ADMINISTRADOR"}
-        carregarParametrosUsuario()
+        entrarComoAdministrador()
     End Sub
 
     ''' <summary>A piece with its product, group, brand and unit; returns the piece code.</summary>
