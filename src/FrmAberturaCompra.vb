@@ -8,19 +8,6 @@ Public Class FrmAberturaCompra
     Public codigoCompra As String
 
 
-    ''' <summary>The first column of the first row the query returns, or Nothing when it returns none.</summary>
-    Private Function consultarValor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        Dim conexao As DbConnection = Nothing
-        Try
-            conexao = getConexao()
-            Dim valor As Object = criarComando(conexao, sql, valores).ExecuteScalar()
-            If IsDBNull(valor) Then Return Nothing
-            Return valor
-        Finally
-            If conexao IsNot Nothing Then conexao.Close()
-        End Try
-    End Function
-
     Private Sub mostrarDados()
         Dim conexao As DbConnection = Nothing
         Try
@@ -52,10 +39,6 @@ Public Class FrmAberturaCompra
         Dim conexao As DbConnection = Nothing
         Try
             If Not validacao(Me) Then Exit Sub
-            If Not IsDate(Text20.Text) Or Not IsNumeric(Text3.Text) Then
-                MsgBox("Verifique se os campos obrigatórios foram preenchidos corretamente!", MsgBoxStyle.Information, "Controle de lojas")
-                Exit Sub
-            End If
             ' A salesman is kept only when his name was found; otherwise salesman 1, "not informed".
             Dim vendedor As Integer = If(Text16.Text <> "", CInt(Text17.Text), 1)
 
@@ -137,13 +120,16 @@ Public Class FrmAberturaCompra
     ''' <summary>Shows the name for the code typed in codigo; False (and an empty name) when none is found.</summary>
     Private Function localizar(ByVal codigo As TextBox, ByVal nome As TextBox, ByVal sql As String) As Boolean
         nome.Text = ""
+        Dim conexao As DbConnection = Nothing
         Try
             If IsNumeric(codigo.Text) Then
-                Dim valor As Object = consultarValor(sql, CInt(codigo.Text))
-                If valor IsNot Nothing Then nome.Text = valor.ToString
+                conexao = getConexao()
+                nome.Text = Convert.ToString(criarComando(conexao, sql, CInt(codigo.Text)).ExecuteScalar())
             End If
         Catch ex As Exception
             mostrarErro(ex)
+        Finally
+            If conexao IsNot Nothing Then conexao.Close()
         End Try
         Return nome.Text <> ""
     End Function

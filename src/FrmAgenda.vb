@@ -64,13 +64,11 @@ Public Class FrmAgenda
         Try
             If Not validacao(Me) Then Exit Sub
             Dim nome As String = StrConv(Trim(Text2.Text), vbProperCase)
+            conexao = getConexao()
             If codigo = "" Then
-                Dim novoCodigo As Integer = CInt(nextId("agenda"))
-                conexao = getConexao()
                 criarComando(conexao, "insert into agenda (ncodigo, cnome, ctelefone, cobs) values (@p0, @p1, @p2, @p3)", _
-                             novoCodigo, nome, Trim(Text3.Text), Trim(Text4.Text)).ExecuteNonQuery()
+                             CInt(nextId("agenda")), nome, Trim(Text3.Text), Trim(Text4.Text)).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update agenda set cnome = @p1, ctelefone = @p2, cobs = @p3 where ncodigo = @p0", _
                              CInt(codigo), nome, Trim(Text3.Text), Trim(Text4.Text)).ExecuteNonQuery()
             End If

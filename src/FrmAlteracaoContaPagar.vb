@@ -13,10 +13,6 @@ Public Class FrmAlteracaoContaPagar
         Dim conexao As DbConnection = Nothing
         Try
             If Not validacao(Me) Then Exit Sub
-            If Not IsNumeric(Text3.Text) Then
-                MsgBox("Informe o valor da parcela!", MsgBoxStyle.Information, "Controle de lojas")
-                Exit Sub
-            End If
             conexao = getConexao()
             criarComando(conexao, "update " & tabela & " set cparcela = @p1, dvencimento = @p2, nvalor_parcela = @p3, ntipo_documento = @p4, cdocto = @p5 where ncodigo = @p0", _
                          codigo, Trim(Text2.Text), DTPicker1.Value.Date, CDec(Text3.Text), If(Combo1.SelectedIndex < 0, CObj(DBNull.Value), Combo1.SelectedValue), Trim(Text4.Text)).ExecuteNonQuery()

@@ -6,12 +6,7 @@ Public Class FrmAnaliseVendaVendedor
     ' progressBar1 (one step per active employee).
 
     Private Sub CmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOk.Click
-        If validacao(Me) Then
-            ' The report lets the form repaint while it runs, so a second click must not start it again.
-            CmdOk.Enabled = False
-            relatorioAnaliseVendaVendedor(Me)
-            CmdOk.Enabled = True
-        End If
+        If validacao(Me) Then relatorioAnaliseVendaVendedor(Me)
     End Sub
 
     Private Sub CmdSair_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdSair.Click

@@ -1,5 +1,3 @@
-Imports System.Data.Common
-
 Public Class FrmBaixaContaReceberGrupo
     ' Receives in full every instalment marked "Sim" in FrmFichaDoCliente.Grid1, each for its total
     ' with the interest calcularJurosCliente gave it in the client's file, with one payment form,

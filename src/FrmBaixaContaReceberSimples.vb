@@ -1,5 +1,3 @@
-Imports System.Data.Common
-
 Public Class FrmBaixaContaReceberSimples
     ' Receives one instalment marked in FrmFichaDoCliente.Grid1 (row linhaSelecionada). The caller
     ' fills Text5 (current value), Text6 (interest from calcularJurosCliente) and Text3 (total with

@@ -21,10 +21,6 @@ Public Class FrmBaixaContasPagar
         Dim conexao As DbConnection = Nothing
         Try
             If Not validacao(Me) Then Exit Sub
-            If Combo2.SelectedIndex < 0 Or Combo3.SelectedIndex < 0 Or Not IsNumeric(Text3.Text) Then
-                MsgBox("Informe o valor, a forma de pagamento e a conta!", MsgBoxStyle.Information, "Controle de lojas")
-                Exit Sub
-            End If
             Dim valor As Decimal = CDec(Text3.Text)
             Dim saldo As Decimal = CDec(valorConta)
             Dim desconto As Decimal = 0

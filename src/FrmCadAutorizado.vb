@@ -63,13 +63,11 @@ Public Class FrmCadAutorizado
                 Exit Sub
             End If
 
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("autorizado"))
-                conexao = getConexao()
                 criarComando(conexao, "insert into autorizado (ncodigo, ncliente, cnome, ccpf, cparentesco, nsituacao) values (@p0, @p1, @p2, @p3, @p4, @p5)", _
-                             novoCodigo, CInt(Text4.Text), Trim(Text2.Text), Trim(Text3.Text), Trim(Text6.Text), CShort(Combo1.SelectedIndex)).ExecuteNonQuery()
+                             CInt(nextId("autorizado")), CInt(Text4.Text), Trim(Text2.Text), Trim(Text3.Text), Trim(Text6.Text), CShort(Combo1.SelectedIndex)).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update autorizado set ncliente = @p1, cnome = @p2, ccpf = @p3, cparentesco = @p4, nsituacao = @p5 where ncodigo = @p0", _
                              CInt(nCodigo), CInt(Text4.Text), Trim(Text2.Text), Trim(Text3.Text), Trim(Text6.Text), CShort(Combo1.SelectedIndex)).ExecuteNonQuery()
             End If

@@ -36,12 +36,10 @@ Public Class FrmCadCidades
             ' codes are what the NF-e files carry for the city and its state.
             Dim nome As String = StrConv(Trim(Text2.Text), vbProperCase)
             Dim uf As String = UCase(Trim(Text3.Text))
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("cidade"))
-                conexao = getConexao()
-                criarComando(conexao, "insert into cidade (ncodigo, cnome, cuf, cmunicipio_ibge, cuf_ibge) values (@p0, @p1, @p2, @p3, @p4)", novoCodigo, nome, uf, Trim(Text4.Text), Trim(Text5.Text)).ExecuteNonQuery()
+                criarComando(conexao, "insert into cidade (ncodigo, cnome, cuf, cmunicipio_ibge, cuf_ibge) values (@p0, @p1, @p2, @p3, @p4)", CInt(nextId("cidade")), nome, uf, Trim(Text4.Text), Trim(Text5.Text)).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update cidade set cnome = @p1, cuf = @p2, cmunicipio_ibge = @p3, cuf_ibge = @p4 where ncodigo = @p0", CInt(codigo), nome, uf, Trim(Text4.Text), Trim(Text5.Text)).ExecuteNonQuery()
             End If
 

@@ -33,12 +33,10 @@ Public Class FrmCadColecao
 
             ' Names are kept in proper case, which is how FrmConsulta searches for them.
             Dim nome As String = StrConv(Trim(Text2.Text), vbProperCase)
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("colecao"))
-                conexao = getConexao()
-                criarComando(conexao, "insert into colecao (ncodigo, cnome) values (@p0, @p1)", novoCodigo, nome).ExecuteNonQuery()
+                criarComando(conexao, "insert into colecao (ncodigo, cnome) values (@p0, @p1)", CInt(nextId("colecao")), nome).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update colecao set cnome = @p1 where ncodigo = @p0", CInt(codigo), nome).ExecuteNonQuery()
             End If
 

@@ -15,18 +15,6 @@ Public Class FrmCadCondicaoPagto
     Public Shared ReadOnly utilizacoes() As String = {"Vendas", "Contas a pagar", "Vendas e contas a pagar"}
 
 
-    ''' <summary>
-    ''' The description is the installment plan the sale and payable closings split: "A Vista", or
-    ''' terms separated by "\" that are each "Entrada" or a number of days, e.g. Entrada\30\60.
-    ''' </summary>
-    Private Function parcelasValidas(ByVal descricao As String) As Boolean
-        If UCase(descricao) = "A VISTA" Then Return True
-        For Each termo As String In Split(descricao, "\")
-            If Trim(termo) <> "Entrada" AndAlso Not IsNumeric(Trim(termo)) Then Return False
-        Next
-        Return True
-    End Function
-
     Private Sub mostra_dados()
         Dim conexao As DbConnection = getConexao()
         Try
@@ -49,20 +37,13 @@ Public Class FrmCadCondicaoPagto
             If Not validacao(Me) Then Exit Sub
             ' Kept in proper case, which is how FrmConsulta searches and how "Entrada" is matched.
             Dim descricao As String = StrConv(Trim(Text2.Text), vbProperCase)
-            If Not parcelasValidas(descricao) Then
-                MsgBox("Informe as parcelas como A Vista ou como os dias separados por \ (ex.: Entrada\30\60)!", MsgBoxStyle.Information, "Controle de lojas")
-                Text2.Focus()
-                Exit Sub
-            End If
             If Not binclusao AndAlso Not possuiPermissao("Cadastros", "Alterar condições de pagamento") Then Exit Sub
 
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("condicao_pagto"))
-                conexao = getConexao()
                 criarComando(conexao, "insert into condicao_pagto (ncodigo, cdescricao, ncorrecao, nsituacao) values (@p0, @p1, @p2, @p3)", _
-                             novoCodigo, descricao, CDbl(Text3.Text), Combo1.SelectedIndex).ExecuteNonQuery()
+                             CInt(nextId("condicao_pagto")), descricao, CDbl(Text3.Text), Combo1.SelectedIndex).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update condicao_pagto set cdescricao = @p1, ncorrecao = @p2, nsituacao = @p3 where ncodigo = @p0", _
                              CInt(codigo), descricao, CDbl(Text3.Text), Combo1.SelectedIndex).ExecuteNonQuery()
             End If

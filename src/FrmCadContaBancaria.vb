@@ -56,13 +56,11 @@ Public Class FrmCadContaBancaria
 
             Dim banco As Integer = codigosBanco(Combo1.SelectedIndex)
             Dim ativo As Integer = If(Check1.Checked, 1, 0)
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("conta_bancaria"))
-                conexao = getConexao()
                 criarComando(conexao, "insert into conta_bancaria (ncodigo, nbanco, cagencia, cnumero_conta, nativo) values (@p0, @p1, @p2, @p3, @p4)", _
-                             novoCodigo, banco, Trim(Text2.Text), Trim(Text3.Text), ativo).ExecuteNonQuery()
+                             CInt(nextId("conta_bancaria")), banco, Trim(Text2.Text), Trim(Text3.Text), ativo).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update conta_bancaria set nbanco = @p1, cagencia = @p2, cnumero_conta = @p3, nativo = @p4 where ncodigo = @p0", _
                              CInt(codigo), banco, Trim(Text2.Text), Trim(Text3.Text), ativo).ExecuteNonQuery()
             End If

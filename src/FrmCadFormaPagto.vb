@@ -54,13 +54,11 @@ Public Class FrmCadFormaPagto
             Dim descricao As String = StrConv(Trim(Text2.Text), vbProperCase)
             Dim meio As String = Combo1.Text.Substring(0, 2)
             Dim cheque As Integer = If(Check1.Checked, 1, 0)
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("forma_pagto"))
-                conexao = getConexao()
                 criarComando(conexao, "insert into forma_pagto (ncodigo, cdescricao, ncheque, cmeio_pagto_sat) values (@p0, @p1, @p2, @p3)", _
-                             novoCodigo, descricao, cheque, meio).ExecuteNonQuery()
+                             CInt(nextId("forma_pagto")), descricao, cheque, meio).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update forma_pagto set cdescricao = @p1, ncheque = @p2, cmeio_pagto_sat = @p3 where ncodigo = @p0", _
                              CInt(codigo), descricao, cheque, meio).ExecuteNonQuery()
             End If

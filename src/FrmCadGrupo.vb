@@ -31,12 +31,10 @@ Public Class FrmCadGrupo
 
             ' Names are kept in proper case, which is how FrmConsulta searches for them.
             Dim nome As String = StrConv(Trim(Text2.Text), vbProperCase)
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("grupo"))
-                conexao = getConexao()
-                criarComando(conexao, "insert into grupo (ncodigo, cdescricao) values (@p0, @p1)", novoCodigo, nome).ExecuteNonQuery()
+                criarComando(conexao, "insert into grupo (ncodigo, cdescricao) values (@p0, @p1)", CInt(nextId("grupo")), nome).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update grupo set cdescricao = @p1 where ncodigo = @p0", CInt(codigo), nome).ExecuteNonQuery()
             End If
 

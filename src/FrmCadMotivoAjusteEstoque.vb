@@ -33,12 +33,10 @@ Public Class FrmCadMotivoAjusteEstoque
 
             ' Kept in proper case; FrmAjusteEstoque lists the reasons and stores the one chosen as text.
             Dim nome As String = StrConv(Trim(Text2.Text), vbProperCase)
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("motivo_ajuste_estoque"))
-                conexao = getConexao()
-                criarComando(conexao, "insert into motivo_ajuste_estoque (ncodigo, cnome) values (@p0, @p1)", novoCodigo, nome).ExecuteNonQuery()
+                criarComando(conexao, "insert into motivo_ajuste_estoque (ncodigo, cnome) values (@p0, @p1)", CInt(nextId("motivo_ajuste_estoque")), nome).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update motivo_ajuste_estoque set cnome = @p1 where ncodigo = @p0", CInt(codigo), nome).ExecuteNonQuery()
             End If
 

@@ -36,12 +36,10 @@ Public Class FrmCadStatus
             Dim descricao As String = StrConv(Trim(Text2.Text), vbProperCase)
             ' valida_cliente lets a client of this status buy only when cvenda is "S".
             Dim venda As String = If(Check1.Checked, "S", "N")
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("status"))
-                conexao = getConexao()
-                criarComando(conexao, "insert into status (ncodigo, cdescricao, cvenda) values (@p0, @p1, @p2)", novoCodigo, descricao, venda).ExecuteNonQuery()
+                criarComando(conexao, "insert into status (ncodigo, cdescricao, cvenda) values (@p0, @p1, @p2)", CInt(nextId("status")), descricao, venda).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update status set cdescricao = @p1, cvenda = @p2 where ncodigo = @p0", CInt(codigo_status), descricao, venda).ExecuteNonQuery()
             End If
 

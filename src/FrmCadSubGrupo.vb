@@ -38,12 +38,10 @@ Public Class FrmCadSubGrupo
             ' Descriptions are kept in proper case, like those of the groups.
             Dim nome As String = StrConv(Trim(Text2.Text), vbProperCase)
             Dim grupo As Integer = CInt(Combo1.SelectedValue)
+            conexao = getConexao()
             If binclusao Then
-                Dim novoCodigo As Integer = CInt(nextId("subgrupo"))
-                conexao = getConexao()
-                criarComando(conexao, "insert into subgrupo (ncodigo, cdescricao, ngrupo) values (@p0, @p1, @p2)", novoCodigo, nome, grupo).ExecuteNonQuery()
+                criarComando(conexao, "insert into subgrupo (ncodigo, cdescricao, ngrupo) values (@p0, @p1, @p2)", CInt(nextId("subgrupo")), nome, grupo).ExecuteNonQuery()
             Else
-                conexao = getConexao()
                 criarComando(conexao, "update subgrupo set cdescricao = @p1, ngrupo = @p2 where ncodigo = @p0", CInt(codigo), nome, grupo).ExecuteNonQuery()
             End If
 

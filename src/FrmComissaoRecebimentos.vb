@@ -16,8 +16,7 @@ Public Class FrmComissaoRecebimentos
             Grid1.Rows.Clear()
 
             conexao = getConexao()
-            Dim comando As DbCommand = conexao.CreateCommand()
-            comando.CommandText = "select b.ncodigo, f.cnome, c.cfantasia, b.ddata_baixa," &
+            Dim reader As DbDataReader = criarComando(conexao, "select b.ncodigo, f.cnome, c.cfantasia, b.ddata_baixa," &
                 " sum(b.nvalor_baixa * i.nbase_comissao / v.nfaturamento) as nbase," &
                 " sum(b.nvalor_baixa * i.nbase_comissao / v.nfaturamento * i.ncomissao / 100) as ncomissao" &
                 " from baixa_conta_receber b" &
@@ -27,15 +26,10 @@ Public Class FrmComissaoRecebimentos
                 " join funcionario f on f.ncodigo = i.nfuncionario" &
                 " join cliente c on c.ncodigo = cr.ncliente" &
                 " left join forma_pagto fp on fp.ncodigo = b.nforma_pagto" &
-                " where cast(b.ddata_baixa as date) between @inicio and @fim and v.nfaturamento > 0" &
-                " and coalesce(fp.cdescricao, '') <> @credito" &
+                " where cast(b.ddata_baixa as date) between @p0 and @p1 and v.nfaturamento > 0" &
+                " and coalesce(fp.cdescricao, '') <> @p2" &
                 " group by b.ncodigo, f.cnome, c.cfantasia, b.ddata_baixa" &
-                " order by f.cnome, b.ddata_baixa, b.ncodigo"
-            adicionarParametro(comando, "@inicio", DTPicker1.Value.Date)
-            adicionarParametro(comando, "@fim", DTPicker2.Value.Date)
-            adicionarParametro(comando, "@credito", config.formaDePagamentoCredito)
-
-            Dim reader As DbDataReader = comando.ExecuteReader()
+                " order by f.cnome, b.ddata_baixa, b.ncodigo", DTPicker1.Value.Date, DTPicker2.Value.Date, config.formaDePagamentoCredito).ExecuteReader()
             While reader.Read
                 Dim array(5) As String
                 array(0) = reader("ncodigo").ToString
@@ -56,13 +50,6 @@ Public Class FrmComissaoRecebimentos
         Finally
             If conexao IsNot Nothing Then conexao.Close()
         End Try
-    End Sub
-
-    Private Sub adicionarParametro(ByVal comando As DbCommand, ByVal nome As String, ByVal valor As Object)
-        Dim parametro As DbParameter = comando.CreateParameter()
-        parametro.ParameterName = nome
-        parametro.Value = valor
-        comando.Parameters.Add(parametro)
     End Sub
 
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click

@@ -92,11 +92,6 @@ Public Class FrmConciliacaoBancaria
     End Sub
 
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
-        If codigoConta = 0 Then
-            MsgBox("Escolha a conta bancária!", MsgBoxStyle.Information, "Controle de lojas")
-            Command5.Focus()
-            Exit Sub
-        End If
         mostra_dados()
     End Sub
 
@@ -126,7 +121,6 @@ Public Class FrmConciliacaoBancaria
 
     Private Sub FrmConciliacaoBancaria_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         CentralizaForm(Me)
-        Combo2.Items.Clear()
         Combo2.Items.AddRange(New String() {"Todos", "Compensados", "Não compensados"})
         Combo2.SelectedIndex = 2
         ' The current month up to today.

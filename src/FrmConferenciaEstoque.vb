@@ -114,7 +114,6 @@ Public Class FrmConferenciaEstoque
 
     Private Sub CmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOk.Click
         Dim conexao As DbConnection = Nothing
-        Dim transacao As DbTransaction = Nothing
         Try
             If quantidadeLinhas() = 0 Then
                 MsgBox("Nenhuma peça foi conferida!", MsgBoxStyle.Information, "Controle de lojas")
@@ -124,7 +123,7 @@ Public Class FrmConferenciaEstoque
             Dim codigoConferencia As Integer = CInt(nextId("conferencia_estoque"))
 
             conexao = getConexao()
-            transacao = conexao.BeginTransaction()
+            Dim transacao As DbTransaction = conexao.BeginTransaction()
 
             Dim comando As DbCommand = criarComando(conexao, "insert into conferencia_estoque (ncodigo, ddata, nfuncionario) values (@p0, @p1, @p2)",
                 codigoConferencia, DTPicker1.Value.Date, user.nCodigo)
@@ -159,12 +158,7 @@ Public Class FrmConferenciaEstoque
             End If
             Me.Close()
         Catch ex As Exception
-            If transacao IsNot Nothing AndAlso conexao IsNot Nothing Then
-                Try
-                    transacao.Rollback()
-                Catch
-                End Try
-            End If
+            ' Closing the connection in Finally drops the uncommitted transaction.
             mostrarErro(ex)
         Finally
             If conexao IsNot Nothing Then conexao.Close()
@@ -192,7 +186,7 @@ Public Class FrmConferenciaEstoque
 
     ' Takes one off the counted quantity of the selected piece, and the row out at zero.
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click
-        If Grid1.CurrentRow Is Nothing OrElse Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
+        If Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
         Dim qtde As Integer = CInt(Grid1.CurrentRow.Cells(3).Value) - 1
         If qtde > 0 Then
             Grid1.CurrentRow.Cells(3).Value = qtde.ToString

@@ -16,16 +16,10 @@ Public Class FrmConsulaAutenticacao
                 Exit Sub
             End If
             conexao = getConexao()
-            Dim comando As DbCommand = conexao.CreateCommand()
-            comando.CommandText = "select cl.ncodigo as codigo_cliente, cl.cfantasia, cr.cnumero, cr.cparcela, cr.dvencimento, b.ddata_baixa, b.nvalor_baixa, " & _
+            Dim reader As DbDataReader = criarComando(conexao, "select cl.ncodigo as codigo_cliente, cl.cfantasia, cr.cnumero, cr.cparcela, cr.dvencimento, b.ddata_baixa, b.nvalor_baixa, " & _
                                   "b.nacrescimo, b.ndesconto, f.cdescricao, fu.cnome from baixa_conta_receber b " & _
                                   "join conta_receber cr on cr.ncodigo = b.nconta_receber join cliente cl on cl.ncodigo = cr.ncliente " & _
-                                  "left join forma_pagto f on f.ncodigo = b.nforma_pagto left join funcionario fu on fu.ncodigo = b.nfuncionario_baixa where b.ncodigo = @p0"
-            Dim parametro As DbParameter = comando.CreateParameter()
-            parametro.ParameterName = "@p0"
-            parametro.Value = CInt(Text1.Text)
-            comando.Parameters.Add(parametro)
-            Dim reader As DbDataReader = comando.ExecuteReader()
+                                  "left join forma_pagto f on f.ncodigo = b.nforma_pagto left join funcionario fu on fu.ncodigo = b.nfuncionario_baixa where b.ncodigo = @p0", CInt(Text1.Text)).ExecuteReader()
             If reader.Read() Then
                 Text2.Text = reader("codigo_cliente").ToString & " - " & reader("cfantasia").ToString
                 Text3.Text = reader("cnumero").ToString

@@ -22,17 +22,11 @@ Public Class FrmConsultaAjusteEstoque
             Grid1.Rows.Clear()
 
             conexao = getConexao()
-            Dim comando As DbCommand = conexao.CreateCommand()
-            comando.CommandText = "select ae.ncodigo, ae.ddata, pc.cidentificacao, p.cmodelo, pc.ctamanho, pc.ccor, ae.ntipo, ae.nqtde, ae.cmotivo" &
+            Dim reader As DbDataReader = criarComando(conexao, "select ae.ncodigo, ae.ddata, pc.cidentificacao, p.cmodelo, pc.ctamanho, pc.ccor, ae.ntipo, ae.nqtde, ae.cmotivo" &
                 " from ajuste_estoque ae join peca pc on pc.ncodigo = ae.npeca join produto p on p.ncodigo = pc.nproduto" &
-                " where ae.ddata between @inicio and @fim" &
-                " and (p.cmodelo ilike @texto or pc.cidentificacao ilike @texto or coalesce(ae.cmotivo, '') ilike @texto)" &
-                " order by ae.ddata, ae.ncodigo"
-            adicionarParametro(comando, "@inicio", DTPicker1.Value.Date)
-            adicionarParametro(comando, "@fim", DTPicker2.Value.Date)
-            adicionarParametro(comando, "@texto", "%" & Trim(Text1.Text) & "%")
-
-            Dim reader As DbDataReader = comando.ExecuteReader()
+                " where ae.ddata between @p0 and @p1" &
+                " and (p.cmodelo ilike @p2 or pc.cidentificacao ilike @p2 or coalesce(ae.cmotivo, '') ilike @p2)" &
+                " order by ae.ddata, ae.ncodigo", DTPicker1.Value.Date, DTPicker2.Value.Date, "%" & Trim(Text1.Text) & "%").ExecuteReader()
             While reader.Read
                 Dim s(6) As String
                 s(0) = reader("ncodigo").ToString
@@ -56,16 +50,9 @@ Public Class FrmConsultaAjusteEstoque
         End Try
     End Sub
 
-    Private Sub adicionarParametro(ByVal comando As DbCommand, ByVal nome As String, ByVal valor As Object)
-        Dim parametro As DbParameter = comando.CreateParameter()
-        parametro.ParameterName = nome
-        parametro.Value = valor
-        comando.Parameters.Add(parametro)
-    End Sub
-
     Private Sub chamarAlteracao()
         ' A row with an empty code holds no record, so nothing is opened.
-        If Grid1.CurrentRow Is Nothing OrElse Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
+        If Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
         ' FrmAjusteEstoque checks the "Alterar ajuste de estoque" permission itself when saving.
         FrmAjusteEstoque.inclusao = False
         FrmAjusteEstoque.codigoAjuste = Grid1.CurrentRow.Cells(0).Value.ToString

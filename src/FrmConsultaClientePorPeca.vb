@@ -46,7 +46,7 @@ Public Class FrmConsultaClientePorPeca
 
     Private Sub confirmarSelecao()
         ' Blank filler rows cannot be chosen.
-        If Grid1.CurrentRow IsNot Nothing AndAlso Grid1.CurrentRow.Cells(0).Value.ToString <> "" Then
+        If Grid1.CurrentRow.Cells(0).Value.ToString <> "" Then
             nRetorno = CInt(Grid1.CurrentRow.Cells(0).Value)
             Me.Close()
         End If

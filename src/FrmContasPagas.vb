@@ -12,13 +12,9 @@ Public Class FrmContasPagas
             Grid1.Rows.Clear()
 
             conexao = getConexao()
-            Dim comando As DbCommand = conexao.CreateCommand()
             ' The end moment is the last instant of the final day, so its payments are included.
-            comando.CommandText = "select * from function_contas_pagas(@inicio, @fim) order by data_baixa, nome_fornecedor"
-            adicionarParametro(comando, "@inicio", DTPicker1.Value.Date)
-            adicionarParametro(comando, "@fim", DTPicker2.Value.Date.AddDays(1).AddSeconds(-1))
-
-            Dim reader As DbDataReader = comando.ExecuteReader()
+            Dim reader As DbDataReader = criarComando(conexao, "select * from function_contas_pagas(@p0, @p1) order by data_baixa, nome_fornecedor",
+                                                      DTPicker1.Value.Date, DTPicker2.Value.Date.AddDays(1).AddSeconds(-1)).ExecuteReader()
             While reader.Read
                 Dim array(7) As String
                 array(0) = reader("codigo_conta").ToString
@@ -41,13 +37,6 @@ Public Class FrmContasPagas
         Finally
             If conexao IsNot Nothing Then conexao.Close()
         End Try
-    End Sub
-
-    Private Sub adicionarParametro(ByVal comando As DbCommand, ByVal nome As String, ByVal valor As Object)
-        Dim parametro As DbParameter = comando.CreateParameter()
-        parametro.ParameterName = nome
-        parametro.Value = valor
-        comando.Parameters.Add(parametro)
     End Sub
 
     Private Sub formata_Grid()

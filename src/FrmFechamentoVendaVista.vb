@@ -32,15 +32,10 @@ Public Class FrmFechamentoVendaVista
                 Combo2.Items.Add(reader("cnome").ToString)
             End While
             reader.Close()
-            reader = criarComando(conexao, "select cnumero_conta from conta_bancaria where nativo = 1 order by ncodigo").ExecuteReader()
-            While reader.Read
-                Combo3.Items.Add(reader("cnumero_conta").ToString)
-            End While
-            reader.Close()
+            preencheConta(Combo3)
             If Combo1.Items.Count > 0 Then Combo1.SelectedIndex = 0
             If formaDinheiro <> "" Then Combo1.Text = formaDinheiro
             Combo2.SelectedIndex = 0
-            If Combo3.Items.Count > 0 Then Combo3.SelectedIndex = 0
         Catch ex As Exception
             mostrarErro(ex)
         Finally

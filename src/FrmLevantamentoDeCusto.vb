@@ -24,15 +24,8 @@ Public Class FrmLevantamentoDeCusto
         Dim conexao As DbConnection = Nothing
         Try
             conexao = getConexao()
-            Dim comando As DbCommand = conexao.CreateCommand()
-            comando.CommandText = "select pc.ncodigo, p.cmodelo, pc.ctamanho, pc.ccor, pc.npreco_custo" &
-                " from peca pc join produto p on p.ncodigo = pc.nproduto where pc.ncodigo = @peca"
-            Dim parametro As DbParameter = comando.CreateParameter()
-            parametro.ParameterName = "@peca"
-            parametro.Value = CInt(codigoPeca)
-            comando.Parameters.Add(parametro)
-
-            Dim reader As DbDataReader = comando.ExecuteReader()
+            Dim reader As DbDataReader = criarComando(conexao, "select pc.ncodigo, p.cmodelo, pc.ctamanho, pc.ccor, pc.npreco_custo" &
+                " from peca pc join produto p on p.ncodigo = pc.nproduto where pc.ncodigo = @p0", CInt(codigoPeca)).ExecuteReader()
             If reader.Read Then
                 Grid1.Rows.Insert(quantidade, reader("ncodigo").ToString,
                     reader("cmodelo").ToString & " \ " & reader("ctamanho").ToString & " \ " & reader("ccor").ToString,

@@ -23,22 +23,11 @@ Public Class FrmLocalizaConferenciaEstoque
             Grid1.Rows.Clear()
 
             conexao = getConexao()
-            Dim comando As DbCommand = conexao.CreateCommand()
-            comando.CommandText = "select c.ncodigo, c.ddata, f.cnome," &
+            Dim reader As DbDataReader = criarComando(conexao, "select c.ncodigo, c.ddata, f.cnome," &
                 " (select coalesce(sum(p.nqtde_registrada), 0) from peca_conferencia_estoque p where p.nconferencia_estoque = c.ncodigo) as conferidas," &
                 " (select count(*) from view_conferencia_estoque v where v.codigo_conferencia = c.ncodigo) as inconsistencias" &
                 " from conferencia_estoque c left join funcionario f on f.ncodigo = c.nfuncionario" &
-                " where c.ddata between @inicio and @fim order by c.ddata, c.ncodigo"
-            Dim parametro As DbParameter = comando.CreateParameter()
-            parametro.ParameterName = "@inicio"
-            parametro.Value = DTPicker1.Value.Date
-            comando.Parameters.Add(parametro)
-            parametro = comando.CreateParameter()
-            parametro.ParameterName = "@fim"
-            parametro.Value = DTPicker2.Value.Date
-            comando.Parameters.Add(parametro)
-
-            Dim reader As DbDataReader = comando.ExecuteReader()
+                " where c.ddata between @p0 and @p1 order by c.ddata, c.ncodigo", DTPicker1.Value.Date, DTPicker2.Value.Date).ExecuteReader()
             While reader.Read
                 Grid1.Rows.Add(reader("ncodigo").ToString, formatarData(reader("ddata").ToString), reader("cnome").ToString,
                     CInt(reader("conferidas")).ToString, reader("inconsistencias").ToString)

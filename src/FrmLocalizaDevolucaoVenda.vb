@@ -13,7 +13,7 @@ Public Class FrmLocalizaDevolucaoVenda
     End Sub
 
     ''' <summary>
-    ''' Lists the newest sale returns whose sale client or credited client contains the text typed
+    ''' Lists, newest first, the sale returns whose sale client or credited client contains the text typed
     ''' in Text1, or whose return or sale code is that number, keeping the selected position.
     ''' </summary>
     Private Sub mostra_dados()
@@ -28,7 +28,7 @@ Public Class FrmLocalizaDevolucaoVenda
             Dim reader As DbDataReader = criarComando(conexao, "select dv.ncodigo, dv.ddata, dv.cnumero, dv.nvenda, c.cfantasia as cliente, cc.cfantasia as credor, dv.nvalor" &
                 " from devolucao_venda dv join venda v on v.ncodigo = dv.nvenda join cliente c on c.ncodigo = v.ncliente left join cliente cc on cc.ncodigo = dv.ncliente_credor" &
                 " where c.cfantasia ilike @p0 or cc.cfantasia ilike @p0 or dv.ncodigo = @p1 or dv.nvenda = @p1" &
-                " order by dv.ddata desc, dv.ncodigo desc limit 300", "%" & Trim(Text1.Text) & "%", numero).ExecuteReader()
+                " order by dv.ddata desc, dv.ncodigo desc", "%" & Trim(Text1.Text) & "%", numero).ExecuteReader()
             While reader.Read
                 Grid1.Rows.Add(reader("ncodigo").ToString, formatarData(reader("ddata").ToString), reader("cnumero").ToString, reader("nvenda").ToString,
                                reader("cliente").ToString, reader("credor").ToString, FormatCurrency(reader("nvalor"), 2))

@@ -62,8 +62,7 @@ Public Class FrmLocalizaLanctoCaixa
     End Sub
 
     Private Sub chamarAlteracao()
-        ' A row with an empty code holds no entry, so nothing is opened.
-        If Grid1.CurrentRow Is Nothing OrElse Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
+        If Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
         FrmLanctoCaixa.binclusao = False
         FrmLanctoCaixa.codigo = Grid1.CurrentRow.Cells(0).Value.ToString
         FrmLanctoCaixa.ShowDialog()
@@ -77,7 +76,6 @@ Public Class FrmLocalizaLanctoCaixa
 
     Private Sub FrmLocalizaLanctoCaixa_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         CentralizaForm(Me)
-        ' The current month up to today.
         DTPicker1.Value = New Date(Today.Year, Today.Month, 1)
         DTPicker2.Value = Today
         formata_Grid()
@@ -86,7 +84,6 @@ Public Class FrmLocalizaLanctoCaixa
     End Sub
 
     Private Sub Grid1KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Grid1.KeyDown
-        ' Enter opens the entry instead of moving to the next row.
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
             chamarAlteracao()

@@ -13,7 +13,7 @@ Public Class FrmLocalizaProva
     End Sub
 
     ''' <summary>
-    ''' Lists the newest conditional sales whose client contains the text typed in Text1, or whose
+    ''' Lists, newest first, the conditional sales whose client contains the text typed in Text1, or whose
     ''' code is that number, keeping the selected position. A finished one (nfinalizada 1) shows
     ''' the sale made from it, if any.
     ''' </summary>
@@ -29,7 +29,7 @@ Public Class FrmLocalizaProva
             Dim reader As DbDataReader = criarComando(conexao, "select p.ncodigo, c.cfantasia, p.ddata, p.nvalor, p.dvencimento, p.nfinalizada, p.nvenda" &
                 " from prova p join cliente c on c.ncodigo = p.ncliente" &
                 " where c.cfantasia ilike @p0 or p.ncodigo = @p1" &
-                " order by p.ddata desc, p.ncodigo desc limit 300", "%" & Trim(Text1.Text) & "%", numero).ExecuteReader()
+                " order by p.ddata desc, p.ncodigo desc", "%" & Trim(Text1.Text) & "%", numero).ExecuteReader()
             While reader.Read
                 Grid1.Rows.Add(reader("ncodigo").ToString, reader("cfantasia").ToString, formatarData(reader("ddata").ToString), FormatCurrency(reader("nvalor"), 2),
                                formatarData(reader("dvencimento").ToString), If(CInt(reader("nfinalizada")) = 0, "Aberta", "Finalizada"),
@@ -51,8 +51,7 @@ Public Class FrmLocalizaProva
     ''' FrmAberturaDeCondicional in edit mode, and refreshes the list afterwards.
     ''' </summary>
     Private Sub selecionarGrid()
-        ' A row with an empty code holds no conditional sale, so nothing is opened.
-        If Grid1.CurrentRow Is Nothing OrElse Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
+        If Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
         FrmAberturaDeCondicional.binclusao = False
         FrmAberturaDeCondicional.codigoProva = Grid1.CurrentRow.Cells(0).Value.ToString
         FrmAberturaDeCondicional.ShowDialog()
@@ -88,7 +87,6 @@ Public Class FrmLocalizaProva
     End Sub
 
     Private Sub Grid1KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Grid1.KeyDown
-        ' Marking Enter handled keeps the grid from moving to the next row.
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
         End If

@@ -21,7 +21,7 @@ Public Class FrmLocalizaVenda
     End Sub
 
     ''' <summary>
-    ''' Lists the newest sales whose client contains the text typed in Text1, or whose code or
+    ''' Lists, newest first, the sales whose client contains the text typed in Text1, or whose code or
     ''' document number is that text, keeping the selected position. Type 'V' is a finished sale,
     ''' 'P' one still pending.
     ''' </summary>
@@ -37,7 +37,7 @@ Public Class FrmLocalizaVenda
             Dim reader As DbDataReader = criarComando(conexao, "select v.ncodigo, c.cfantasia, v.ddata, v.nvalor, v.ctipo, v.cnumero" &
                 " from venda v join cliente c on c.ncodigo = v.ncliente" &
                 " where c.cfantasia ilike @p0 or v.ncodigo = @p1 or v.cnumero = @p2" &
-                " order by v.ddata desc, v.ncodigo desc limit 300", "%" & Trim(Text1.Text) & "%", numero, Trim(Text1.Text)).ExecuteReader()
+                " order by v.ddata desc, v.ncodigo desc", "%" & Trim(Text1.Text) & "%", numero, Trim(Text1.Text)).ExecuteReader()
             While reader.Read
                 Grid1.Rows.Add(reader("ncodigo").ToString, reader("cfantasia").ToString, formatarData(reader("ddata").ToString), FormatCurrency(reader("nvalor"), 2),
                                If(reader("ctipo").ToString = "V", "Venda", "Pendente"), reader("cnumero").ToString)
@@ -66,7 +66,6 @@ Public Class FrmLocalizaVenda
     End Sub
 
     Private Sub chamarImpressos()
-        ' A row with an empty code holds no record, so nothing is opened.
         If Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
         FrmImpressosVenda.codigoDaVenda = Grid1.CurrentRow.Cells(0).Value.ToString
         FrmImpressosVenda.ShowDialog()
@@ -74,7 +73,6 @@ Public Class FrmLocalizaVenda
     End Sub
 
     Private Sub selecionarGrid()
-        ' Rows whose code is empty are ignored and the form stays open.
         If Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
         If chamadaCadastro Then
             FrmAberturaVenda.binclusao = False
@@ -112,7 +110,6 @@ Public Class FrmLocalizaVenda
     End Sub
 
     Private Sub Grid1KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Grid1.KeyDown
-        ' Marking Enter handled keeps the grid from moving to the next row.
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
         End If

@@ -17,14 +17,9 @@ Public Class FrmLogin
 
             conexao = getConexao()
 
-            ' Only active employees (nsituacao 0) get in. csenha holds the lowercase hex MD5 of the
-            ' password, so the typed text is hashed the same way before comparing.
-            Dim comando As DbCommand = conexao.CreateCommand()
-            comando.CommandText = "select ncodigo, cnome, clogin from funcionario where clogin = @login and csenha = @senha and nsituacao = 0"
-            adicionarParametro(comando, "@login", Trim(Text1.Text))
-            adicionarParametro(comando, "@senha", getCodigoMD5(Text2.Text))
-
-            Dim reader As DbDataReader = comando.ExecuteReader()
+            ' Only active employees (nsituacao 0) get in; csenha holds the MD5 of the password.
+            Dim reader As DbDataReader = criarComando(conexao, "select ncodigo, cnome, clogin from funcionario where clogin = @p0 and csenha = @p1 and nsituacao = 0",
+                                                      Trim(Text1.Text), getCodigoMD5(Text2.Text)).ExecuteReader()
 
             ' The current user is replaced only here, so a failed attempt while switching users
             ' keeps whoever was logged in.
@@ -51,13 +46,6 @@ Public Class FrmLogin
             If conexao IsNot Nothing Then conexao.Close()
         End Try
 
-    End Sub
-
-    Private Sub adicionarParametro(ByVal comando As DbCommand, ByVal nome As String, ByVal valor As Object)
-        Dim parametro As DbParameter = comando.CreateParameter()
-        parametro.ParameterName = nome
-        parametro.Value = valor
-        comando.Parameters.Add(parametro)
     End Sub
 
     Private Sub CmdSair_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdSair.Click

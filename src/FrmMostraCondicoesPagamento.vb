@@ -5,7 +5,7 @@ Public Class FrmMostraCondicoesPagamento
     ' corrected by each condition's ncorrecao and the value of each instalment; Grid2 shows the
     ' instalments of the selected condition dated from today (parcelamentoGrid fills six cells a
     ' row, hence its three hidden columns). The chosen condition goes
-    ' back in condicaoPagto, whose codigo stays "" when the user leaves without choosing.
+    ' back in condicaoPagto, whose codigo stays empty when the user leaves without choosing.
     Public valorTotal As String
 
     Private Sub preencherCondicoes()
@@ -75,7 +75,6 @@ Public Class FrmMostraCondicoesPagamento
     Private Sub FrmMostraCondicoesPagamento_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         CentralizaForm(Me)
         condicaoPagto = New condicaoPagamento
-        condicaoPagto.codigo = ""
         Text1.Text = FormatCurrency(valorTotal, 2)
         preencherCondicoes()
         mostrarParcelas()

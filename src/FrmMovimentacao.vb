@@ -71,10 +71,6 @@ Public Class FrmMovimentacao
     End Sub
 
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
-        If Combo1.SelectedIndex < 0 Then
-            MsgBox("Escolha a conta!", MsgBoxStyle.Information, "Controle de lojas")
-            Exit Sub
-        End If
         mostra_dados()
     End Sub
 
@@ -97,7 +93,6 @@ Public Class FrmMovimentacao
     End Sub
 
     Private Sub Grid1KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Grid1.KeyDown
-        ' Marking Enter handled keeps the grid from moving to the next row.
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
         End If
@@ -124,7 +119,6 @@ Public Class FrmMovimentacao
         Finally
             If conexao IsNot Nothing Then conexao.Close()
         End Try
-        ' The current month up to today.
         DTPicker1.Value = New Date(Today.Year, Today.Month, 1)
         DTPicker2.Value = Today
         limparCamposTela()

@@ -41,10 +41,7 @@ Public Class FrmNotificacoes
 
     Private Sub CmdAlterar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdAlterar.Click
         Try
-            If Grid1.CurrentRow Is Nothing OrElse Grid1.CurrentRow.Cells(0).Value.ToString = "" Then
-                MsgBox("Selecione uma notificação!", MsgBoxStyle.Information, "Controle de lojas")
-                Exit Sub
-            End If
+            If Grid1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
             With FrmNotificacaoDeCobranca
                 .binclusao = False
                 .codigo_notificacao = Grid1.CurrentRow.Cells(0).Value.ToString

@@ -16,9 +16,9 @@ Public Class FrmPainelInformacoes
     Private Sub FrmPainelInformacoes_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         CentralizaForm(Me)
         ' Receivables and payables due up to today, post-dated cheques up to tomorrow.
-        preencherGrid(Grid1, "select c.ncodigo, c.cfantasia, cr.dvencimento, cr.cnumero, cr.cparcela, cr.nvalor_atual from cliente c, venda v, conta_receber cr where c.ncodigo = v.ncliente and v.ncodigo = cr.nvenda and cr.dvencimento <= @data and cr.npago = 0 order by cr.dvencimento, c.cfantasia", Today)
-        preencherGrid(Grid2, "select codigo_fornecedor, nome_fornecedor, vencimento, numero_docto, parcela, valor_parcela from view_contas_a_pagar where vencimento <= @data order by vencimento, nome_fornecedor", Today)
-        preencherGrid(Grid3, "select nome_cliente, data_prevista, numero_cheque, banco, valor_cheque from view_cheque_pre_cliente where data_prevista <= @data and compensado = 0 order by data_prevista, nome_cliente", Today.AddDays(1))
+        preencherGrid(Grid1, "select c.ncodigo, c.cfantasia, cr.dvencimento, cr.cnumero, cr.cparcela, cr.nvalor_atual from cliente c, venda v, conta_receber cr where c.ncodigo = v.ncliente and v.ncodigo = cr.nvenda and cr.dvencimento <= @p0 and cr.npago = 0 order by cr.dvencimento, c.cfantasia", Today)
+        preencherGrid(Grid2, "select codigo_fornecedor, nome_fornecedor, vencimento, numero_docto, parcela, valor_parcela from view_contas_a_pagar where vencimento <= @p0 order by vencimento, nome_fornecedor", Today)
+        preencherGrid(Grid3, "select nome_cliente, data_prevista, numero_cheque, banco, valor_cheque from view_cheque_pre_cliente where data_prevista <= @p0 and compensado = 0 order by data_prevista, nome_cliente", Today.AddDays(1))
     End Sub
 
     ''' <summary>
@@ -37,15 +37,7 @@ Public Class FrmPainelInformacoes
 
             conexao = getConexao()
 
-            Dim comando As DbCommand = conexao.CreateCommand()
-            comando.CommandText = sql
-            Dim parametro As DbParameter = comando.CreateParameter()
-            parametro.ParameterName = "@data"
-            parametro.DbType = DbType.Date
-            parametro.Value = data
-            comando.Parameters.Add(parametro)
-
-            Dim reader As DbDataReader = comando.ExecuteReader()
+            Dim reader As DbDataReader = criarComando(conexao, sql, data).ExecuteReader()
 
             While reader.Read()
                 Dim valores(reader.FieldCount - 1) As Object

@@ -36,7 +36,7 @@ Public Class FrmPecasDoProduto
     ''' <summary>
     ''' Lists the pieces of the product, keeping the selected line, and totals their quantity.
     ''' </summary>
-    Public Sub dados_da_grid()
+    Private Sub dados_da_grid()
 
         Dim numeroDaLinha As Integer = 0
         Dim conexao As DbConnection = Nothing

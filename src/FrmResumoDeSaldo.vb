@@ -57,7 +57,6 @@ Public Class FrmResumoDeSaldo
     End Sub
 
     Private Sub Grid1KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Grid1.KeyDown
-        ' Marking Enter handled keeps the grid from moving to the next row.
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
         End If
