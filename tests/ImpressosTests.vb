@@ -1,6 +1,6 @@
 ''' <summary>
-''' The printed slips of a sale (statement, matrix booklet by File.Copy to LPT1, thermal booklet by
-''' cmd.exe), the payment receipt, the NF-e files of sales and of a purchase return, and the
+''' The printed slips of a sale (statement, matrix and label-printer booklets by File.Copy to LPT1,
+''' thermal booklet by cmd.exe), the payment receipt, the NF-e files of sales and of a purchase return, and the
 ''' collection letter's address label, opened through the program's own screens.
 ''' </summary>
 <Collection("banco")>
@@ -38,7 +38,6 @@ Public Class ImpressosTests
     Public Sub Dispose() Implements IDisposable.Dispose
         BancoDeTeste.consultar("update estabelecimento set ccnpj = null, cie = null, cim = null, ccnae = null, cendereco = null, cnumero = null, cbairro = null, ncidade = 1, ccep = null, cfone = null where ncodigo = 1; update config set cvalor = 'Não' where ncodigo = 71")
         carregarParametrosUsuario()
-        File.Delete("LPT1")
     End Sub
 
     ''' <summary>Opens the sale through Movimentação > Localizar vendas > Impressos and runs the step there.</summary>
@@ -61,7 +60,7 @@ Public Class ImpressosTests
     ''' <summary>The .prn jobs the cmd.exe stand-in writes run apart from the program: waits for a new one.</summary>
     Private Shared Function proximoTrabalho(ByVal antes As String()) As String
         For i As Integer = 1 To 100
-            Dim novos = If(Directory.Exists("impressora"), Directory.GetFiles("impressora"), {}).Except(antes).ToList()
+            Dim novos = trabalhos().Except(antes).ToList()
             If novos.Any() Then
                 Threading.Thread.Sleep(300)
                 Return File.ReadAllText(novos.First(), Text.Encoding.Default)
@@ -71,20 +70,27 @@ Public Class ImpressosTests
         Return ""
     End Function
 
+    ''' <summary>The jobs sent to LPT1 by File.Copy since antes, in the order they were printed.</summary>
+    Private Shared Function copiados(ByVal antes As String()) As List(Of String)
+        Return trabalhos().Except(antes).OrderBy(Function(f) f).Select(Function(f) File.ReadAllText(f, Text.Encoding.Default)).ToList()
+    End Function
+
     Private Shared Function trabalhos() As String()
         Return If(Directory.Exists("impressora"), Directory.GetFiles("impressora"), {})
     End Function
 
     <Fact>
-    Public Sub VendaImprimeDemonstrativoCarneMatricialPorLPT1ECarneTermicoPorCmd()
-        File.Delete("LPT1")
-        Dim html As String = "", matricial As String = "", termico As String = ""
+    Public Sub VendaImprimeDemonstrativoCarnesPorLPT1ECarneTermicoPorCmd()
+        Dim html As String = "", matricial As List(Of String) = Nothing, zebra As List(Of String) = Nothing, termico As String = ""
         Dim mensagens = impressosDaVenda(Sub(j)
             imprimir(j, "radioButton2")
-            imprimir(j, "radioButton3")
-            matricial = File.ReadAllText("LPT1", Text.Encoding.Default)
-            File.Delete("LPT1")
             Dim antes = trabalhos()
+            imprimir(j, "radioButton3")
+            matricial = copiados(antes)
+            antes = trabalhos()
+            imprimir(j, "radioButton9")
+            zebra = copiados(antes)
+            antes = trabalhos()
             imprimir(j, "radioButton11")
             termico = proximoTrabalho(antes)
         End Sub, New Roteiro().Quando("FrmBrowser", Sub(j)
@@ -96,10 +102,19 @@ Public Class ImpressosTests
         For Each parte In {"Calca \ Marca X \ Reta \ AZUL", "R$ 75,00", "R$ 150,00", "R$ 100,00", "R$ 250,00", ">3 <"}
             Assert.Contains(parte, html.Replace(vbTab, ""))
         Next
-        ' Toka (config row 45): one slip per instalment, the name on the stub and on the body.
-        Assert.Equal(4, Text.RegularExpressions.Regex.Matches(matricial, "MARIA IMPRESSA").Count)
+        ' Toka (config row 45): one job, a slip per instalment, the name on the stub and on the body.
+        Assert.Single(matricial)
+        Assert.Equal(4, Text.RegularExpressions.Regex.Matches(matricial(0), "MARIA IMPRESSA").Count)
         For Each parte In {"1/2", "2/2", "R$ 125,00", "10/06/24", "RUA B 20", "BOA VISTA"}
-            Assert.Contains(parte, matricial)
+            Assert.Contains(parte, matricial(0))
+        Next
+        ' The label printer: one job per instalment, each with its own due date and bar code.
+        Assert.Equal(2, zebra.Count)
+        For Each parte In {"N,""1/2""", "N,""10/06/24""", "N,""MARIA IMPRESSA""", "B200,1050,0,1,4,4,80,N,""6101"""}
+            Assert.Contains(parte, zebra(0))
+        Next
+        For Each parte In {"N,""2/2""", "N,""10/07/24""", "B200,1050,0,1,4,4,80,N,""6102"""}
+            Assert.Contains(parte, zebra(1))
         Next
         For Each parte In {"NOME...: MARIA IMPRESSA", "CPF....: 123.456.789-09", "VALOR..: R$ 125,00", "PARCELA: 2/2", "VENCTO.: 10/07/24"}
             Assert.Contains(parte, termico)
