@@ -1,17 +1,21 @@
 Imports System.Data.Common
 ''' <summary>
-''' Bank reconciliation: lists the movimento_conta entries of one account in a period, lets the
-''' selected ones be marked as cleared on a date or returned to pending, and prints the list
-''' (relatorioConciliacaoBancaria reads DTPicker1, DTPicker2, Text4, Combo2 and Grid1).
+''' Bank reconciliation: lists the entries of one account in a period as movimento_de_conta gathers
+''' them (its own entries and the payments of bills, cheques waiting there), lets the selected ones
+''' be marked as cleared on a date or returned to pending, each in its own table, and prints the
+''' list (relatorioConciliacaoBancaria reads DTPicker1, DTPicker2, Text4, Combo2 and Grid1).
 ''' </summary>
 Public Class FrmConciliacaoBancaria
 
     ' Account chosen through FrmConsulta; Text4 shows its bank and number.
     Private codigoConta As Integer = 0
 
+    ' The table of each origin of movimento_de_conta; a row's Tag holds its origin.
+    Private ReadOnly tabelas As New Dictionary(Of String, String) From {{"L", "movimento_conta"}, {"C", "baixa_conta_pagar_compra"}, {"P", "baixa_conta_pagar_diverso"}}
+
 
     ''' <summary>
-    ''' Columns: 0 code, 1 cleared, 2 entry type, 3 entry date, 4 clearing date, 5 value, 6 Crédito
+    ''' Columns: 0 code, 1 cleared, 2 description, 3 entry date, 4 clearing date, 5 value, 6 Crédito
     ''' or Débito, 7 document, 8 remarks, 9 expected clearing date. The report prints all but 0, 1
     ''' and 8 and stops at the first row with an empty code.
     ''' </summary>
@@ -32,19 +36,19 @@ Public Class FrmConciliacaoBancaria
             Grid1.Rows.Clear()
             conexao = getConexao()
 
-            Dim sql As String = "select m.ncodigo, m.ncompensado, t.cdescricao, m.ddata, m.ddata_compensacao, m.nvalor, t.ctipo, m.cnumero_docto, m.cobs, m.ddata_prevista " & _
-                                "from movimento_conta m, tipo_lancamento t where m.ntipo_lancamento = t.ncodigo and m.nconta = @p0 " & _
-                                "and cast(m.ddata as date) between @p1 and @p2"
-            If Combo2.SelectedIndex = 1 Then sql &= " and m.ncompensado <> 0"
-            If Combo2.SelectedIndex = 2 Then sql &= " and m.ncompensado = 0"
-            sql &= " order by m.ddata, m.ncodigo"
+            Dim sql As String = "select * from movimento_de_conta where origem in ('L', 'C', 'P') and conta_do_lancamento = @p0 " & _
+                                "and cast(data_do_lancamento as date) between @p1 and @p2"
+            If Combo2.SelectedIndex = 1 Then sql &= " and situacao_lancamento <> 0"
+            If Combo2.SelectedIndex = 2 Then sql &= " and situacao_lancamento = 0"
+            sql &= " order by data_do_lancamento, codigo"
 
             Dim reader As DbDataReader = criarComando(conexao, sql, codigoConta, DTPicker1.Value.Date, DTPicker2.Value.Date).ExecuteReader()
             While reader.Read
-                Grid1.Rows.Add(reader("ncodigo").ToString, If(CInt(reader("ncompensado")) <> 0, "Sim", "Não"), reader("cdescricao").ToString, _
-                               formatarData(reader("ddata").ToString), formatarData(reader("ddata_compensacao").ToString), FormatCurrency(reader("nvalor"), 2), _
-                               If(reader("ctipo").ToString = "C", "Crédito", "Débito"), reader("cnumero_docto").ToString, reader("cobs").ToString, _
-                               formatarData(reader("ddata_prevista").ToString))
+                Dim linha As Integer = Grid1.Rows.Add(reader("codigo").ToString, If(CInt(reader("situacao_lancamento")) <> 0, "Sim", "Não"), reader("descricao_lancamento").ToString, _
+                               formatarData(reader("data_do_lancamento").ToString), formatarData(reader("data_de_compensacao").ToString), FormatCurrency(reader("valor_lancamento"), 2), _
+                               If(reader("natureza_lancamento").ToString = "C", "Crédito", "Débito"), reader("numero_documento").ToString, reader("observacao").ToString, _
+                               formatarData(reader("data_prevista").ToString))
+                Grid1.Rows(linha).Tag = reader("origem").ToString
             End While
             reader.Close()
             criarLinhasBranco(Grid1, 14)
@@ -56,8 +60,8 @@ Public Class FrmConciliacaoBancaria
     End Sub
 
     ''' <summary>
-    ''' Runs the statement for every selected entry; @p0 is the entry's code. The list is then read
-    ''' again.
+    ''' Runs the statement for every selected entry in the entry's table ({0}); @p0 is the entry's
+    ''' code. The list is then read again.
     ''' </summary>
     Private Sub alterarSelecionados(ByVal sql As String, ByVal ParamArray valores() As Object)
         Dim conexao As DbConnection = Nothing
@@ -69,7 +73,7 @@ Public Class FrmConciliacaoBancaria
                     Dim parametros As New List(Of Object)
                     parametros.Add(CInt(linha.Cells(0).Value))
                     parametros.AddRange(valores)
-                    criarComando(conexao, sql, parametros.ToArray()).ExecuteNonQuery()
+                    criarComando(conexao, String.Format(sql, tabelas(CStr(linha.Tag))), parametros.ToArray()).ExecuteNonQuery()
                 End If
             Next
         Catch ex As Exception
@@ -96,11 +100,11 @@ Public Class FrmConciliacaoBancaria
     End Sub
 
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
-        alterarSelecionados("update movimento_conta set ncompensado = 1, ddata_compensacao = @p1 where ncodigo = @p0", DTPicker3.Value.Date)
+        alterarSelecionados("update {0} set ncompensado = 1, ddata_compensacao = @p1 where ncodigo = @p0", DTPicker3.Value.Date)
     End Sub
 
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click
-        alterarSelecionados("update movimento_conta set ncompensado = 0, ddata_compensacao = null where ncodigo = @p0")
+        alterarSelecionados("update {0} set ncompensado = 0, ddata_compensacao = null where ncodigo = @p0")
     End Sub
 
     Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click

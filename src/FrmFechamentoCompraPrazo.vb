@@ -114,7 +114,7 @@ Public Class FrmFechamentoCompraPrazo
         Text8.Text = FormatCurrency(FrmCompra.Text12.Text, 2)
         Text9.Text = "0%"
         Text6.Text = FormatCurrency(somarGrid(Grid1, 2), -1)
-        Text4.Text = Grid1.Rows.Count - 1
+        Text4.Text = Grid1.Rows.Cast(Of DataGridViewRow)().Count(Function(linha) linha.Cells(0).Value.ToString <> "")
 
     End Sub
 

@@ -164,7 +164,7 @@ Public Class FrmMostraBaixaContaRecebida
     End Sub
 
     Private Sub tratarSelecaoGrid()
-        If (Grid1.CurrentRow.Cells(0).Value.ToString() <> "") Then
+        If Grid1.CurrentRow IsNot Nothing AndAlso Convert.ToString(Grid1.CurrentRow.Cells(0).Value) <> "" Then
             CmdExcluir.Enabled = True
             Command1.Enabled = True
         Else

@@ -409,7 +409,7 @@ Module ModuloExtratoSAT
 
             Dim valorBrutoItem As Double = CDbl(valorUnitarioItem) * CDbl(qtdItem)
 
-            valorTotalItem = formatarNumeroVirgula(drItensDaVenda.Item("nunitario").ToString)
+            valorTotalItem = formatarNumeroVirgula(drItensDaVenda.Item("ntotal").ToString)
             valorFinalItem = formatarNumeroVirgula(drItensDaVenda.Item("nbase_comissao").ToString)
             somatorioBrutoItens = somatorioBrutoItens + valorBrutoItem
 

@@ -18,7 +18,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
                 End If
                 ' Single quotes are doubled so the description stays inside the SQL string
                 ' literal.
-                sql = "select ncodigo from condicao_pagto where cdescricao = '" & nomeCondicao.Replace("'", "''") & "'"
+                sql = "select ncodigo from condicao_pagto where cdescricao = E'" & nomeCondicao.Replace("'", "''") & "'"
                 resultado = selecionarSQL(sql)
                 ' The row is read without checking for a match. If no payment condition has this
                 ' description, reading ncodigo fails and the report ends in mostrarErro.

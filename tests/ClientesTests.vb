@@ -107,6 +107,7 @@ Public Class ClientesTests
         BancoDeTeste.consultar("insert into cliente (ncodigo, cfantasia, ncidade, ncobrar_juros, npercentual_juros) select max(ncodigo) + 1, 'Cliente Da Ficha', 1, 1, 1 from cliente")
         Dim contas = New Queue(Of (String, Integer))({("FICHA-A", -10), ("FICHA-B", -5), ("FICHA-C", 30)})
         Dim recibo As String = "", juros As String = ""
+        Dim baixasDaParcial As New List(Of String)
         Dim mensagens = abrirFicha("cliente da ficha", New Roteiro With {.respostaMensagem = DialogResult.Yes}.Quando("FrmFichaDoCliente", Sub(j)
             Dim ficha = CType(j, FrmFichaDoCliente)
             For i = 1 To 3
@@ -120,6 +121,9 @@ Public Class ClientesTests
             ficha.SSTab1.SelectedTab = ficha._SSTab1_TabPage1
             ficha.Grid2.CurrentCell = ficha.Grid2.Rows.Cast(Of DataGridViewRow)().First(Function(l) Convert.ToString(l.Cells(3).Value) = "FICHA-C").Cells(1)
             ficha.button6.PerformClick()
+            ficha.SSTab1.SelectedTab = ficha._SSTab1_TabPage0
+            ficha.Grid1.CurrentCell = ficha.Grid1.Rows.Cast(Of DataGridViewRow)().First(Function(l) Convert.ToString(l.Cells(9).Value) = "FICHA-C").Cells(2)
+            ficha.visualizarBaixasDaContaSelecionadaToolStripMenuItem.PerformClick()
             j.Close()
         End Sub).Quando("FrmLancaContasFicha", Sub(j)
             Dim conta = contas.Dequeue()
@@ -133,10 +137,14 @@ Public Class ClientesTests
         End Sub).Quando("FrmBaixaContaReceberGrupo", Sub(j) apertar(j, "CmdOk")).Quando("FrmMostrarBaixa", Sub(j)
             recibo = String.Join("|", {"Text2", "Text7", "Text8", "Text9"}.Select(Function(n) Roteiro.Controle(Of TextBox)(j, n).Text))
             j.Close()
+        End Sub).Quando("FrmMostraBaixaContaRecebida", Sub(j)
+            baixasDaParcial.AddRange(grade(j))
+            j.Close()
         End Sub))
         Assert.Equal({"Confirma a baixa desta parcela?", "Confirma a baixa das 2 parcelas selecionadas?"}, mensagens)
         Assert.Equal(FormatCurrency(15), juros)
         Assert.Equal("FICHA-C|Parcial|Dinheiro|" & FormatCurrency(40), recibo)
+        Assert.Equal({FormatCurrency(40), "Parcial", "Dinheiro"}, baixasDaParcial.Skip(4).Take(3))
         ' Each overdue bill is paid with its interest; the partial payment leaves the rest open.
         Assert.Equal("FICHA-A 1 110.00 0.00 I 110.00 10.00|FICHA-B 1 105.00 0.00 I 105.00 5.00|FICHA-C 0 40.00 60.00 P 40.00 0.00",
                      valor("select string_agg(c.cnumero || ' ' || c.npago || ' ' || c.nvalor_pago || ' ' || c.nvalor_atual || ' ' || b.ctipo_baixa || ' ' || b.nvalor_baixa || ' ' || b.nacrescimo, '|' order by c.cnumero)" &

@@ -22,6 +22,7 @@ Public Class ComprasCaixaTests
         Dim grupo = inserir("grupo", "cdescricao", "'Grupo Das Compras'")
         Dim codigos = {inserir("subgrupo", "ngrupo, cdescricao", grupo & ", 'Subgrupo Das Compras'"), inserir("marca", "cnome", "'Marca Das Compras'"),
                        inserir("colecao", "cnome", "'Colecao Das Compras'"), inserir("unidade", "cdescricao, cabreviacao", "'Unidade Das Compras', 'UC'")}
+        Dim parcelas As String = ""
         Dim mensagens = clicar(principal.menuIncluirCompras, New Roteiro With {.respostaMensagem = DialogResult.Yes}.Quando("FrmAberturaCompra", Sub(j)
             digitar(j, "Text4", CStr(forn), "Text8", "Fornecedor Das Compras", "Text6", CStr(condicao), "Text7", "30\45", "Text1", "NF-COMPRAS", "Text3", FormatCurrency(90, 2))
             apertar(j, "CmdOk")
@@ -41,7 +42,11 @@ Public Class ComprasCaixaTests
         End Sub).Quando("FrmCadPeca", Sub(j)
             digitar(j, "Combo1", "Azul", "Combo2", "M", "Text6", "100", "Text9", "3", "Text2", FormatCurrency(30, 2), "Text13", FormatCurrency(60, 2))
             apertar(j, "CmdOk")
-        End Sub).Quando("FrmFechamentoCompraPrazo", Sub(j) apertar(j, "CmdOk")))
+        End Sub).Quando("FrmFechamentoCompraPrazo", Sub(j)
+            parcelas = Roteiro.Controle(Of TextBox)(j, "Text4").Text
+            apertar(j, "CmdOk")
+        End Sub))
+        Assert.Equal("2", parcelas)
         Assert.Equal({"Deseja gerar o contas a pagar dessa compra?", "Confirma o fechamento desta compra?"}, mensagens)
         Dim compra = valor("select ncodigo from compra where cnumero = 'NF-COMPRAS'")
         Dim peca = valor("select p.ncodigo from peca p join produto pr on pr.ncodigo = p.nproduto where pr.cmodelo = 'Modelo Das Compras'")

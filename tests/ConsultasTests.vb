@@ -42,12 +42,15 @@ Public Class ConsultasTests
             apertar(j, "CmdOk")
         End Sub)))
         Dim lancamento = CInt(valor("select ncodigo from movimento_conta where nconta = " & conta & " and ncompensado = 0"))
+        ' A supplier paid by cheque from the same account: the cheque waits there to be cleared.
+        Dim compra = inserir("compra", "nfornecedor, ddata", inserir("fornecedor", "cfantasia", "'Fornecedor Da Conciliacao'") & ", current_date")
+        Dim cheque = inserir("baixa_conta_pagar_compra", "nconta_pagar_compra, nvalor_baixa, ddata_baixa, nconta, ncompensado", inserir("conta_pagar_compra", "ncompra, cparcela", compra & ", '1/1'") & ", 100, now(), " & conta & ", 0")
         Dim compensacao = Today.AddDays(-1)
         Dim compensados As New List(Of String), html As New List(Of String)
         Assert.Empty(clicar(principal.menuConciliacaoBancaria, New Roteiro().Quando("FrmConciliacaoBancaria", Sub(j)
             Dim tela = CType(j, FrmConciliacaoBancaria)
             apertar(j, "Command5")
-            selecionar(j, lancamento)
+            tela.Grid1.SelectAll()
             tela.DTPicker3.Value = compensacao
             apertar(j, "Command2")
             tela.Combo2.SelectedIndex = 1
@@ -61,9 +64,11 @@ Public Class ConsultasTests
             apertar(j, "CmdOk")
         End Sub).Quando("FrmBrowser", relatorio(html))))
         Assert.Equal("1|" & compensacao.ToString("yyyy-MM-dd"), valor("select ncompensado || '|' || cast(ddata_compensacao as date) from movimento_conta where ncodigo = " & lancamento))
+        Assert.Equal("1|" & compensacao.ToString("yyyy-MM-dd"), valor("select ncompensado || '|' || cast(ddata_compensacao as date) from baixa_conta_pagar_compra where ncodigo = " & cheque))
         Assert.Contains(formatarData(compensacao.ToString), compensados)
         Assert.Contains("Conta: Banco Da Conciliacao - CONC-1", html.Single())
         Assert.Contains("TOTAL DE CRÉDITOS: " & FormatCurrency(321.45), html.Single())
+        Assert.Contains("TOTAL DE DÉBITOS: " & FormatCurrency(100), html.Single())
     End Sub
 
     <Fact>

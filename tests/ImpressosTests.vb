@@ -122,6 +122,33 @@ Public Class ImpressosTests
     End Sub
 
     <Fact>
+    Public Sub VendaImprimeContratoPromissoriasECarnesJatoDeTintaDosArquivosDeRelatorio()
+        BancoDeTeste.consultar("update cliente set nsexo = 0 where ncodigo = 6101")
+        Dim paginas As New List(Of String)
+        Dim mensagens = impressosDaVenda(Sub(j)
+            For Each opcao In {"radioButton1", "radioButton5", "radioButton6", "radioButton7"}
+                imprimir(j, opcao)
+            Next
+        End Sub, New Roteiro().Quando("FrmBrowser", Sub(j)
+            paginas.Add(CType(j, FrmBrowser).html)
+            j.Close()
+        End Sub))
+        Assert.Empty(mensagens)
+        Assert.Equal(4, paginas.Count)
+        For Each pagina In paginas
+            Assert.Contains("MARIA IMPRESSA", pagina.ToUpper())
+            ' The style files' rules stay inside their style blocks.
+            Assert.DoesNotContain("{", Text.RegularExpressions.Regex.Replace(pagina, "<style[\s\S]*?</style>", ""))
+        Next
+        For Each parte In {"Feminino", "123.456.789-09", "2 parcela(s) de R$ 125,00", "10/07/2024"}
+            Assert.Contains(parte, paginas(0))
+        Next
+        Dim imagens = Text.RegularExpressions.Regex.Matches(paginas(0), "relatorio\\(\w+\.bmp)").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value).ToList()
+        Assert.Equal({"financeiro.bmp", "totalplanos.bmp", "fiador.bmp"}, imagens)
+        Assert.All(imagens, Sub(i) Assert.True(File.Exists(Path.Combine("relatorio", i)), i))
+    End Sub
+
+    <Fact>
     Public Sub BaixaNaFichaDoClienteImprimeORecibo()
         BancoDeTeste.consultar("update config set cvalor = 'Sim' where ncodigo = 71")
         carregarParametrosUsuario()
@@ -189,7 +216,7 @@ Public Class ImpressosTests
         ' The tests' folder is not built by the program's project, which makes temp beside the program.
         Directory.CreateDirectory("temp")
         File.Delete(Path.Combine("temp", "etiqueta.html"))
-        Dim carta As String = ""
+        Dim carta As String = "", terceira As String = ""
         Dim mensagens = clicar(principal.menuCartaCobrança, New Roteiro().Quando("FrmConsultaClientes", Sub(j)
             digitar(j, "Text1", "Cliente Da Carta")
             apertar(j, "CmdOk")
@@ -197,6 +224,14 @@ Public Class ImpressosTests
             carta = CType(j, FrmBrowser).html
             j.Close()
         End Sub))
+        mensagens.AddRange(clicar(principal.menuCarta3, New Roteiro().Quando("FrmConsultaClientes", Sub(j)
+            digitar(j, "Text1", "Cliente Da Carta")
+            apertar(j, "CmdOk")
+        End Sub).Quando("FrmBrowser", Sub(j)
+            terceira = CType(j, FrmBrowser).html
+            j.Close()
+        End Sub)))
+        Assert.Contains("prote&ccedil;&atilde;o ao cr&eacute;dito. Caso o pagamento j&aacute; tenha sido feito", terceira)
         Assert.Contains("<b>Cliente Da Carta</b>", carta)
         Assert.Contains("vencidas em " & Today.AddDays(-40).ToString("dd/MM/yyyy"), carta)
         Dim etiqueta = File.ReadAllText(Path.Combine("temp", "etiqueta.html"), Text.Encoding.Default)
@@ -204,7 +239,7 @@ Public Class ImpressosTests
             Assert.Contains(parte, etiqueta)
         Next
         ' Nothing opens HTML files here, so Process.Start's refusal is the only message.
-        Assert.Equal({"Access denied"}, mensagens)
+        Assert.Equal({"Access denied", "Access denied"}, mensagens)
     End Sub
 
 End Class

@@ -123,6 +123,10 @@ Public Class RelatoriosMenusTests
             comPeriodo = False
             Dim cheio = abrir(menu)
             If cheio.Item1.Count > 0 OrElse cheio.Item2.Count = 0 OrElse cheio.Item2.Contains("") Then faltas.Add(menu.Name & ": " & String.Join(" / ", cheio.Item1))
+            ' The shared style sheet's rules belong inside a style block, not in the page's text.
+            If cheio.Item2.Any(Function(h) Text.RegularExpressions.Regex.Replace(h, "<style[\s\S]*?</style>", "").Contains(".titulo {")) Then faltas.Add(menu.Name & ": estilo no texto")
+            If cheio.Item2.Any(Function(h) Text.RegularExpressions.Regex.Matches(h, "relatorio\\(\w+\.bmp)").Cast(Of Text.RegularExpressions.Match)().Any(Function(m) Not File.Exists(Path.Combine("relatorio", m.Groups(1).Value)))) Then faltas.Add(menu.Name & ": imagem ausente")
+            If menu Is p.relClientesInativos AndAlso cheio.Item2.Any(Function(h) Text.RegularExpressions.Regex.IsMatch(h, "<td align='left'>\s*0\s*</td>")) Then faltas.Add(menu.Name & ": cliente 0")
             If Not comPeriodo OrElse semprePreenchidos.Contains(menu) Then Continue For
             inicio = #6/1/1990#
             Dim vazio = abrir(menu)

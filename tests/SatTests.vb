@@ -88,7 +88,8 @@ Public Class SatTests
         Assert.Matches("^CFe35\d{4}1122233300018159\d{22}$", retorno(8))
         Assert.Contains("Extrato No. " & retorno(8).Substring(34, 6), html)
         Assert.Contains("CAMISETA MARCA SAT GOLA V VERDE P", html)
-        Assert.Contains("CAMISETA MARCA SAT GOLA V ROSA M", html)
+        ' VL ITEM is the line's total: 2 x 40,00.
+        Assert.Matches("ROSA M \| 2,00 \| PC \| 40,00 \| \([^)]*\) \| 80,00<", html)
         Assert.Contains("<b>160,00</b>", html)
         Assert.Contains("codigobarras_venda.png", html)
         Assert.Contains("qrcode_venda.png", html)

@@ -69,6 +69,18 @@ Public Class VendasTests
         Assert.Equal("1|1|150.00|1", valor("select count(*) || '|' || min(cr.npago) || '|' || sum(b.nvalor_baixa) || '|' || min(b.nforma_pagto) from conta_receber cr join baixa_conta_receber b on b.nconta_receber = cr.ncodigo where cr.nvenda = " & vendas(0)))
         Assert.Equal("2|0|150.00", valor("select count(*) || '|' || max(npago) || '|' || sum(nvalor_atual) from conta_receber where nvenda = " & vendas(1)))
         Assert.Equal("V|V", valor("select string_agg(ctipo, '|') from venda where ncliente = " & cliente))
+
+        ' The summary of today's sales on that condition, whose name holds a backslash.
+        Dim resumo As String = ""
+        Assert.Empty(clicar(principal.relVendas, New Roteiro().Quando("FrmSelecionaTipoVenda", Sub(j)
+            CType(j, FrmSelecionaTipoVenda).Combo2.SelectedItem = "30\60"
+            apertar(j, "Command1")
+            j.Close()
+        End Sub).Quando("FrmBrowser", Sub(j)
+            resumo = CType(j, FrmBrowser).html
+            j.Close()
+        End Sub)))
+        Assert.Contains("Cliente Da Venda", resumo)
     End Sub
 
     <Fact>

@@ -1086,14 +1086,16 @@ select 'L'::text as origem,
        tl.cdescricao || coalesce(' - ' || nullif(mc.cobs, ''), '') as descricao_lancamento,
        mc.nvalor as valor_lancamento,
        tl.ctipo as natureza_lancamento,
-       mc.cnumero_docto as numero_documento
+       mc.cnumero_docto as numero_documento,
+       mc.ddata_prevista as data_prevista,
+       mc.cobs as observacao
   from movimento_conta mc
   join tipo_lancamento tl on tl.ncodigo = mc.ntipo_lancamento
 union all
 select 'R', b.ncodigo, b.nconta, case when b.ncompensado = 0 then 0 else 1 end,
        b.ddata_baixa, b.ddata_compensacao,
        'Recebimento de ' || cl.cfantasia || ' - ' || f.cdescricao,
-       b.nvalor_baixa, 'C', b.cnumero_docto
+       b.nvalor_baixa, 'C', b.cnumero_docto, b.ddata_prevista, b.cobs
   from baixa_conta_receber b
   join conta_receber cr on cr.ncodigo = b.nconta_receber
   join cliente cl on cl.ncodigo = cr.ncliente
@@ -1103,7 +1105,7 @@ union all
 select 'C', b.ncodigo, b.nconta, case when b.ncompensado = 0 then 0 else 1 end,
        b.ddata_baixa, b.ddata_compensacao,
        'Pagamento a ' || f.cfantasia || ' - parcela ' || coalesce(cp.cparcela, ''),
-       b.nvalor_baixa, 'D', b.cnumero_docto
+       b.nvalor_baixa, 'D', b.cnumero_docto, b.ddata_prevista, b.cobs
   from baixa_conta_pagar_compra b
   join conta_pagar_compra cp on cp.ncodigo = b.nconta_pagar_compra
   join compra c on c.ncodigo = cp.ncompra
@@ -1112,7 +1114,7 @@ union all
 select 'P', b.ncodigo, b.nconta, case when b.ncompensado = 0 then 0 else 1 end,
        b.ddata_baixa, b.ddata_compensacao,
        'Pagamento a ' || f.cfantasia || ' - parcela ' || coalesce(cp.cparcela, ''),
-       b.nvalor_baixa, 'D', b.cnumero_docto
+       b.nvalor_baixa, 'D', b.cnumero_docto, b.ddata_prevista, b.cobs
   from baixa_conta_pagar_diverso b
   join conta_pagar_diverso cp on cp.ncodigo = b.nconta_pagar
   join entradacp e on e.ncodigo = cp.nentradacp
@@ -1167,11 +1169,6 @@ insert into tipo_lancamento (ncodigo, cdescricao, ctipo)
 select (select coalesce(max(ncodigo), 0) from tipo_lancamento) + n, 'Transferência entre contas', t
   from (values (1, 'D'), (2, 'C')) as v (n, t)
  where not exists (select 1 from tipo_lancamento where cdescricao = 'Transferência entre contas' and ctipo = v.t);
-
--- FrmCadClientes writes a new client as (select max(ncodigo) + 1 from cliente), which is null on
--- an empty table; client 0 gives it a start. Kept as 'T' (unfinished) so searches leave it out.
-insert into cliente (ncodigo, cfantasia, ncidade, csituacao_registro) values (0, '', 1, 'T')
-on conflict do nothing;
 
 -- Client 1 is the walk-in consumer: the sale takes its CPF at the counter (FrmAberturaVenda).
 insert into cliente (ncodigo, cfantasia, ncidade, csituacao_registro) values (1, 'CONSUMIDOR', 1, 'D')
