@@ -1,7 +1,7 @@
 Imports System.Data.Common
 ''' <summary>
 ''' Bank reconciliation: lists the entries of one account in a period as movimento_de_conta gathers
-''' them (its own entries and the payments of bills, cheques waiting there), lets the selected ones
+''' them (its own entries and the bills paid from it, whose cheques wait there), lets the selected ones
 ''' be marked as cleared on a date or returned to pending, each in its own table, and prints the
 ''' list (relatorioConciliacaoBancaria reads DTPicker1, DTPicker2, Text4, Combo2 and Grid1).
 ''' </summary>
