@@ -69,25 +69,15 @@ Public Class VendasTests
         Assert.Equal("1|1|150.00|1", valor("select count(*) || '|' || min(cr.npago) || '|' || sum(b.nvalor_baixa) || '|' || min(b.nforma_pagto) from conta_receber cr join baixa_conta_receber b on b.nconta_receber = cr.ncodigo where cr.nvenda = " & vendas(0)))
         Assert.Equal("2|0|150.00", valor("select count(*) || '|' || max(npago) || '|' || sum(nvalor_atual) from conta_receber where nvenda = " & vendas(1)))
         Assert.Equal("V|V", valor("select string_agg(ctipo, '|') from venda where ncliente = " & cliente))
-
-        ' The summary of today's sales on that condition, whose name holds a backslash.
-        Dim resumo As String = ""
-        Assert.Empty(clicar(principal.relVendas, New Roteiro().Quando("FrmSelecionaTipoVenda", Sub(j)
-            CType(j, FrmSelecionaTipoVenda).Combo2.SelectedItem = "30\60"
-            apertar(j, "Command1")
-            j.Close()
-        End Sub).Quando("FrmBrowser", Sub(j)
-            resumo = CType(j, FrmBrowser).html
-            j.Close()
-        End Sub)))
-        Assert.Contains("Cliente Da Venda", resumo)
     End Sub
 
     <Fact>
     Public Sub VendaLocalizadaReabrePeloClienteEPelaPecaEEntraNoResumo()
         Dim cliente = inserir("cliente", "cfantasia, ncidade", "'Cliente Do Localizar', 1")
         Dim p = peca("LOCALIZAR-A", 4, 70)
-        Dim venda = inserir("venda", "ncliente, ncondicao, nautorizado, ddata, ctipo, nvalor, cnumero, ccfop", cliente & ", 1, 0, '2002-04-10', 'V', 70, '', '5102'")
+        ' A condition whose name holds a backslash, which the summary report looks up by name.
+        Dim condicao = inserir("condicao_pagto", "cdescricao, ncorrecao, nsituacao", "'15\30', 0, 0")
+        Dim venda = inserir("venda", "ncliente, ncondicao, nautorizado, ddata, ctipo, nvalor, cnumero, ccfop", cliente & ", " & condicao & ", 0, '2002-04-10', 'V', 70, '', '5102'")
         inserir("item_da_venda", "nvenda, npeca, nqtde, nunitario, ntotal, nfuncionario", venda & ", " & p & ", 1, 70, 70, 1")
         Dim achadas As New List(Of String), aberta As String = "", itens As New List(Of String), porPeca As New List(Of String), html As String = ""
 
@@ -110,6 +100,7 @@ Public Class VendasTests
             Dim tela = CType(j, FrmSelecionaTipoVenda)
             tela.DTPicker1.Value = #4/1/2002#
             tela.DTPicker2.Value = #4/30/2002#
+            tela.Combo2.SelectedItem = "15\30"
             tela.Command1.PerformClick()
             j.Close()
         End Sub).Quando("FrmBrowser", Sub(j)
