@@ -67,8 +67,9 @@ Public Class FrmAberturaDeCondicional
             If validacao(Me) Then
 
                 If binclusao Then
+                    codigoProva = nextId("prova")
                     instrucaoSQL = "insert into prova values(" _
-                                        & nextId("prova") & "," _
+                                        & codigoProva & "," _
                                         & CLng(Text4.Text).ToString & "," _
                                         & If(Text17.Text <> "" And Text16.Text <> "", CLng(Text17.Text), 0L).ToString & ",'" _
                                         & CvDataFB(Today) & "','" _
@@ -81,7 +82,6 @@ Public Class FrmAberturaDeCondicional
 
                     executarSQL(instrucaoSQL)
 
-                    codigoProva = max("prova")
                 Else
                     instrucaoSQL = "update prova set " _
                                         & "ncliente =  " & CLng(Text4.Text).ToString & "," _
@@ -222,7 +222,7 @@ Public Class FrmAberturaDeCondicional
 
         Try
 
-            If nvenda <> "0" Then
+            If nvenda <> "" And nvenda <> "0" Then
                 If possuiPermissao("Movimentações", "Consultar vendas") = False Then
                     Exit Sub
                 End If
