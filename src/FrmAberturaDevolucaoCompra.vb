@@ -28,7 +28,9 @@ Public Class FrmAberturaDevolucaoCompra
 
             readerDevolucao.Close()
 
+            Dim observacaoSalva As String = Text15.Text
             localizarCompra()
+            Text15.Text = observacaoSalva
             localizarCFOP()
 
             Command3.Enabled = False
@@ -48,10 +50,9 @@ Public Class FrmAberturaDevolucaoCompra
 
                 If binclusao Then
 
-                    instrucaoSQL = "insert into devolucao_compra values(" & nextId("devolucao_compra") & "," & Long.Parse(Text4.Text) & ",'" & CvDataFB(Text5.Text) & "','" & Replace(textBox1.Text, "'", "''") & "','" & Replace(Text15.Text, "'", "''") & "','" & Replace(Text6.Text, "'", "''") & "',0);"
+                    codigoDevolucaoCompra = nextId("devolucao_compra")
+                    instrucaoSQL = "insert into devolucao_compra values(" & codigoDevolucaoCompra & "," & Long.Parse(Text4.Text) & ",'" & CvDataFB(Text5.Text) & "','" & Replace(textBox1.Text, "'", "''") & "','" & Replace(Text15.Text, "'", "''") & "','" & Replace(Text6.Text, "'", "''") & "',0);"
                     executarSQL(instrucaoSQL)
-
-                    codigoDevolucaoCompra = max("devolucao_compra")
                 Else
                     instrucaoSQL = "update devolucao_compra set cnumero = '" & Replace(textBox1.Text, "'", "''") & "', cobs = '" & Replace(Text15.Text, "'", "''") & "',ddata = '" & CvDataFB(Text5.Text) & "',ccfop = '" & Replace(Text6.Text, "'", "''") & "' where ncodigo = " & codigoDevolucaoCompra
 
@@ -241,7 +242,7 @@ Public Class FrmAberturaDevolucaoCompra
             readerCfop.Close()
 
         Catch excecao As Exception
-
+            mostrarErro(excecao)
             If Not readerCfop Is Nothing Then
                 readerCfop.Close()
             End If
