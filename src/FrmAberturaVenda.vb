@@ -66,12 +66,12 @@ Public Class FrmAberturaVenda
 
                 If binclusao Then
                     ' The buyer code is saved only when a name was also found for it, otherwise 0.
-                    ' The new code is read back with max("venda"), so the inserted row must end up
-                    ' holding the highest code.
-                    instrucaoSQL = "insert into venda values(" & nextId("venda") & "," & valorInteiro(Text4.Text) & "," & config.ncodigo_condicao_preco_cheio & "," & If(((Text17.Text <> "") And (Text16.Text <> "")), valorInteiro(Text17.Text), "0") & ",'" & CvDataFB(Text20.Text) _
+                    ' The new code is taken from nextId once and kept for the rest of the sale.
+                    Dim novoCodigo As String = nextId("venda")
+                    instrucaoSQL = "insert into venda values(" & novoCodigo & "," & valorInteiro(Text4.Text) & "," & config.ncodigo_condicao_preco_cheio & "," & If(((Text17.Text <> "") And (Text16.Text <> "")), valorInteiro(Text17.Text), "0") & ",'" & CvDataFB(Text20.Text) _
                             & "','" & TimeOfDay & "',0,'" & Text15.Text.Replace("'", "''") & "','V','" & Text1.Text.Replace("'", "''") & "',0,'" & Text6.Text.Replace("'", "''") & "',0,0,0, " & user.nCodigo & ",'" & Text2.Text.Replace("'", "''") & "', NULL, NULL);"
                     executarSQL(instrucaoSQL)
-                    codigoVenda = max("venda")
+                    codigoVenda = novoCodigo
                 Else
                     instrucaoSQL = "update venda set ncliente = " & valorInteiro(Text4.Text) & ", nautorizado = " & If(((Text17.Text <> "") And (Text16.Text <> "")), valorInteiro(Text17.Text), "0") & ",cobs = '" & Text15.Text.Replace("'", "''") & "',ccfop = '" & Text6.Text.Replace("'", "''") & "', cnumero='" & Text1.Text.Replace("'", "''") & "',ddata = '" & CvDataFB(Text20.Text) & "',ccnpj_cliente = '" & Text2.Text.Replace("'", "''") & "' where ncodigo = " & valorInteiro(codigoVenda)
                     executarSQL(instrucaoSQL)
