@@ -119,6 +119,8 @@ Public Class FrmBloqueioCliente
 
             mostrarErro(erro)
 
+            pb.Value = 0
+
             If reader IsNot Nothing Then
                 reader.Close()
             End If
