@@ -151,12 +151,17 @@ Partial Public Class FrmCadClientes
         Try
             If Text27.Text <> "" Then
                 ' The file name is appended straight to config.caminhoDasFotos, so that path must
-                ' end with a separator. If the load fails, the error goes to the console and the
-                ' previous picture stays.
+                ' end with a separator. If the load fails, the error is shown and the previous
+                ' picture is removed.
+                Dim imagemAnterior As System.Drawing.Image = Image1.Image
                 Image1.Image = System.Drawing.Image.FromFile(config.caminhoDasFotos + Text27.Text)
+                If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
             End If
         Catch ex As Exception
-            Console.Write(ex.Message)
+            Dim imagemFalha As System.Drawing.Image = Image1.Image
+            Image1.Image = Nothing
+            If imagemFalha IsNot Nothing Then imagemFalha.Dispose()
+            mostrarErro(ex)
         End Try
     End Sub
 
@@ -272,13 +277,17 @@ Partial Public Class FrmCadClientes
     End Sub
 
     Public Sub _Toolbar1_Button2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Toolbar1_Button2.Click
-        ' An empty first cell means there is no reference to edit.
-        If Grid1.CurrentRow.Cells(0).Value.ToString <> "" Then
-            FrmCadReferencia.nCodigo = Grid1.CurrentRow.Cells(0).Value.ToString
-            FrmCadReferencia.binclusao = False
-            FrmCadReferencia.ShowDialog()
-            FrmCadReferencia.Dispose()
-        End If
+        Try
+            ' An empty first cell means there is no reference to edit.
+            If Grid1.CurrentRow.Cells(0).Value.ToString <> "" Then
+                FrmCadReferencia.nCodigo = Grid1.CurrentRow.Cells(0).Value.ToString
+                FrmCadReferencia.binclusao = False
+                FrmCadReferencia.ShowDialog()
+                FrmCadReferencia.Dispose()
+            End If
+        Catch ex As Exception
+            mostrarErro(ex)
+        End Try
     End Sub
 
     Public Sub _Toolbar1_Button3Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Toolbar1_Button3.Click
