@@ -105,11 +105,11 @@ Partial Public Class FrmCadPeca
                     If Not FrmCadastroDeProdutos.chamdaCompra Then
                         ' The values are positional, so they must follow the table's column order.
                         ' The quantity is written to two consecutive columns.
-                        instrucaoSQL = "insert into peca values(" & nextId("peca") & "," & FrmPecasDoProduto.ncodigoProduto & ",'" & escaparSQL(Trim(StrConv(Combo1.Text, vbProperCase))) & _
+                        instrucaoSQL = "insert into peca values(" & Text5.Text & "," & FrmPecasDoProduto.ncodigoProduto & ",'" & escaparSQL(Trim(StrConv(Combo1.Text, vbProperCase))) & _
                         "','" & escaparSQL(Trim(UCase(Combo2.Text))) & "'," & CvMoedaFB(Text9.Text) & "," & CvMoedaFB(Text9.Text) & "," & CvMoedaFB(Text13.Text) & ",'" & _
                         escaparSQL(UCase(Text1.Text)) & "'," & CvMoedaFB(Text2.Text) & "," & CvMoedaFB(Text3.Text) & ",'" & dataUltimaCompra & "', '" & escaparSQL(Text27.Text) & "');"
                     Else
-                        instrucaoSQL = "insert into peca values(" & nextId("peca") & "," & FrmProdutosDaCompra.ncodigoProduto & ",'" & escaparSQL(Trim(StrConv(Combo1.Text, vbProperCase))) & _
+                        instrucaoSQL = "insert into peca values(" & Text5.Text & "," & FrmProdutosDaCompra.ncodigoProduto & ",'" & escaparSQL(Trim(StrConv(Combo1.Text, vbProperCase))) & _
                         "','" & escaparSQL(Trim(UCase(Combo2.Text))) & "'," & CvMoedaFB(Text9.Text) & "," & CvMoedaFB(Text9.Text) & "," & CvMoedaFB(Text13.Text) & ",'" & _
                         escaparSQL(UCase(Text1.Text)) & "'," & CvMoedaFB(Text2.Text) & "," & CvMoedaFB(Text3.Text) & ",'" & dataUltimaCompra & "', '" & escaparSQL(Text27.Text) & "');"
                     End If
@@ -352,7 +352,9 @@ Partial Public Class FrmCadPeca
     End Sub
 
     Private Sub Command3Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
+        Dim anterior As System.Drawing.Image = Image1.Image
         Image1.Image = Nothing
+        If anterior IsNot Nothing Then anterior.Dispose()
         Text27.Text = ""
     End Sub
 
@@ -362,12 +364,16 @@ Partial Public Class FrmCadPeca
                 ' The folder is joined by plain concatenation, so the configured path must end
                 ' with a separator. Image.FromFile keeps the file locked while the image is in
                 ' use.
+                Dim anterior As System.Drawing.Image = Image1.Image
                 Image1.Image = System.Drawing.Image.FromFile(config.caminhoFotosProdutos & Text27.Text)
+                If anterior IsNot Nothing Then anterior.Dispose()
             End If
         Catch ex As Exception
-            ' A failed load is only written to the console, and the previous image stays on
-            ' screen.
-            Console.Write(ex.Message)
+            ' A failed load is reported, and the previous image is removed from the screen.
+            Dim anteriorFalha As System.Drawing.Image = Image1.Image
+            Image1.Image = Nothing
+            If anteriorFalha IsNot Nothing Then anteriorFalha.Dispose()
+            mostrarErro(ex)
         End Try
     End Sub
 
