@@ -176,6 +176,9 @@ Public Class FrmCancelamentoCFeSAT
 	End Sub
 	Private Sub mostra_dados_sat(ByVal retorno As String)
 		Dim camposResposta As String()
+		If String.IsNullOrEmpty(retorno) Then
+			Exit Sub
+		End If
 		camposResposta = Regex.Split(retorno, "\|")
 
 		chaveConsulta = camposResposta(8)
