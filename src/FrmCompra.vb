@@ -7,6 +7,7 @@ Public Class FrmCompra
     Public concluiuCompra As Boolean
 
     Private binclusao_item As Boolean
+    Private ncodigoItemEdicao As String
     Private readerCompra As Common.DbDataReader
     Private readerItem As Common.DbDataReader
     Private readerProduto As Common.DbDataReader
@@ -322,7 +323,7 @@ Public Class FrmCompra
                     Else
                         instrucaoSQL = "update item_da_compra set nqtde = " & CvMoedaFB(Text3.Text) & ", nunitario = " & _
                             CvMoedaFB(Text2.Text) & ",ntotal = " & CvMoedaFB(Text1.Text) & _
-                            " where ncodigo = " & Grid1.CurrentRow.Cells(0).Value.ToString
+                            " where ncodigo = " & ncodigoItemEdicao
                     End If
                     ModuloDataBase.executarSQL(instrucaoSQL)
                     limpaItem()
@@ -345,6 +346,7 @@ Public Class FrmCompra
         If Grid1.CurrentRow.Cells(0).Value.ToString <> "" Then
             fecha_campo_produto()
             mostra_item_da_grid()
+            ncodigoItemEdicao = Grid1.CurrentRow.Cells(0).Value.ToString
             binclusao_item = False
         Else
             binclusao_item = True
