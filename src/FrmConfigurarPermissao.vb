@@ -192,10 +192,10 @@ Public Class FrmConfigurarPermissao
         formatarGrid()
         preencherLista()
         ' Setting SelectedIndex below fires List1_SelectedIndexChanged, which loads the grid again
-        ' for the first employee. With no active employees, index 0 is out of range and throws.
+        ' for the first employee. With no active employees, no item is selected.
         mostrarDados()
         mostrarModulos()
-        List1.SelectedIndex = 0
+        If List1.Items.Count > 0 Then List1.SelectedIndex = 0
         Me.ActiveControl = List1
     End Sub
 
