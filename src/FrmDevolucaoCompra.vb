@@ -172,7 +172,7 @@ Public Class FrmDevolucaoCompra
 		nRetorno = 0
 		cSQL = ""
 		cRetorno = localizarPecaDevolucaoCompra(cSQL, (Text14.Text))
-		If cRetorno <> "" Then
+		If cRetorno <> "" And cRetorno <> "cancelada" Then
 			Text10.Text = cRetorno
 			SendKeys.Send("{tab}")
 		End If
@@ -238,7 +238,7 @@ Public Class FrmDevolucaoCompra
 			eventArgs.Handled = True
 			If Text13.Text <> "" Then
 				cRetorno = localizarPecaDevolucaoCompra(Text13.Text, Text14.Text)
-				If cRetorno <> "" And cRetorno <> "cancelado" Then
+				If cRetorno <> "" And cRetorno <> "cancelada" Then
 					Text10.Text = cRetorno
 					SendKeys.Send("{tab}")
 				ElseIf cRetorno = "" Then
