@@ -430,6 +430,8 @@ Partial Public Class FrmDevolucaoConsignacao
         End If
     End Sub
     Private Sub limparProva()
+        nvenda = "0"
+        Label17.Text = ""
         Grid1.Rows.Clear()
         criarLinhasBranco(Grid1, 12)
         Limpa_Text(Me)
