@@ -291,7 +291,7 @@ Public Class FrmDevolucaoVenda
                 ' LOCALIZANDO A PEÇA
                 cRetorno = localizarPecaDevolucaoVenda(Text13.Text, Text14.Text)
 
-                If cRetorno <> "" And cRetorno <> "cancelado" Then
+                If cRetorno <> "" And cRetorno <> "cancelada" Then
                     Text10.Text = cRetorno
                     SendKeys.Send("{tab}")
                 ElseIf cRetorno = "" Then
@@ -428,9 +428,9 @@ Public Class FrmDevolucaoVenda
         Try
             If Grid1.CurrentRow.Cells(0).Value.ToString <> "" Then
                 If MsgBox("Confirma o estorno dessa devolução?", MsgBoxStyle.YesNo, "Controle de lojas") = MsgBoxResult.Yes Then
-                    instrucaoSQL = "delete from peca_devolucao_venda where ncodigo = " & Grid1.CurrentRow.Cells(0).Value.ToString
+                    instrucaoSQL = "update item_da_venda set nsituacao=0 where ncodigo = (select nitem_da_venda from peca_devolucao_venda where ncodigo = " & Grid1.CurrentRow.Cells(0).Value.ToString & ")"
                     executarSQL(instrucaoSQL)
-                    instrucaoSQL = "update item_da_venda set nsituacao=0 where ncodigo = " & Grid1.CurrentRow.Cells(0).Value.ToString
+                    instrucaoSQL = "delete from peca_devolucao_venda where ncodigo = " & Grid1.CurrentRow.Cells(0).Value.ToString
                     executarSQL(instrucaoSQL)
                     calcularTotalVenda(Text14.Text)
                     mostra_dados()
