@@ -3,6 +3,7 @@ Imports System.Data.Common
 Public Class FrmFechamentoCaixa
     Dim reader As DbDataReader
     Dim instrucaoSQL As String
+    Dim saldoCalculado As Boolean
     ''' <summary>
     ''' Rebuilds temp from scratch for the chosen day. Each row is a credit ('C') or a debit ('D')
     ''' in ccampo5, with the amount that counts in ncampo4. The closing balance is the sum of C
@@ -11,6 +12,7 @@ Public Class FrmFechamentoCaixa
     Private Sub calcula_saldo()
         ' Cleared so the Catch block can tell whether a reader was opened.
         reader = Nothing
+        saldoCalculado = False
         Try
 
             ' temp is shared with the summary report, so it must be emptied first or the sums
@@ -156,18 +158,23 @@ Public Class FrmFechamentoCaixa
             End While
             reader.Close()
             ProgressBar1.Value = 98
-            ' This query selects by ddata_compensacao and ncompensado = 2, and it does not depend
-            ' on controlarCaixaPorUsuario.
-            instrucaoSQL = "select nvalor_recebido,cdescricao,nvalor_baixa,cfantasia,ddata_baixa from cliente,conta_receber,baixa_conta_receber,forma_pagto where cliente.ncodigo = conta_receber.ncliente and conta_receber.ncodigo = baixa_conta_receber.nconta_receber and baixa_conta_receber.nforma_pagto = forma_pagto.ncodigo and " & _
-                            "ddata_compensacao between '" & CvDataFB(DTPicker1.Value.ToString) & " 00:00:00' and '" & CvDataFB(DTPicker1.Value.ToString) & " 23:59:59' and baixa_conta_receber.nconta=1 and forma_pagto.ncheque =1 and baixa_conta_receber.ncompensado=2"
-            reader = selecionarSQL(instrucaoSQL)
-            While reader.Read
-                instrucaoSQL = "insert into temp (ncodigo,tcampo6,ccampo2,ccampo3,ncampo4,ccampo5,ccampo7,ncampo9) values (" & nextId("temp") & ",'" & _
-                FormatDateTime(CDate(reader.Item("ddata_baixa")), DateFormat.LongTime) & "','Cheque compensado','" & Replace(reader.Item("cfantasia").ToString, "'", "''") & "'," & CvMoedaFB(reader.Item("nvalor_baixa").ToString) & _
-                ",'C','" & Replace(reader.Item("cdescricao").ToString, "'", "''") & "'," & CvMoedaFB(reader.Item("nvalor_Recebido").ToString) & ");"
-                executarSQL(instrucaoSQL)
-            End While
-            reader.Close()
+            ' This query selects by ddata_compensacao and ncompensado = 2, and it runs only when
+            ' nconsiderar_predatado_caixa is 0.
+            If config.nconsiderar_predatado_caixa = 0 Then
+                instrucaoSQL = "select nvalor_recebido,cdescricao,nvalor_baixa,cfantasia,ddata_baixa from cliente,conta_receber,baixa_conta_receber,forma_pagto where cliente.ncodigo = conta_receber.ncliente and conta_receber.ncodigo = baixa_conta_receber.nconta_receber and baixa_conta_receber.nforma_pagto = forma_pagto.ncodigo and " & _
+                                "ddata_compensacao between '" & CvDataFB(DTPicker1.Value.ToString) & " 00:00:00' and '" & CvDataFB(DTPicker1.Value.ToString) & " 23:59:59' and baixa_conta_receber.nconta=1 and forma_pagto.ncheque =1 and baixa_conta_receber.ncompensado=2"
+                If config.controlarCaixaPorUsuario Then
+                    instrucaoSQL = instrucaoSQL & " and nfuncionario_baixa = " & user.nCodigo
+                End If
+                reader = selecionarSQL(instrucaoSQL)
+                While reader.Read
+                    instrucaoSQL = "insert into temp (ncodigo,tcampo6,ccampo2,ccampo3,ncampo4,ccampo5,ccampo7,ncampo9) values (" & nextId("temp") & ",'" & _
+                    FormatDateTime(CDate(reader.Item("ddata_baixa")), DateFormat.LongTime) & "','Cheque compensado','" & Replace(reader.Item("cfantasia").ToString, "'", "''") & "'," & CvMoedaFB(reader.Item("nvalor_baixa").ToString) & _
+                    ",'C','" & Replace(reader.Item("cdescricao").ToString, "'", "''") & "'," & CvMoedaFB(reader.Item("nvalor_Recebido").ToString) & ");"
+                    executarSQL(instrucaoSQL)
+                End While
+                reader.Close()
+            End If
             ' PostgreSQL names an unaliased sum column "sum", and sum over no rows returns NULL,
             ' hence the DBNull check that falls back to 0.
             instrucaoSQL = "select sum(ncampo4) from temp where ccampo5 = 'C'"
@@ -204,6 +211,7 @@ Public Class FrmFechamentoCaixa
             ' back from Text2.
             analisarSaldoInicialDiaSeguinte()
             ProgressBar1.Value = 0
+            saldoCalculado = True
         Catch ex As Exception
             mostrarErro(ex)
             If reader IsNot Nothing Then
@@ -270,7 +278,7 @@ Public Class FrmFechamentoCaixa
             ' The statement is recalculated before printing so the report reads a fresh temp and
             ' the current Text2 value.
             calcula_saldo()
-            Call relatorioCaixa(DTPicker1.Value.ToString, Text2.Text)
+            If saldoCalculado Then Call relatorioCaixa(DTPicker1.Value.ToString, Text2.Text)
         End If
 
     End Sub
