@@ -100,7 +100,7 @@ Public Class FrmFechamentoVendaPrazo
                 Exit For
             Else
                 If Grid1.Rows.Item(ni).Cells(4).Value.ToString = config.formaDePagamentoCredito Then
-                    If VSaldoCliente < 0 Then
+                    If VSaldoCliente - CDbl(Grid1.Rows.Item(ni).Cells(2).Value) < 0 Then
                         analisarCredito = "O saldo credor do cliente não é suficiente para essa operação!"
                         Exit For
                     Else
@@ -296,7 +296,8 @@ Public Class FrmFechamentoVendaPrazo
                         If Grid1.Rows.Item(ni).Cells(0).Value.ToString = "" Then
                             Exit For
                         Else
-                            instrucaoSQL = "insert into conta_receber values(" & nextId("conta_receber") & "," & FrmVendas.Text14.Text & ",'" & Grid1.Rows.Item(ni).Cells(0).Value.ToString & "'," & CvMoedaFB(Grid1.Rows.Item(ni).Cells(2).Value.ToString) & ",0,'" & CvDataFB(Grid1.Rows.Item(ni).Cells(1).Value.ToString) & "',0,''," & _
+                            Dim codigoConta As String = nextId("conta_receber")
+                            instrucaoSQL = "insert into conta_receber values(" & codigoConta & "," & FrmVendas.Text14.Text & ",'" & Grid1.Rows.Item(ni).Cells(0).Value.ToString & "'," & CvMoedaFB(Grid1.Rows.Item(ni).Cells(2).Value.ToString) & ",0,'" & CvDataFB(Grid1.Rows.Item(ni).Cells(1).Value.ToString) & "',0,''," & _
                                 CvMoedaFB(Grid1.Rows.Item(ni).Cells(2).Value.ToString) & "," & FrmVendas.Text4.Text & ",'" & FrmVendas.Text14.Text & "'," & codigoFuncionario & ",'" & CvDataFB(FrmVendas.dataVenda) & "',null)"
                             executarSQL(instrucaoSQL)
                             If Grid1.Rows.Item(ni).Cells(3).Value.ToString = "Paga" Then
@@ -315,7 +316,7 @@ Public Class FrmFechamentoVendaPrazo
                                         baixa = 1
                                     End If
                                 End If
-                                realizarBaixa(codigoCliente, max("conta_receber"), valor, Grid1.Rows.Item(ni).Cells(2).Value.ToString, nativo, baixa, Grid1.Rows.Item(ni).Cells(4).Value.ToString, Grid1.Rows.Item(ni).Cells(7).Value.ToString, Grid1.Rows.Item(ni).Cells(6).Value.ToString, Grid1.Rows.Item(ni).Cells(5).Value.ToString, vencimento, data, valor, situacao)
+                                realizarBaixa(codigoCliente, codigoConta, valor, Grid1.Rows.Item(ni).Cells(2).Value.ToString, nativo, baixa, Grid1.Rows.Item(ni).Cells(4).Value.ToString, Grid1.Rows.Item(ni).Cells(7).Value.ToString, Grid1.Rows.Item(ni).Cells(6).Value.ToString, Grid1.Rows.Item(ni).Cells(5).Value.ToString, vencimento, data, valor, situacao)
                             End If
                         End If
                     Next
