@@ -79,12 +79,11 @@ Public Class FrmHistoricoPeca
                     statusDev = "Aguardando"
                 End If
 
-                ' Total prints nunitario as stored. With nqtde 3 and nunitario 10 it shows 10,00
-                ' rather than 30,00.
+                ' Total prints nunitario times nqtde. With nqtde 3 and nunitario 10 it shows 30,00.
                 Me.Text1.Text = Me.Text1.Text + vbCrLf + "Cliente: " + reader("cfantasia").ToString + _
                                                          " - Data: " + formatarData(reader("ddata").ToString) + _
                                                          " - Qtde: " + reader("nqtde").ToString + _
-                                                         " - Total: " + FormatCurrency(reader("nunitario"), 2) + _
+                                                         " - Total: " + FormatCurrency(reader("nunitario") * reader("nqtde"), 2) + _
                                                          " - Devolução: " + statusDev
             End While
             reader.Close()
