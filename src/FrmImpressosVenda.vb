@@ -115,7 +115,7 @@ Public Class FrmImpressosVenda
     Private Sub imprimirCarneToka()
         readerVenda = Nothing
         readerEstabelecimento = Nothing
-        Dim sw As StreamWriter
+        Dim sw As StreamWriter = Nothing
         Try
             sw = File.CreateText(nomeArquivoTemporario)
 
@@ -161,10 +161,10 @@ Public Class FrmImpressosVenda
                 sw.WriteLine("")
                 sw.WriteLine("")
                 sw.WriteLine("")
-                ' Each of these three values is written with WriteLine, so a line break follows
-                ' each one.
-                sw.WriteLine(Chr(29))
-                sw.WriteLine("V"c)
+                ' These three values are written together, and a line break follows only the
+                ' last one.
+                sw.Write(Chr(29))
+                sw.Write("V"c)
                 sw.WriteLine("1")
 
             End While
@@ -184,6 +184,10 @@ Public Class FrmImpressosVenda
         Catch ex As Exception
             mostrarErro(ex)
 
+            If sw IsNot Nothing Then
+                sw.Close()
+            End If
+
             If readerVenda IsNot Nothing Then
                 readerVenda.Close()
             End If
@@ -198,9 +202,9 @@ Public Class FrmImpressosVenda
 
     Private Sub imprimirCarneJeans()
         reader = Nothing
+        Dim sw As StreamWriter = Nothing
         Try
             Dim coluna As Integer
-            Dim sw As StreamWriter
             sw = File.CreateText(nomeArquivoTemporario)
             ' The configured margin plus two spaces starts every printed line.
             coluna = config.coluna_impressao_carne
@@ -301,6 +305,10 @@ Public Class FrmImpressosVenda
 
             If reader IsNot Nothing Then
                 reader.Close()
+            End If
+
+            If sw IsNot Nothing Then
+                sw.Close()
             End If
         End Try
     End Sub
@@ -467,7 +475,7 @@ Public Class FrmImpressosVenda
     Private Sub imprimirCarneNaTermica()
         readerVenda = Nothing
         readerEstabelecimento = Nothing
-        Dim sw As StreamWriter
+        Dim sw As StreamWriter = Nothing
 
         Try
             sw = File.CreateText(nomeArquivoTemporario)
@@ -555,6 +563,10 @@ Public Class FrmImpressosVenda
 
         Catch ex As Exception
             mostrarErro(ex)
+
+            If sw IsNot Nothing Then
+                sw.Close()
+            End If
 
             If readerVenda IsNot Nothing Then
                 readerVenda.Close()
