@@ -138,6 +138,11 @@ Public Class FrmLancamentoContasPagar
 
                         ' Existing installments are deleted before the rows are inserted again, so
                         ' saving an edited entry twice does not duplicate them.
+                        If Not binclusao Then
+                            If Not possuiPermissao("Movimentação", "Alterar contas a pagar") Then
+                                Exit Sub
+                            End If
+                        End If
                         InstrucaoSQL = "delete from conta_pagar_diverso where nentradacp = " & cEntrada
 
                         executarSQL(InstrucaoSQL)
@@ -148,13 +153,10 @@ Public Class FrmLancamentoContasPagar
                             ' condition, value, 0, document number. The stored value is the grid
                             ' total in Text8, which the earlier check matched to Text3. Single
                             ' quotes are doubled so the text stays inside its literal.
-                            Me.InstrucaoSQL = "insert into entradacp values (" & nextId("entradacp") & "," & cFornecedor & ", '" & CvDataFB(Text2.Text) & "','" & Replace(Me.Text4.Text, "'", "''") & "'," & cCondicao & "," & CvMoedaFB(Me.Text8.Text) & ",0,'" & Replace(Me.Text1.Text, "'", "''") & "');"
+                            Me.InstrucaoSQL = "insert into entradacp values (" & cEntrada & "," & cFornecedor & ", '" & CvDataFB(Text2.Text) & "','" & Replace(Me.Text4.Text, "'", "''") & "'," & cCondicao & "," & CvMoedaFB(Me.Text8.Text) & ",0,'" & Replace(Me.Text1.Text, "'", "''") & "');"
 
                         Else
 
-                            If Not possuiPermissao("Movimentação", "Alterar contas a pagar") Then
-                                Exit Sub
-                            End If
                             ' ELSE UPDATE
                             InstrucaoSQL = "update entradacp set nfornecedor = " & cFornecedor & ",ncondicao_pagto = " & cCondicao & ",nvalor = " & CvMoedaFB(Me.Text8.Text) & ",chistorico = '" & Replace(Me.Text4.Text, "'", "''") & "',cnumero_documento = '" & Replace(Me.Text1.Text, "'", "''") & "' " & " where ncodigo = " & cEntrada
 
@@ -260,6 +262,7 @@ Public Class FrmLancamentoContasPagar
 
             readerTipoDocumento = selecionarSQL(InstrucaoSQL)
 
+            Me.List1.Items.Clear()
             Do While readerTipoDocumento.Read()
 
                 Me.List1.Items.Add(readerTipoDocumento("cdescricao").ToString)
