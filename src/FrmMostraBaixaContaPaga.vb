@@ -29,9 +29,9 @@ Public Class FrmMostraBaixaContaPaga
                 If MsgBox("Deseja realmente excluir essa baixa?", MsgBoxStyle.YesNo, "Controle de lojas") = MsgBoxResult.Yes Then
 
 
-                    ' The table is picked from FrmContasPagar's current row, column 8, the same
-                    ' test mostra_dados makes when ctipo_conta is "A PAGAR".
-                    If FrmContasPagar.Grid1.CurrentRow.Cells(8).Value.ToString = "DIVERSO" Then
+                    ' The table is picked by the same test mostra_dados makes: FrmContasPagar's
+                    ' current row, column 8, when ctipo_conta is "A PAGAR", else FrmContasPagas's, column 1.
+                    If (ctipo_conta = "A PAGAR" AndAlso FrmContasPagar.Grid1.CurrentRow.Cells(8).Value.ToString = "DIVERSO") OrElse (ctipo_conta <> "A PAGAR" AndAlso FrmContasPagas.Grid1.CurrentRow.Cells(1).Value.ToString = "DIVERSO") Then
 
                         instrucaoSQL = "delete from baixa_conta_pagar_diverso where ncodigo = " & CLng(Grid1.CurrentRow.Cells(0).Value.ToString)
 
