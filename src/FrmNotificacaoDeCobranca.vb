@@ -15,6 +15,9 @@ Public Class FrmNotificacaoDeCobranca
 
     Private vetorParcelas() As String
 
+    ' Set by conta_notificada when a link insert fails.
+    Private falhaParcelas As Boolean
+
     Private reader As System.Data.Common.DbDataReader
     Private readerConta As System.Data.Common.DbDataReader
 
@@ -39,6 +42,9 @@ Public Class FrmNotificacaoDeCobranca
                     ' Links are written after the notice row and use Text1.Text as the notice
                     ' code.
                     Me.conta_notificada()
+                    If Me.falhaParcelas Then
+                        Exit Sub
+                    End If
                 Else
                     ' Only edits are checked for permission. When it is refused, the form stays
                     ' open.
@@ -56,8 +62,8 @@ Public Class FrmNotificacaoDeCobranca
                     executarSQL(Me.instrucaoSQL)
                 End If
 
-                ' Reached only when validation passes and no exception occurred, so on failure the
-                ' form stays open with its data.
+                ' Reached only when validation passes, no exception occurred and every link was
+                ' inserted, so on failure the form stays open with its data.
                 Me.Close()
             End If
 
@@ -98,6 +104,7 @@ Public Class FrmNotificacaoDeCobranca
     ''' the loop, and rows already inserted remain.
     ''' </summary>
     Public Sub conta_notificada()
+        Me.falhaParcelas = False
         Try
             Try
                 For ni = 0 To Me.vetorParcelas.Length - 1
@@ -111,9 +118,11 @@ Public Class FrmNotificacaoDeCobranca
                 Next
 
             Catch ex1 As Exception
+                Me.falhaParcelas = True
                 mostrarErro(ex1)
             End Try
         Catch ex As Exception
+            Me.falhaParcelas = True
             mostrarErro(ex)
         End Try
     End Sub
