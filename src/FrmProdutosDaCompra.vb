@@ -116,6 +116,7 @@ Public Class FrmProdutosDaCompra
                 MsgBox("Cadastre as peças!", vbInformation + vbOKOnly, "Controle de lojas")
             End If
         Catch ex As Exception
+            mostrarErro(ex)
             Try
                 instrucaoSQL = "ALTER TABLE item_da_compra ENABLE TRIGGER item_compra_estoque_insert"
                 executarSQL(instrucaoSQL)
