@@ -96,7 +96,7 @@ Public Class FrmReparcelamentoContas
 
                 instrucaoSQL = "insert into " &
                                 "reparcelamento(ncodigo,ddata,nvalor,cobs,cusuario,ntaxa,cregime,ncliente) " &
-                                "values (" & nmr_parcelamento & ",'" & CvDataFB(Text2.Text) & " " & TimeOfDay & "'," & CvMoedaFB(Text8.Text) & ",'" & Text4.Text.Replace("'", "''") & "','" & user.cNome & "'," & CvMoedaFB(Text13.Text) & ",'" & regime & "'," & FrmFichaDoCliente.Text1.Text & "); "
+                                "values (" & nmr_parcelamento & ",'" & CvDataFB(Text2.Text) & " " & TimeOfDay & "'," & CvMoedaFB(Text8.Text) & ",'" & Text4.Text.Replace("'", "''") & "','" & user.cNome.Replace("'", "''") & "'," & CvMoedaFB(Text13.Text) & ",'" & regime & "'," & FrmFichaDoCliente.Text1.Text & "); "
                 executarSQL(instrucaoSQL)
 
                 'verificar se uma conta foi marcada para entrar no parcelamento
