@@ -6,6 +6,7 @@ Public Class FrmVendas
 
     Private instrucaoSQL As String
     Private satEmitido As Boolean
+    Private codigoItemEdicao As String
 
     Private readerCliente, readerVenda, readerAutorizado, readerItemVenda, readerProduto, readerFuncionario As System.Data.Common.DbDataReader
 
@@ -345,6 +346,7 @@ Public Class FrmVendas
     Private Sub Grid1_DblClick(eventSender As System.Object, eventArgs As System.EventArgs) Handles Grid1.DoubleClick
         If Grid1.CurrentRow.Cells(0).Value.ToString <> "" Then
             inclusaoItem = False
+            codigoItemEdicao = Grid1.CurrentRow.Cells(0).Value.ToString
             Text10.Text = Grid1.CurrentRow.Cells(7).Value.ToString
             Text3.Text = Grid1.CurrentRow.Cells(2).Value.ToString
             Text2.Text = Grid1.CurrentRow.Cells(3).Value.ToString
@@ -497,7 +499,7 @@ Public Class FrmVendas
                             If inclusaoItem Then
                                 instrucaoSQL = "insert into item_da_venda values(" & nextId("item_da_venda") & "," & Text14.Text & "," & Text10.Text & "," & CvMoedaFB(Text3.Text) & "," & CvMoedaFB(Text2.Text) & "," & CvMoedaFB(CDbl(Text3.Text) * CDbl(Text2.Text)) & ",0,(select ncodigo from funcionario where cnome = '" & Replace(Combo1.Text, "'", "''") & "'),null,'N',0,0,0)"
                             Else
-                                instrucaoSQL = "update item_da_venda set nqtde = " & CvMoedaFB(Text3.Text) & ", nunitario = " & CvMoedaFB(Text2.Text) & ",ntotal = " & CvMoedaFB(CDbl(Text3.Text) * CDbl(Text2.Text)) & ",nfuncionario =(select ncodigo from funcionario where cnome = '" & Replace(Combo1.Text, "'", "''") & "') where ncodigo = " & Grid1.CurrentRow.Cells(0).Value.ToString
+                                instrucaoSQL = "update item_da_venda set nqtde = " & CvMoedaFB(Text3.Text) & ", nunitario = " & CvMoedaFB(Text2.Text) & ",ntotal = " & CvMoedaFB(CDbl(Text3.Text) * CDbl(Text2.Text)) & ",nfuncionario =(select ncodigo from funcionario where cnome = '" & Replace(Combo1.Text, "'", "''") & "') where ncodigo = " & codigoItemEdicao
                             End If
                             ModuloDataBase.executarSQL(instrucaoSQL)
                             mostra_dados()
