@@ -60,7 +60,7 @@ Public Module ModuloExtenso
 
             Else
 
-                ' A group of exactly 1 or 100 takes the singular scale word, and 100 becomes "Cem"
+                ' A group of exactly 1 takes the singular scale word, and 100 becomes "Cem"
                 ' instead of "Cento"; e.g. 1000 gives "Um Mil".
                 If Numero = 1 Then
 
@@ -70,7 +70,7 @@ Public Module ModuloExtenso
 
                     If Numero = 100 Then
 
-                        strNumero = "Cem" & strMilhar(((18 - lngCount) \ 3))
+                        strNumero = "Cem" & strMilhao(((18 - lngCount) \ 3))
 
                     Else
 
@@ -137,6 +137,7 @@ Public Module ModuloExtenso
             strNumero = extenso(Numero, "Centavos", "Centavo")
 
             If Extenso <> "" Then Extenso = Extenso & " e "
+            If Extenso = "" And strNeg = True Then Extenso = "Menos "
             Extenso = Extenso & strNumero
         End If
     End Function
