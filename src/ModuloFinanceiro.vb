@@ -23,7 +23,7 @@ Module ModuloFinanceiro
                     executarSQL(sql)
 
                     drBaixa = selecionarSQL("select * from baixa_conta_receber where nconta_receber =" + drContasReceber("ncodigo").ToString() + " order by ncodigo")
-                    If drBaixa.Read() Then
+                    While drBaixa.Read()
                         'aqui somente aconteceu baixa parcial porque terminaram todas as parcelas na tabela de recebimentos por isso nao tem campo npago no select
                         sql = "insert into situacao_conta_fechamento_venda values (" & _
                             nextId("situacao_conta_fechamento_venda") & "," & _
@@ -32,7 +32,7 @@ Module ModuloFinanceiro
                             CvMoedaFB(drBaixa("nvalor_baixa").ToString()) & "," & _
                             drBaixa("nforma_pagto").ToString() & ")"
                         executarSQL(sql)
-                    End If
+                    End While
                     drBaixa.Close()
                 ElseIf CInt(drContasReceber("npago")) = 1 Then
                     'conta paga
@@ -505,6 +505,7 @@ Module ModuloFinanceiro
         valor = getSaldoCredorCliente(codigoCliente)
         If valor > 0 Then
             label.Text = "Esse cliente possui saldo credor de " & FormatCurrency(valor, 2)
+            imagem.Visible = True
             Return True
         Else
             label.Text = ""
@@ -527,7 +528,7 @@ Module ModuloFinanceiro
                 MsgBox("Essa venda não pode ser excluida porque existem devoluções feitas para ela!", MsgBoxStyle.Information, "Controle de lojas")
                 Return False
             Else
-                removerContasReceberDaVenda(codigoVenda) 'Remover todas as parcelas da venda
+                If Not removerContasReceberDaVenda(codigoVenda) Then Return False 'Remover todas as parcelas da venda
                 executarSQL("delete from venda where ncodigo = " + codigoVenda)
                 Return True
             End If
