@@ -316,6 +316,7 @@ Public Module ModuloGeradorXmlSAT
         Catch ex As Exception
             ModuloValidacoes.mostrarErro(ex)
             If consulta IsNot Nothing Then consulta.Close
+            Throw ex
         End Try
     End Sub
 
@@ -338,11 +339,13 @@ Public Module ModuloGeradorXmlSAT
         Catch ex As Exception
             ModuloValidacoes.mostrarErro(ex)
             If consulta IsNot Nothing Then consulta.Close
+            Throw ex
         End Try
     End Sub
 
     Private Sub carregarVariaveisDestinatario()
         Dim consulta as Common.DbDataReader = nothing
+        razaoSocialDestinatario = ""
 
         Try
             consulta = ModuloDataBase.selecionarSQL("select cliente.ncodigo, cliente.nfisica_juridica, cliente.crazao, cliente.cfantasia from venda, cliente where venda.ncodigo = " + codigoVenda + " and venda.ncliente = cliente.ncodigo")
@@ -425,6 +428,7 @@ Public Module ModuloGeradorXmlSAT
         Catch ex As Exception
             ModuloValidacoes.mostrarErro(ex)
             If consulta IsNot Nothing Then consulta.Close
+            Throw ex
         End Try
     End Sub
 
@@ -441,6 +445,7 @@ Public Module ModuloGeradorXmlSAT
         Catch ex As Exception
             ModuloValidacoes.mostrarErro(ex)
             If consulta IsNot Nothing Then consulta.Close
+            Throw ex
         End Try
     End Sub
 
