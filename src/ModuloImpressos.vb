@@ -315,9 +315,10 @@ Module ModuloImpressos
 
         Dim dr As Common.DbDataReader = Nothing
         Dim tempo As String = Environment.CurrentDirectory + "\imp.txt"
+        Dim sWriter As IO.StreamWriter = Nothing
         Try
 
-            Dim sWriter As IO.StreamWriter = IO.File.CreateText(tempo)
+            sWriter = IO.File.CreateText(tempo)
 
             ' Only the first row of the cidade/estabelecimento join is used. The header and the
             ' place name in the closing line both come from it.
@@ -384,6 +385,7 @@ Module ModuloImpressos
             Call mostrarErro(ex)
             ' dr starts as Nothing, so this check also covers a failure before the query returns.
             If dr IsNot Nothing Then dr.Close()
+            If sWriter IsNot Nothing Then sWriter.Close()
 
         End Try
 
