@@ -40,8 +40,8 @@ Partial Module ModuloRelatoriosMovimentacao
                                         "(select sum(ic.ntotal) from compra cp,item_da_compra ic,peca pc,produto pt where cp.ddata between '" & CvDataFB(d1) & "' and '" & CvDataFB(d2) & "' and cp.ncodigo = ic.ncompra and ic.npeca = pc.ncodigo and pc.nproduto = pt.ncodigo and pt.nmarca = marca.ncodigo and pt.ncolecao = " & CLng(codigoColecao) & ") as totalCompra, " & _
                                         "(select sum(iv.nqtde) from venda vd,item_da_venda iv,peca pc,produto pt where cdevolucao = 'N' and vd.ddata between '" & CvDataFB(d1) & "' and '" & CvDataFB(d2) & "' and vd.ncodigo = iv.nvenda and iv.npeca = pc.ncodigo and pc.nproduto = pt.ncodigo and pt.nmarca = marca.ncodigo and pt.ncolecao = " & CLng(codigoColecao) & ") as qtdeVenda, " & _
                                         "(select sum(iv.nbase_comissao) from venda vd,item_da_venda iv,peca pc,produto pt where cdevolucao = 'N' and vd.ddata between '" & CvDataFB(d1) & "' and '" & CvDataFB(d2) & "' and vd.ncodigo = iv.nvenda and iv.npeca = pc.ncodigo and pc.nproduto = pt.ncodigo and pt.nmarca = marca.ncodigo and pt.ncolecao = " & CLng(codigoColecao) & ") as totalVenda, " & _
-                                        "(select sum(nqtde_atual) from peca,produto where produto.ncodigo = peca.nproduto and produto.nmarca = marca.ncodigo) as estoqueAtual, " & _
-                                        "(select sum(nqtde_atual * npreco_custo) from peca,produto where produto.nCodigo = peca.nproduto and nmarca = marca.ncodigo) as total " & _
+                                        "(select sum(nqtde_atual) from peca,produto where produto.ncodigo = peca.nproduto and produto.nmarca = marca.ncodigo and produto.ncolecao = " & CLng(codigoColecao) & ") as estoqueAtual, " & _
+                                        "(select sum(nqtde_atual * npreco_custo) from peca,produto where produto.nCodigo = peca.nproduto and nmarca = marca.ncodigo and produto.ncolecao = " & CLng(codigoColecao) & ") as total " & _
                                     " from marca order by cnome")
 
             Dim html As New System.Text.StringBuilder
