@@ -304,17 +304,17 @@ Partial Public Module ModuloRelatoriosMovimentacao
     ''' Returns the image file for a value, using the thresholds set in
     ''' relatorioAnaliseVendaVendedor. The checks run in order and the first match wins, so a value
     ''' at or below tetoPessimo is always pessimo.bmp, even if the ruim range also covers it. A
-    ''' value that falls in none of the first three ranges gets otimo.bmp. That includes a value
-    ''' above tetoPessimo but below baseRuim.
+    ''' value that falls between one range's ceiling and the next range's base gets the lower
+    ''' rating, so only a value above tetoBom and at or above baseOtimo gets otimo.bmp.
     ''' </summary>
     Private Function analiseValor(ByVal val As Double) As String
         Dim imagem As String
 
-        If val <= tetoPessimo Then
+        If val <= tetoPessimo Or val < baseRuim Then
             imagem = "pessimo.bmp"
-        ElseIf val >= baseRuim And val <= tetoRuim Then
+        ElseIf val <= tetoRuim Or val < baseBom Then
             imagem = "ruim.bmp"
-        ElseIf val >= baseBom And val <= tetoBom Then
+        ElseIf val <= tetoBom Or val < baseOtimo Then
             imagem = "bom.bmp"
         Else
             imagem = "otimo.bmp"
