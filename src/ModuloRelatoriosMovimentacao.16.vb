@@ -39,7 +39,7 @@ Public Module ModuloRelatoriosMovimentacao
                                "and peca.nproduto = produto.ncodigo " +
                                "and produto.ncolecao = colecao.ncodigo " +
                                "group by funcionario.ncodigo, funcionario.cnome, colecao.cnome " +
-                               "order by funcionario.cnome, colecao.cnome")
+                               "order by funcionario.cnome, funcionario.ncodigo, colecao.cnome")
 
 
             sb.AppendLine("<html>")
@@ -126,7 +126,7 @@ Public Module ModuloRelatoriosMovimentacao
                         ' Rows with the same ncodigo belong to one employee, so the loop goes
                         ' straight on and adds the next collection. Subtotals need all of an
                         ' employee's rows to arrive in a row. The query sorts by employee name,
-                        ' not by code.
+                        ' then by code.
                         If dr("ncodigo").ToString = idAnterior Then
                             Continue Do
                         End If
