@@ -515,7 +515,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
 
             relatorio.AppendLine("<html>")
             relatorio.AppendLine("	<head>")
-            relatorio.AppendLine("		<title>Relatório de grupos cadastrados</title>")
+            relatorio.AppendLine("		<title>Contatos com clientes</title>")
             relatorio.AppendLine("		<meta http-equiv='Content-Type' content='text/html; charset=ISO-8859-1'>")
             relatorio.AppendLine(getEstilo())
             relatorio.AppendLine("	</head>")
