@@ -51,7 +51,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
                                                     "and peca.ncodigo = item_da_venda.npeca " & _
                                                     "and item_da_venda.nvenda = venda.ncodigo " & _
                                                     "group by subgrupo.ncodigo, subgrupo.cdescricao, peca.ctamanho " & _
-                                                    "order by subgrupo.cdescricao, peca.ctamanho")
+                                                    "order by subgrupo.cdescricao, subgrupo.ncodigo, peca.ctamanho")
 
             Dim html As New System.Text.StringBuilder
             html.AppendLine("<html>")
