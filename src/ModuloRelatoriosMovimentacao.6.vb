@@ -289,7 +289,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
                 Relatorio.AppendLine(vbTab & vbTab & "<tr>")
                 Relatorio.AppendLine(vbTab & vbTab & vbTab & "<td align='left'>")
                 ' The description fields are joined with " \ " into the single PEÇA column.
-                Relatorio.AppendLine(oDadosVenda.Item("cdescricao").ToString() & " \ " & oDadosVenda.Item("cnome").ToString() & " \ " & oDadosVenda.Item("cmodelo").ToString() & " \ " & oDadosVenda.Item("ccor").ToString() & " \ " & oDadosVenda.Item("ccor").ToString() & " \ " & oDadosVenda.Item("ctamanho").ToString())
+                Relatorio.AppendLine(oDadosVenda.Item("cdescricao").ToString() & " \ " & oDadosVenda.Item("cnome").ToString() & " \ " & oDadosVenda.Item("cmodelo").ToString() & " \ " & oDadosVenda.Item("ccor").ToString() & " \ " & oDadosVenda.Item("cidentificacao").ToString() & " \ " & oDadosVenda.Item("ctamanho").ToString())
                 Relatorio.AppendLine(vbTab & vbTab & vbTab & "</td>")
 
                 Relatorio.AppendLine(vbTab & vbTab & vbTab & "<td align='center'>")
@@ -365,9 +365,9 @@ Partial Public Module ModuloRelatoriosMovimentacao
         ' Declared outside the Try so the Catch block can close them.
         Dim OitensDaProva As DbDataReader = Nothing
         Dim oDadosCondicional As DbDataReader = Nothing
+        Dim oDadosPrflo As DbDataReader = Nothing
 
         Try
-            Dim oDadosPrflo As DbDataReader
             Dim Relatorio As StringBuilder
             Dim dialogfinal As String
             Dim quantidade As Double
@@ -500,7 +500,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
             While (OitensDaProva.Read())
                 Relatorio.AppendLine(vbTab & vbTab & "<tr>")
                 Relatorio.AppendLine(vbTab & vbTab & vbTab & "<td align='left'>")
-                Relatorio.AppendLine(OitensDaProva.Item("creferencia").ToString() & " \ " & OitensDaProva.Item("cidentificacao").ToString() & " \ " & OitensDaProva.Item("cdescricao").ToString() & " \ " & OitensDaProva.Item("cnome").ToString() & " \ " & OitensDaProva.Item("cmodelo").ToString() & " \ " & OitensDaProva.Item("ccor").ToString() & " \ " & OitensDaProva.Item("ccor").ToString() & " \ " & OitensDaProva.Item("ctamanho").ToString())
+                Relatorio.AppendLine(OitensDaProva.Item("creferencia").ToString() & " \ " & OitensDaProva.Item("cidentificacao").ToString() & " \ " & OitensDaProva.Item("cdescricao").ToString() & " \ " & OitensDaProva.Item("cnome").ToString() & " \ " & OitensDaProva.Item("cmodelo").ToString() & " \ " & OitensDaProva.Item("ccor").ToString() & " \ " & OitensDaProva.Item("ctamanho").ToString())
                 Relatorio.AppendLine(vbTab & vbTab & vbTab & "</td>")
 
                 ' Any nonzero value prints "Sim"; only 0 prints "Não".
@@ -599,6 +599,10 @@ Partial Public Module ModuloRelatoriosMovimentacao
 
             If oDadosCondicional IsNot Nothing Then
                 oDadosCondicional.Close()
+            End If
+
+            If oDadosPrflo IsNot Nothing Then
+                oDadosPrflo.Close()
             End If
         End Try
     End Sub
