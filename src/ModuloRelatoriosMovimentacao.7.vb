@@ -81,7 +81,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
             sb.AppendLine("				text-align: center;")
             sb.AppendLine("				width: 15%;")
             sb.AppendLine("			}")
-            sb.AppendLine("	    </style")
+            sb.AppendLine("	    </style>")
             sb.AppendLine("	</head>")
             sb.AppendLine("<body>")
 
@@ -162,7 +162,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
                 For ni = 1 To QTD_LINHAS Step 1
                     estilo = ""
                     If drProdutos.Read = True Then
-                        observacao = drProdutos("cdescricao").ToString & " \ " & drProdutos("cnome").ToString & " \ " & drProdutos("cmodelo").ToString & " \ " & drProdutos("ccor").ToString & " \ " & drProdutos("ccor").ToString & " \ " & drProdutos("ctamanho").ToString
+                        observacao = drProdutos("cdescricao").ToString & " \ " & drProdutos("cnome").ToString & " \ " & drProdutos("cmodelo").ToString & " \ " & drProdutos("ccor").ToString & " \ " & drProdutos("cidentificacao").ToString & " \ " & drProdutos("ctamanho").ToString
                         ' FormatCurrency uses the currency format of the current culture.
                         valor = FormatCurrency(drProdutos("ntotal"), 2)
                         TOTAL_PECAS += CDbl(drProdutos("nqtde"))
