@@ -20,12 +20,16 @@ Public Module ModuloUteisSAT
     Private Declare Function GetProcAddress Lib "kernel32.dll" (ByVal hModule As IntPtr, ByVal procedureName As String) As IntPtr
 
     ''' <summary>
-    ''' Used together with PtrToStringUni on the DLL's byte string. Each UTF-16 char holds two of
-    ''' the returned bytes, and GetBytes lays them out again in order (little-endian) before they
-    ''' are decoded as UTF-8.
+    ''' Reads the DLL's zero-terminated byte string up to its terminator and decodes it as UTF-8.
     ''' </summary>
-    Private Function UnicodeToUTF(ByVal text As String) As String
-        Return Encoding.UTF8.GetString(Encoding.Unicode.GetBytes(text))
+    Private Function lerRetornoUTF8(ByVal ptr As IntPtr) As String
+        Dim tamanho As Integer = 0
+        While Marshal.ReadByte(ptr, tamanho) <> 0
+            tamanho += 1
+        End While
+        Dim bytes(tamanho - 1) As Byte
+        Marshal.Copy(ptr, bytes, 0, tamanho)
+        Return Encoding.UTF8.GetString(bytes)
     End Function
 
     'funcao ConsultarStatusOperacional ( const numeroSessao: Integer; const codigoDeAtivacao: AnsiString): PAnsiChar
@@ -57,7 +61,7 @@ Public Module ModuloUteisSAT
         numeroSessao = getNumeroSessao()
         chamadaFuncao = GetProcAddress(ptrDLL, "ConsultarStatusOperacional")
         ' Field 1 is the second pipe-separated field, so "123|10000|..." yields "10000".
-        Dim retorno As String = getCampo(UnicodeToUTF(Marshal.PtrToStringUni(CType(Marshal.GetDelegateForFunctionPointer(chamadaFuncao, GetType(ConsultarStatusOperacional)), ConsultarStatusOperacional).Invoke(numeroSessao, codigoDeAtivacao))), 1)
+        Dim retorno As String = getCampo(lerRetornoUTF8(CType(Marshal.GetDelegateForFunctionPointer(chamadaFuncao, GetType(ConsultarStatusOperacional)), ConsultarStatusOperacional).Invoke(numeroSessao, codigoDeAtivacao)), 1)
         Return "10000".Equals(retorno)
     End Function
 
@@ -67,13 +71,13 @@ Public Module ModuloUteisSAT
     Public Function enviarDados(ByVal dadosDaVenda As String) As String
         numeroSessao = getNumeroSessao()
         chamadaFuncao = GetProcAddress(ptrDLL, "EnviarDadosVenda")
-        Return UnicodeToUTF(Marshal.PtrToStringUni(CType(Marshal.GetDelegateForFunctionPointer(chamadaFuncao, GetType(EnviarDadosVenda)), EnviarDadosVenda).Invoke(numeroSessao, codigoDeAtivacao, dadosDaVenda)))
+        Return lerRetornoUTF8(CType(Marshal.GetDelegateForFunctionPointer(chamadaFuncao, GetType(EnviarDadosVenda)), EnviarDadosVenda).Invoke(numeroSessao, codigoDeAtivacao, dadosDaVenda))
     End Function
 
     Public Function enviarDadosCancelamento(ByVal chave As String, ByVal dadosCancelamento As String) As String
         numeroSessao = getNumeroSessao()
         chamadaFuncao = GetProcAddress(ptrDLL, "CancelarUltimaVenda")
-        Return UnicodeToUTF(Marshal.PtrToStringUni(CType(Marshal.GetDelegateForFunctionPointer(chamadaFuncao, GetType(CancelarUltimaVenda)), CancelarUltimaVenda).Invoke(numeroSessao, codigoDeAtivacao, chave, dadosCancelamento)))
+        Return lerRetornoUTF8(CType(Marshal.GetDelegateForFunctionPointer(chamadaFuncao, GetType(CancelarUltimaVenda)), CancelarUltimaVenda).Invoke(numeroSessao, codigoDeAtivacao, chave, dadosCancelamento))
     End Function
 
     Public Function isVendaRealizadaComSucesso(ByVal retornoSat As String) As Boolean

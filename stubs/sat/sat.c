@@ -3,10 +3,7 @@
  * sat.dll (a Linux shared object under the name config row 65 must end with), it exports the three
  * functions ModuloUteisSAT calls through its delegates. Those carry no calling-convention attribute
  * (Winapi: stdcall on 32-bit x86, the one native convention elsewhere) and marshal their strings as
- * ANSI (UTF-8 under Mono). The reply is read with Marshal.PtrToStringUni and then UnicodeToUTF, so
- * it must be UTF-8 bytes of even length ending in two NUL bytes: an odd length gets a trailing "|"
- * (an empty field past those the program reads). Its text stays off bytes 0xD8-0xDF at odd offsets,
- * which would make lone UTF-16 surrogates.
+ * ANSI (UTF-8 under Mono). The reply is a NUL-terminated UTF-8 string.
  *
  * Replies, pipe-separated as the program reads them (getCampo, ModuloExtratoSAT):
  *   status: session|10000|message|cod|SEFAZ message|serial number
@@ -29,13 +26,6 @@
 
 #define SERIE "900000001"
 static char *resposta;
-
-/* Pads the reply in r (n bytes) to an even length and ends it with NUL bytes. */
-static const char *terminar(char *r, int n) {
-    if (n % 2) r[n++] = '|';
-    r[n] = r[n + 1] = r[n + 2] = 0;
-    return r;
-}
 
 /* Copies into out the text of the first <tag> found after "depois" in xml, or "". */
 static void campo(const char *xml, const char *depois, const char *tag, char *out, size_t n) {
@@ -118,17 +108,18 @@ static const char *responder(int sessao, const char *codigo, const char *mensage
     free(resposta);
     resposta = malloc(strlen(b64) + 1024);
     char *assinatura = base64(k);
-    int n = sprintf(resposta, "%d|%s|0000|%s|0000|Ambiente de testes: CF-e sem valor fiscal|%s|%s|CFe%s|%s|%s|%s",
+    sprintf(resposta, "%d|%s|0000|%s|0000|Ambiente de testes: CF-e sem valor fiscal|%s|%s|CFe%s|%s|%s|%s",
                     sessao, codigo, mensagem, b64, hora, k, valor, cpf, assinatura);
     free(b64);
     free(assinatura);
     free(xml);
-    return terminar(resposta, n);
+    return resposta;
 }
 
 API const char *ConsultarStatusOperacional(int numeroSessao, const char *codigoDeAtivacao) {
     static char r[128];
-    return terminar(r, snprintf(r, sizeof r, "%d|10000|Resposta com Sucesso.|0000||%s", numeroSessao, SERIE));
+    snprintf(r, sizeof r, "%d|10000|Resposta com Sucesso.|0000||%s", numeroSessao, SERIE);
+    return r;
 }
 
 API const char *EnviarDadosVenda(int numeroSessao, const char *codigoDeAtivacao, const char *dadosVenda) {
@@ -147,7 +138,8 @@ API const char *CancelarUltimaVenda(int numeroSessao, const char *codigoDeAtivac
     if (f) { if (fscanf(f, "%47s %19s", ultima, valor) != 2) ultima[0] = 0; fclose(f); }
     if (strcmp(ultima, chave) != 0) {
         static char r[128];
-        return terminar(r, snprintf(r, sizeof r, "%d|07007|1999|Erro: CF-e não é o último emitido.|0000||", numeroSessao));
+        snprintf(r, sizeof r, "%d|07007|1999|Erro: CF-e não é o último emitido.|0000||", numeroSessao);
+        return r;
     }
     snprintf(cnpj, sizeof cnpj, "%.14s", chave + 9);
     const char *r = responder(numeroSessao, "07000", "Cupom cancelado com sucesso + conteúdo CF-e-SAT cancelado.", strdup(dadosCancelamento), cnpj, valor);
