@@ -67,7 +67,7 @@ Partial Class FrmMostraObsBaixaConta
         'Command1
         '
         Me.Command1.BackColor = System.Drawing.SystemColors.Control
-        Me.Command1.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Command1.DialogResult = System.Windows.Forms.DialogResult.None
         Me.Command1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Command1.Location = New System.Drawing.Point(332, 135)
         Me.Command1.Name = "Command1"

@@ -37,7 +37,7 @@ Partial Class FrmMostraObs
         'Command1
         '
         Me.Command1.BackColor = System.Drawing.SystemColors.Control
-        Me.Command1.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Command1.DialogResult = System.Windows.Forms.DialogResult.None
         Me.Command1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Command1.Location = New System.Drawing.Point(332, 105)
         Me.Command1.Name = "Command1"
