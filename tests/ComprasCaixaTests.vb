@@ -106,6 +106,22 @@ Public Class ComprasCaixaTests
         Assert.Equal({"O valor do parcelamento não confere com o valor do documento!"}, clicar(principal.menuIncluirLanctoContasPagar, New Roteiro().Quando("FrmLancamentoContasPagar", lancamento)))
         Assert.Equal("100.00", valor("select sum(c.nvalor_parcela)::text from conta_pagar_diverso c join entradacp e on e.ncodigo = c.nentradacp where e.cnumero_documento = 'CP-CONTAS'"))
 
+        ' Without the right to change payables, saving the opened entry keeps its instalments.
+        BancoDeTeste.consultar("delete from permissao where nfuncionario = 1 and nprocesso = (select ncodigo from processo where cnome = 'Alterar contas a pagar')")
+        Try
+            Assert.Equal({"Você não possui permissão para esta opção." & vbNewLine & "Módulo: Movimentação" & vbNewLine & "Recurso: Alterar contas a pagar"}, clicar(principal.menuLocalizarLanctoContaPagar, New Roteiro().Quando("FrmLocalizaContaPagar", Sub(j)
+                digitar(j, "Text1", "CP-CONTAS")
+                apertar(j, "CmdOk")
+                j.Close()
+            End Sub).Quando("FrmLancamentoContasPagar", Sub(j)
+                apertar(j, "CmdOk")
+                j.Close()
+            End Sub)))
+        Finally
+            BancoDeTeste.consultar("insert into permissao select 1, ncodigo from processo where cnome = 'Alterar contas a pagar'")
+        End Try
+        Assert.Equal("100.00", valor("select sum(c.nvalor_parcela)::text from conta_pagar_diverso c join entradacp e on e.ncodigo = c.nentradacp where e.cnumero_documento = 'CP-CONTAS'"))
+
         Dim baixas As Integer = 0
         Dim saldos As New List(Of String), restou As New List(Of String)
         Dim mensagens = clicar(principal.menuContasPagar, New Roteiro().Quando("FrmContasPagar", Sub(j)
@@ -200,6 +216,20 @@ Public Class ComprasCaixaTests
         Dim depois = saldosDoCaixa()
         Assert.Equal(antes(0) + 100, depois(0))
         Assert.Equal(antes(1) + 100, depois(1))
+
+        ' A cheque received and cleared today enters the closing once when pre-dated receipts count.
+        Dim cliente = inserir("cliente", "cfantasia, ncidade", "'Cliente Do Cheque', 1")
+        Dim cheque = inserir("forma_pagto", "cdescricao, ncheque", "'Cheque Do Caixa', 1")
+        Dim parcela = inserir("conta_receber", "nvalor, ncliente, dvencimento", "70, " & cliente & ", current_date")
+        inserir("baixa_conta_receber", "nconta_receber, nvalor_baixa, nforma_pagto, ddata_baixa, ddata_compensacao, nconta, ncompensado, nvalor_recebido", parcela & ", 70, " & cheque & ", now(), now(), 1, 2, 70")
+        BancoDeTeste.consultar("update config set cvalor = 'Sim' where ncodigo = 18")
+        carregarParametrosUsuario()
+        Try
+            Assert.Equal(depois(1) + 70, saldosDoCaixa()(1))
+        Finally
+            BancoDeTeste.consultar("update config set cvalor = 'Não' where ncodigo = 18")
+            carregarParametrosUsuario()
+        End Try
 
         ' The bank side of the transfer waits for the reconciliation.
         Dim resumo As New List(Of String)

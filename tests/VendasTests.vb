@@ -37,6 +37,7 @@ Public Class VendasTests
         Dim cliente = inserir("cliente", "cfantasia, ncidade", "'Cliente Da Venda', 1")
         Dim a = peca("VENDA-A", 5, 100), b = peca("VENDA-B", 5, 50), semEstoque = peca("VENDA-C", 0, 10)
         inserir("condicao_pagto", "cdescricao, ncorrecao, nsituacao", "'30\60', 0, 0")
+        inserir("funcionario", "cnome", "'Vendedora Da Edicao'")
         Dim impressos = 0, itens As New List(Of String)
         Dim vender = Function(condicao As String) fecharAVista(New Roteiro With {.respostaMensagem = DialogResult.Yes}).Quando("FrmAberturaVenda", Sub(j)
             digitar(j, "Text4", cliente.ToString(), "Text8", "Cliente Da Venda")
@@ -46,6 +47,13 @@ Public Class VendasTests
                 digitar(j, "Text10", p.ToString(), "Combo1", "ADMINISTRADOR")
                 apertar(j, "Command3")
             Next
+            ' The first item's seller is changed after another row is selected.
+            Dim g = Roteiro.Controle(Of DataGridView)(j, "Grid1")
+            g.CurrentCell = g.Rows(0).Cells(1)
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+            g.CurrentCell = g.Rows(1).Cells(1)
+            digitar(j, "Combo1", "Vendedora Da Edicao")
+            apertar(j, "Command3")
             itens.Add(Roteiro.Controle(Of Label)(j, "Label3").Text)
             apertar(j, "Command6")
         End Sub).Quando("FrmMostraCondicoesPagamento", Sub(j) escolherCondicao(j, condicao)).Quando("FrmFechamentoVendaPrazo", Sub(j) apertar(j, "CmdOk")).Quando("FrmImpressosVenda", Sub(j)
@@ -69,6 +77,7 @@ Public Class VendasTests
         Assert.Equal("1|1|150.00|1", valor("select count(*) || '|' || min(cr.npago) || '|' || sum(b.nvalor_baixa) || '|' || min(b.nforma_pagto) from conta_receber cr join baixa_conta_receber b on b.nconta_receber = cr.ncodigo where cr.nvenda = " & vendas(0)))
         Assert.Equal("2|0|150.00", valor("select count(*) || '|' || max(npago) || '|' || sum(nvalor_atual) from conta_receber where nvenda = " & vendas(1)))
         Assert.Equal("V|V", valor("select string_agg(ctipo, '|') from venda where ncliente = " & cliente))
+        Assert.Equal("Vendedora Da Edicao,ADMINISTRADOR,Vendedora Da Edicao,ADMINISTRADOR", valor("select string_agg(f.cnome, ',' order by iv.ncodigo) from item_da_venda iv join funcionario f on f.ncodigo = iv.nfuncionario where iv.npeca in (" & a & "," & b & ")"))
     End Sub
 
     <Fact>
