@@ -365,7 +365,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
         ' Declared outside the Try so the Catch block can close them.
         Dim OitensDaProva As DbDataReader = Nothing
         Dim oDadosCondicional As DbDataReader = Nothing
-        Dim oDadosPrflo As DbDataReader = Nothing
+        Dim oDadosEstabelecimento As DbDataReader = Nothing
 
         Try
             Dim Relatorio As StringBuilder
@@ -375,11 +375,11 @@ Partial Public Module ModuloRelatoriosMovimentacao
             Dim aviso As Boolean = False
 
             ' No filter is applied, so only the first shop row joined to its city is used.
-            oDadosPrflo = ModuloDataBase.selecionarSQL("select estabelecimento.crazaosocial, estabelecimento.cendereco, estabelecimento.cnumero as numeroestabelecimento, estabelecimento.cbairro, cidade.cnome, cidade.cuf, estabelecimento.cfone" + _
+            oDadosEstabelecimento = ModuloDataBase.selecionarSQL("select estabelecimento.crazaosocial, estabelecimento.cendereco, estabelecimento.cnumero as numeroestabelecimento, estabelecimento.cbairro, cidade.cnome, cidade.cuf, estabelecimento.cfone" + _
                                                    " from estabelecimento, cidade" +
                                                    " where estabelecimento.ncidade = cidade.ncodigo")
 
-            oDadosPrflo.Read()
+            oDadosEstabelecimento.Read()
 
             ' CLng must succeed. The trial must exist with a matching customer and employee, since
             ' only the first row is read.
@@ -430,7 +430,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
             Relatorio.AppendLine(vbTab & vbTab & vbTab & "</tr>")
 
             Relatorio.AppendLine(vbTab & vbTab & vbTab & "<tr>")
-            Relatorio.AppendLine(vbTab & vbTab & vbTab & vbTab & "<td colspan='6' align='left'>" + "<i>" + oDadosPrflo.Item("crazaosocial").ToString + "</i>" + "</td>")
+            Relatorio.AppendLine(vbTab & vbTab & vbTab & vbTab & "<td colspan='6' align='left'>" + "<i>" + oDadosEstabelecimento.Item("crazaosocial").ToString + "</i>" + "</td>")
             Relatorio.AppendLine(vbTab & vbTab & vbTab & "</tr>")
 
             Relatorio.AppendLine(vbTab & vbTab & vbTab & "<tr style='height: 3mm;'>")
@@ -439,7 +439,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
 
             Relatorio.AppendLine(vbTab & vbTab & vbTab & "<tr>")
             Relatorio.AppendLine(vbTab & vbTab & vbTab & vbTab & "<td colspan='6' align='left'>")
-            Relatorio.AppendLine(oDadosPrflo.Item("cendereco").ToString + " " + oDadosPrflo.Item("numeroestabelecimento").ToString + " - " + oDadosPrflo.Item("cbairro").ToString + " - " + oDadosPrflo.Item("cnome").ToString + " / " + oDadosPrflo.Item("cuf").ToString + " - Fone: " + oDadosPrflo.Item("cfone").ToString)
+            Relatorio.AppendLine(oDadosEstabelecimento.Item("cendereco").ToString + " " + oDadosEstabelecimento.Item("numeroestabelecimento").ToString + " - " + oDadosEstabelecimento.Item("cbairro").ToString + " - " + oDadosEstabelecimento.Item("cnome").ToString + " / " + oDadosEstabelecimento.Item("cuf").ToString + " - Fone: " + oDadosEstabelecimento.Item("cfone").ToString)
             Relatorio.AppendLine(vbTab & vbTab & vbTab & vbTab & "</td>")
             Relatorio.AppendLine(vbTab & vbTab & vbTab & "</tr>")
 
@@ -583,7 +583,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
             ' All three readers are closed before the report is shown.
             OitensDaProva.Close()
             oDadosCondicional.Close()
-            oDadosPrflo.Close()
+            oDadosEstabelecimento.Close()
 
             dialogfinal = Relatorio.ToString
 
@@ -601,8 +601,8 @@ Partial Public Module ModuloRelatoriosMovimentacao
                 oDadosCondicional.Close()
             End If
 
-            If oDadosPrflo IsNot Nothing Then
-                oDadosPrflo.Close()
+            If oDadosEstabelecimento IsNot Nothing Then
+                oDadosEstabelecimento.Close()
             End If
         End Try
     End Sub
