@@ -16,7 +16,7 @@ Public Class FrmAjusteEstoque
     Private reader As DbDataReader                  'variável que ira servir como um cursor para pegar os resultados da consulta dos dados do ajuste de estoque
     Private readerMotivo As DbDataReader
     Private readerProduto As DbDataReader
-    Private instrucalSQL As String
+    Private instrucaoSQL As String
 
     ' EVENTO PARA MOSTRAR OS DADOS DO AJUSTE DE ESTOQUE
     Private Sub mostra_dados()
@@ -28,9 +28,9 @@ Public Class FrmAjusteEstoque
 
             'Consulta para selecionar os dados do ajuste de estoque
 
-            instrucalSQL = "select * from ajuste_estoque where ncodigo = " & CLng(codigoAjuste)
+            instrucaoSQL = "select * from ajuste_estoque where ncodigo = " & CLng(codigoAjuste)
 
-            reader = ModuloDataBase.selecionarSQL(instrucalSQL)
+            reader = ModuloDataBase.selecionarSQL(instrucaoSQL)
             reader.Read()
 
             ' colocando dados nos componentes do form
@@ -131,7 +131,7 @@ Public Class FrmAjusteEstoque
                         ' The values follow the table's column order: code, piece, date, reason,
                         ' type, quantity. The code is taken from nextId again here, not from
                         ' Text4.
-                        instrucalSQL = "insert into ajuste_estoque values (" & nextId("ajuste_estoque") & "," &
+                        instrucaoSQL = "insert into ajuste_estoque values (" & nextId("ajuste_estoque") & "," &
                             CLng(Me.Text10.Text) & ",'" & CvDataFB(DTPicker1.Value.ToString) & "','" &
                             Replace(Combo2.Text, "'", "''") & "'," & Combo1.SelectedIndex & "," &
                             CvMoedaFB(Text5.Text) & ");"
@@ -148,11 +148,11 @@ Public Class FrmAjusteEstoque
 
                         ' NA ALTERAÇÃO APENAS A DATA E O MOTIVO PODERÃO SER ALTERADAS A PEÇA E A QTDE NÃO
 
-                        instrucalSQL = "update ajuste_estoque set ddata = '" & CvDataFB(DTPicker1.Value.ToString) & "',cmotivo = '" & Replace(Combo2.Text, "'", "''") & "' where ncodigo = " & CLng(Text4.Text)
+                        instrucaoSQL = "update ajuste_estoque set ddata = '" & CvDataFB(DTPicker1.Value.ToString) & "',cmotivo = '" & Replace(Combo2.Text, "'", "''") & "' where ncodigo = " & CLng(Text4.Text)
 
                     End If
 
-                    executarSQL(instrucalSQL)
+                    executarSQL(instrucaoSQL)
 
                     If inclusao = True Then
                         ' After an insert the screen resets for the next adjustment. After an edit
@@ -203,9 +203,9 @@ Public Class FrmAjusteEstoque
 
                 'Consulta para selecionar os dados da peça para mostrar em tela
 
-                instrucalSQL = "select ncolecao,produto.cmodelo,peca.cidentificacao,peca.npreco_venda_vista,nqtde_atual,nconsignacao from produto,peca where " &
+                instrucaoSQL = "select ncolecao,produto.cmodelo,peca.cidentificacao,peca.npreco_venda_vista,nqtde_atual,nconsignacao from produto,peca where " &
                     " produto.ncodigo = peca.nproduto and peca.ncodigo = " & CLng(Text10.Text)
-                readerProduto = selecionarSQL(instrucalSQL)
+                readerProduto = selecionarSQL(instrucaoSQL)
 
                 ' When no piece matches, the fields and stock values keep their previous contents.
                 If (readerProduto.Read()) Then
@@ -348,9 +348,9 @@ Public Class FrmAjusteEstoque
         readerMotivo = Nothing
 
         Try
-            instrucalSQL = "select * from motivo_ajuste_estoque order by cnome"
+            instrucaoSQL = "select * from motivo_ajuste_estoque order by cnome"
 
-            readerMotivo = selecionarSQL(instrucalSQL)
+            readerMotivo = selecionarSQL(instrucaoSQL)
 
             Me.Combo2.Items.Clear()
             ' The blank first entry lets SelectedIndex 0 mean no reason chosen.
