@@ -98,7 +98,7 @@ Public Class FrmAberturaCompra
     End Sub
 
     Private Sub chamarPesquisaVendedor()
-        FrmConsulta.cTipoConsula = "Vendedores"
+        FrmConsulta.cTipoConsulta = "Vendedores"
         FrmConsulta.ShowDialog()
         FrmConsulta.Dispose()
         If nRetorno <> 0 Then
@@ -108,7 +108,7 @@ Public Class FrmAberturaCompra
     End Sub
 
     Private Sub chamarPesquisaCondicao()
-        FrmConsulta.cTipoConsula = "Condições contas a pagar"
+        FrmConsulta.cTipoConsulta = "Condições contas a pagar"
         FrmConsulta.ShowDialog()
         FrmConsulta.Dispose()
         If nRetorno <> 0 Then

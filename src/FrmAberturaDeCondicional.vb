@@ -136,7 +136,7 @@ Public Class FrmAberturaDeCondicional
     Private Sub chamarBuscaAutorizado()
         If Text4.Text <> "" And Text8.Text <> "" Then
             FrmConsulta.codigoCliente = Text4.Text
-            FrmConsulta.cTipoConsula = "Autorizados"
+            FrmConsulta.cTipoConsulta = "Autorizados"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
 
@@ -152,7 +152,7 @@ Public Class FrmAberturaDeCondicional
         chamarBuscaFuncionario()
     End Sub
     Private Sub chamarBuscaFuncionario()
-        FrmConsulta.cTipoConsula = "Funcionarios"
+        FrmConsulta.cTipoConsulta = "Funcionarios"
         FrmConsulta.ShowDialog()
         FrmConsulta.Dispose()
 
@@ -181,7 +181,7 @@ Public Class FrmAberturaDeCondicional
 
     End Sub
     Private Sub chamarBuscaCondicoes()
-        FrmConsulta.cTipoConsula = "Condições"
+        FrmConsulta.cTipoConsulta = "Condições"
         FrmConsulta.ShowDialog()
         FrmConsulta.Dispose()
 

@@ -94,7 +94,7 @@ Public Class FrmAberturaDevolucaoCompra
     End Sub
 
     Private Sub chamarBuscaCFOP()
-        FrmConsulta.cTipoConsula = "cfop"
+        FrmConsulta.cTipoConsulta = "cfop"
         FrmConsulta.ShowDialog()
         FrmConsulta.Dispose()
 

@@ -393,7 +393,7 @@ Public Class FrmAberturaVenda
     Private Sub chamarPesquisaAutorizados()
         If (Text4.Text <> "") And (Text8.Text <> "") Then
             FrmConsulta.codigoCliente = Text4.Text
-            FrmConsulta.cTipoConsula = "Autorizados"
+            FrmConsulta.cTipoConsulta = "Autorizados"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             ' nRetorno 0 means the search was closed without a pick.
@@ -406,7 +406,7 @@ Public Class FrmAberturaVenda
     End Sub
 
     Private Sub chamarPesquisaCFOP()
-        FrmConsulta.cTipoConsula = "cfop"
+        FrmConsulta.cTipoConsulta = "cfop"
         FrmConsulta.ShowDialog()
         FrmConsulta.Dispose()
         If nRetorno <> 0 Then

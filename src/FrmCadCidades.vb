@@ -109,7 +109,7 @@ Public Class FrmCadCidades
     End Sub
 
     Friend Shared Sub chamarProcuraCidade(ByVal codigo As TextBox, ByVal nome As TextBox)
-        FrmConsulta.cTipoConsula = "Cidades"
+        FrmConsulta.cTipoConsulta = "Cidades"
         FrmConsulta.ShowDialog()
         FrmConsulta.Dispose()
         If nRetorno <> 0 Then

@@ -16,8 +16,8 @@ Partial Public Class FrmCadPeca
         Try
 
             'monta instrução SQL
-            If Not FrmCadastroDeProdutos.chamdaCompra Then
-                ' The row comes from whichever grid opened the form, chosen by chamdaCompra. That
+            If Not FrmCadastroDeProdutos.chamadaCompra Then
+                ' The row comes from whichever grid opened the form, chosen by chamadaCompra. That
                 ' grid must have a current row.
                 instrucaoSQL = "select * from peca where peca.ncodigo = " & FrmPecasDoProduto.Grid1.CurrentRow.Cells(0).Value.ToString
             Else
@@ -102,7 +102,7 @@ Partial Public Class FrmCadPeca
                     ' In inclusion the date is stored unquoted, because the insert below wraps it
                     ' in quotes itself.
                     dataUltimaCompra = CvDataFB(Today)
-                    If Not FrmCadastroDeProdutos.chamdaCompra Then
+                    If Not FrmCadastroDeProdutos.chamadaCompra Then
                         ' The values are positional, so they must follow the table's column order.
                         ' The quantity is written to two consecutive columns.
                         instrucaoSQL = "insert into peca values(" & Text5.Text & "," & FrmPecasDoProduto.ncodigoProduto & ",'" & escaparSQL(Trim(StrConv(Combo1.Text, vbProperCase))) & _
@@ -115,7 +115,7 @@ Partial Public Class FrmCadPeca
                     End If
                 Else
                     'alteracao
-                    If Not FrmCadastroDeProdutos.chamdaCompra Then
+                    If Not FrmCadastroDeProdutos.chamadaCompra Then
                         ' Only edits opened from the product's pieces list ask for this
                         ' permission. Edits opened from a purchase go straight to the update.
                         If possuiPermissao("Cadastros", "Alterar peça") = False Then
@@ -199,7 +199,7 @@ Partial Public Class FrmCadPeca
 
             ' From a purchase the quantity is always editable. Otherwise the configuration
             ' decides.
-            If FrmCadastroDeProdutos.chamdaCompra = True Then
+            If FrmCadastroDeProdutos.chamadaCompra = True Then
                 Text9.Enabled = True
             Else
                 Text9.Enabled = config.habilitarCampoQuantidadePeca

@@ -10,7 +10,7 @@ Public Class FrmCadastroDeProdutos
     ''' True when a purchase opens the form: the pieces are then kept in FrmProdutosDaCompra, which
     ''' also adds them to the purchase, instead of FrmPecasDoProduto. FrmCadPeca reads it too.
     ''' </summary>
-    Public chamdaCompra As Boolean
+    Public chamadaCompra As Boolean
     ''' <summary>
     ''' True when the piece location screen opens the form: the pieces of the product are shown
     ''' as soon as the form is.
@@ -54,7 +54,7 @@ Public Class FrmCadastroDeProdutos
     ''' product's own.
     ''' </summary>
     Private Sub abrirPecas()
-        If chamdaCompra Then
+        If chamadaCompra Then
             FrmProdutosDaCompra.ncodigoProduto = ncodigoProduto
             FrmProdutosDaCompra.nmargem_lucro = config.nmargem_lucro
             FrmProdutosDaCompra.ShowDialog()

@@ -497,7 +497,7 @@ Public Class FrmCompra
                     Exit Sub
                 End If
             End If
-            FrmCadastroDeProdutos.chamdaCompra = True
+            FrmCadastroDeProdutos.chamadaCompra = True
             FrmCadastroDeProdutos.binclusao = True
             FrmCadastroDeProdutos.ShowDialog()
             FrmCadastroDeProdutos.Dispose()

@@ -85,7 +85,7 @@ Public Class FrmConciliacaoBancaria
     End Sub
 
     Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click
-        FrmConsulta.cTipoConsula = "Contas"
+        FrmConsulta.cTipoConsulta = "Contas"
         FrmConsulta.ShowDialog()
         FrmConsulta.Dispose()
         If nRetorno <> 0 Then

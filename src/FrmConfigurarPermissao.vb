@@ -93,7 +93,7 @@ Public Class FrmConfigurarPermissao
     Private Sub incluirProcessoUsuario()
         Try
             If List1.Text <> "" Then
-                FrmConsulta.cTipoConsula = "Processos"
+                FrmConsulta.cTipoConsulta = "Processos"
                 FrmConsulta.ShowDialog()
                 ' After disposal, the next use of FrmConsulta gets a new default instance.
                 FrmConsulta.Dispose()
@@ -129,7 +129,7 @@ Public Class FrmConfigurarPermissao
     Private Sub copiarPermissoes()
         readerPermissao = Nothing
         Try
-            FrmConsulta.cTipoConsula = "Funcionarios"
+            FrmConsulta.cTipoConsulta = "Funcionarios"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno <> 0 Then

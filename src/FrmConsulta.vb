@@ -4,7 +4,7 @@ Public Class FrmConsulta
     ''' Must be set before the form loads. It chooses both the caption and the query, so it must
     ''' match a Case label exactly, accents included.
     ''' </summary>
-    Public cTipoConsula As String
+    Public cTipoConsulta As String
     ''' <summary>
     ''' Read only by the "Autorizados" query.
     ''' </summary>
@@ -88,7 +88,7 @@ Public Class FrmConsulta
         formata_Grid()
         ' Reset so the caller sees 0 when the user closes the form without choosing a record.
         nRetorno = 0
-        Select Case Me.cTipoConsula
+        Select Case Me.cTipoConsulta
 
             Case "Cidades"
                 Me.Text = "Consulta de cidades"
@@ -177,7 +177,7 @@ Public Class FrmConsulta
 
         ' Each query must return columns named ncodigo and cnome, because dados_da_grid reads them
         ' by those names. A type with no Case here leaves instrucaoSQL as it was.
-        Select Case Me.cTipoConsula
+        Select Case Me.cTipoConsulta
 
 
             Case "Cidades"

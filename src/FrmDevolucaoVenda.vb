@@ -270,7 +270,7 @@ Public Class FrmDevolucaoVenda
         If KeyCode = System.Windows.Forms.Keys.F11 Then
             ' *************** CRIAR UMA IDENTIFICAÇÃO DE PEÇA ***************
             If possuiPermissao("Cadastros", "Cadastrar produto") Then
-                My.Forms.FrmCadastroDeProdutos.chamdaCompra = False
+                My.Forms.FrmCadastroDeProdutos.chamadaCompra = False
                 My.Forms.FrmCadastroDeProdutos.binclusao = True
                 My.Forms.FrmCadastroDeProdutos.ShowDialog()
                 My.Forms.FrmCadastroDeProdutos.Dispose()

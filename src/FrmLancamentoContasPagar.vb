@@ -220,7 +220,7 @@ Public Class FrmLancamentoContasPagar
 	End Sub
 
 	Private Sub chamarBuscaCondicao()
-		FrmConsulta.cTipoConsula = "Condições contas a pagar"
+		FrmConsulta.cTipoConsulta = "Condições contas a pagar"
 		FrmConsulta.realizarConsulta()
 		FrmConsulta.ShowDialog()
 		FrmConsulta.Dispose()

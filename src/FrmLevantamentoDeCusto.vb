@@ -3,7 +3,7 @@ Public Class FrmLevantamentoDeCusto
 
     ' Cost survey of goods: each piece read (by its identification or picked in the product search)
     ' becomes a row of Grid1 with its code, description and cost price, and the count and total
-    ' cost of the rows are shown below. relatorioLenvantamentoCusto prints Grid1: cell 0 holds the
+    ' cost of the rows are shown below. relatorioLevantamentoCusto prints Grid1: cell 0 holds the
     ' piece code, the first blank one ends the list, and cell 2 is summed with CDbl.
 
     Private Const linhasGrid As Integer = 15
@@ -82,7 +82,7 @@ Public Class FrmLevantamentoDeCusto
 
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
         Try
-            relatorioLenvantamentoCusto(Me)
+            relatorioLevantamentoCusto(Me)
         Catch ex As Exception
             mostrarErro(ex)
         End Try

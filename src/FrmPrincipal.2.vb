@@ -79,7 +79,7 @@ Partial Public Class FrmPrincipal
     If possuiPermissao(categoria, subCategoria) Then
 
       'Chamar uma tela para selecionar a forma de pagamento
-      FrmConsulta.cTipoConsula = "Formas de pagamento"
+      FrmConsulta.cTipoConsulta = "Formas de pagamento"
       FrmConsulta.ShowDialog()
       FrmConsulta.Dispose()
 
@@ -436,7 +436,7 @@ Partial Public Class FrmPrincipal
     If possuiPermissao(categoria, subCategoria) Then
 
       'Chamar uma tela para colecao
-      FrmConsulta.cTipoConsula = "Colecoes"
+      FrmConsulta.cTipoConsulta = "Colecoes"
       FrmConsulta.ShowDialog()
       FrmConsulta.Dispose()
 
@@ -468,7 +468,7 @@ Partial Public Class FrmPrincipal
     If possuiPermissao(categoria, subCategoria) Then
 
       'Chamar uma tela para selecionar a marca
-      FrmConsulta.cTipoConsula = "Marcas"
+      FrmConsulta.cTipoConsulta = "Marcas"
       FrmConsulta.ShowDialog()
       FrmConsulta.Dispose()
 
@@ -735,9 +735,9 @@ Partial Public Class FrmPrincipal
 
     If possuiPermissao(categoria, subCategoria) Then
 
-      ' Both flags are set before ShowDialog, and chamdaCompra is forced to False for openings
+      ' Both flags are set before ShowDialog, and chamadaCompra is forced to False for openings
       ' from this menu.
-      FrmCadastroDeProdutos.chamdaCompra = False
+      FrmCadastroDeProdutos.chamadaCompra = False
       FrmCadastroDeProdutos.binclusao = True
       FrmCadastroDeProdutos.ShowDialog()
       FrmCadastroDeProdutos.Dispose()

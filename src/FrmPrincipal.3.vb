@@ -124,7 +124,7 @@ Partial Public Class FrmPrincipal
             ' The same lookup form serves cities, employees and status, and this text selects
             ' which list it shows. Afterwards nRetorno holds the chosen code and cRetorno the
             ' chosen name.
-            FrmConsulta.cTipoConsula = "Cidades"
+            FrmConsulta.cTipoConsulta = "Cidades"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             ' Both the code and the name of the chosen city go to the report. A zero code skips
@@ -142,7 +142,7 @@ Partial Public Class FrmPrincipal
 
     Private Sub MenuCondicionalFuncionarioClick(sender As Object, e As EventArgs) Handles menuCondicionalFuncionario.Click
         If possuiPermissao("Relatórios", "Condicional por funcionário") Then
-            FrmConsulta.cTipoConsula = "Funcionarios"
+            FrmConsulta.cTipoConsulta = "Funcionarios"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno <> 0 Then
@@ -230,7 +230,7 @@ Partial Public Class FrmPrincipal
 
     Private Sub MenuContaReceberStatusClick(sender As Object, e As EventArgs) Handles menuContaReceberStatus.Click
         If possuiPermissao("Relatórios", "Contas a receber por status de cliente") Then
-            FrmConsulta.cTipoConsula = "Status"
+            FrmConsulta.cTipoConsulta = "Status"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno <> 0 Then

@@ -92,11 +92,11 @@ Partial Public Class FrmPrincipal
     End Sub
 
     ''' <summary>
-    ''' cTipoConsula is set before every ShowDialog because the form is disposed after each use.
+    ''' cTipoConsulta is set before every ShowDialog because the form is disposed after each use.
     ''' </summary>
     Private Sub RelEstoqueColecaoClick(sender As Object, e As EventArgs) Handles RelEstoqueColecao.Click
         If possuiPermissao("Relatórios", "Relatório do estoque por coleção") Then
-            FrmConsulta.cTipoConsula = "Colecoes"
+            FrmConsulta.cTipoConsulta = "Colecoes"
             FrmConsulta.ShowDialog()
             ' Disposing before reading nRetorno works only because nRetorno and cRetorno are not
             ' fields of FrmConsulta. The report uses whatever they hold once the dialog has
@@ -112,7 +112,7 @@ Partial Public Class FrmPrincipal
 
     Private Sub RelEstoqueMarcasClick(sender As Object, e As EventArgs) Handles RelEstoqueMarcas.Click
         If possuiPermissao("Relatórios", "Relatório do estoque por marcas") Then
-            FrmConsulta.cTipoConsula = "Marcas"
+            FrmConsulta.cTipoConsulta = "Marcas"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno <> Nothing Then
@@ -124,7 +124,7 @@ Partial Public Class FrmPrincipal
 
     Public Sub RelatorioDeEstoquePorMarcaEmModelosToolStripMenuItemClick(sender As Object, e As EventArgs) Handles relatorioDeEstoquePorMarcaEmModelosToolStripMenuItem.Click
         If possuiPermissao("Relatórios", "Relatório de estoque por marca em modelos") Then
-            FrmConsulta.cTipoConsula = "Marcas"
+            FrmConsulta.cTipoConsulta = "Marcas"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno <> Nothing Then
@@ -161,7 +161,7 @@ Partial Public Class FrmPrincipal
         If possuiPermissao("Relatórios", "Extrato de estoque por subgrupo e marca") Then
             FrmConsultaClassificacao.ShowDialog()
             If FrmConsultaClassificacao.nCodigoSubGrupo <> Nothing Then
-                FrmConsulta.cTipoConsula = "Marcas"
+                FrmConsulta.cTipoConsulta = "Marcas"
                 FrmConsulta.ShowDialog()
                 FrmConsulta.Dispose()
                 If nRetorno <> Nothing Then
@@ -216,7 +216,7 @@ Partial Public Class FrmPrincipal
     ''' </summary>
     Private Sub RelLanctoContaBancariaClick(sender As Object, e As EventArgs) Handles RelLanctoContaBancaria.Click
         If possuiPermissao("Relatórios", "Lançamentos em contas bancárias") Then
-            FrmConsulta.cTipoConsula = "Contas"
+            FrmConsulta.cTipoConsulta = "Contas"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno <> Nothing Then
@@ -241,7 +241,7 @@ Partial Public Class FrmPrincipal
 
     Private Sub RelProdutosColecaoClick(sender As Object, e As EventArgs) Handles relProdutosColecao.Click
         If possuiPermissao("Relatórios", "Produtos vendidos por coleção") Then
-            FrmConsulta.cTipoConsula = "Colecoes"
+            FrmConsulta.cTipoConsulta = "Colecoes"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno <> Nothing Then
@@ -256,7 +256,7 @@ Partial Public Class FrmPrincipal
 
     Private Sub RelProdutosCompradosMarcaColecaoClick(sender As Object, e As EventArgs) Handles relProdutosCompradosMarcaColecao.Click
         If possuiPermissao("Relatórios", "Produtos comprados por marca e coleção") Then
-            FrmConsulta.cTipoConsula = "Marcas"
+            FrmConsulta.cTipoConsulta = "Marcas"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno <> Nothing Then
@@ -268,7 +268,7 @@ Partial Public Class FrmPrincipal
                 ' returns its result in the same nRetorno and cRetorno.
                 nCodigoMarca = nRetorno
                 cNomeMarca = cRetorno
-                FrmConsulta.cTipoConsula = "Colecoes"
+                FrmConsulta.cTipoConsulta = "Colecoes"
                 FrmConsulta.ShowDialog()
                 FrmConsulta.Dispose()
                 ' If the collection lookup leaves nRetorno at its default value, nothing runs and
@@ -370,7 +370,7 @@ Partial Public Class FrmPrincipal
 
     Private Sub ResumoVendasfuncionarioMarcaClick(sender As Object, e As EventArgs) Handles ResumoVendasfuncionarioMarca.Click
         If possuiPermissao("Relatórios", "Resumo de vendas por funcionário e marca (por marca)") Then
-            FrmConsulta.cTipoConsula = "Marcas"
+            FrmConsulta.cTipoConsulta = "Marcas"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno <> Nothing Then

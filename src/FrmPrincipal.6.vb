@@ -118,7 +118,7 @@ Partial Public Class FrmPrincipal
                 ' The dates are copied before Dispose because the next access to
                 ' FrmSelecionaPeriodo creates a fresh default instance without them.
                 FrmSelecionaPeriodo.Dispose()
-                FrmConsulta.cTipoConsula = "Marcas"
+                FrmConsulta.cTipoConsulta = "Marcas"
                 FrmConsulta.ShowDialog()
                 FrmConsulta.Dispose()
                 Dim marcas As Boolean
@@ -141,7 +141,7 @@ Partial Public Class FrmPrincipal
                 Dim periodoInicial As String = FrmSelecionaPeriodo.data_base
                 Dim periodoFinal As String = FrmSelecionaPeriodo.data_teto
                 FrmSelecionaPeriodo.Dispose()
-                FrmConsulta.cTipoConsula = "Marcas"
+                FrmConsulta.cTipoConsulta = "Marcas"
                 FrmConsulta.ShowDialog()
                 FrmConsulta.Dispose()
                 Dim marcaCodigo As String
@@ -153,7 +153,7 @@ Partial Public Class FrmPrincipal
                     marcaNome = cRetorno
                     ' This second lookup overwrites nRetorno and cRetorno, which is why the brand
                     ' values were saved first.
-                    FrmConsulta.cTipoConsula = "Grupos"
+                    FrmConsulta.cTipoConsulta = "Grupos"
                     FrmConsulta.ShowDialog()
                     FrmConsulta.Dispose()
                     If nRetorno <> 0 Then
@@ -173,7 +173,7 @@ Partial Public Class FrmPrincipal
                 Dim periodoInicial As String = FrmSelecionaPeriodo.data_base
                 Dim periodoFinal As String = FrmSelecionaPeriodo.data_teto
                 FrmSelecionaPeriodo.Dispose()
-                FrmConsulta.cTipoConsula = "Marcas"
+                FrmConsulta.cTipoConsulta = "Marcas"
                 FrmConsulta.ShowDialog()
                 FrmConsulta.Dispose()
                 Dim marcaCodigo As String

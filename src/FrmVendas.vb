@@ -399,7 +399,7 @@ Public Class FrmVendas
             chamarPesquisaProdutos()
         ElseIf KeyCode = System.Windows.Forms.Keys.F11 Then
             If possuiPermissao("Cadastros", "Cadastrar produto") Then
-                My.Forms.FrmCadastroDeProdutos.chamdaCompra = False
+                My.Forms.FrmCadastroDeProdutos.chamadaCompra = False
                 My.Forms.FrmCadastroDeProdutos.binclusao = True
                 My.Forms.FrmCadastroDeProdutos.ShowDialog()
                 My.Forms.FrmCadastroDeProdutos.Dispose()

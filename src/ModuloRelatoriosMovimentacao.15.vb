@@ -526,7 +526,7 @@ Partial Public Module ModuloRelatoriosMovimentacao
 
     End Sub
 
-    Public Sub relatorioLenvantamentoCusto(ByVal form As FrmLevantamentoDeCusto)
+    Public Sub relatorioLevantamentoCusto(ByVal form As FrmLevantamentoDeCusto)
 
         Dim quantidade As Integer
         Dim valorTotal As Double

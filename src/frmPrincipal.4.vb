@@ -27,7 +27,7 @@ Partial Public Class FrmPrincipal
         If possuiPermissao(nome, formulario) Then
             ' The lookup type is set before ShowDialog on every click, since the instance is
             ' disposed after each use and a new one would not keep it.
-            FrmConsulta.cTipoConsula = "Grupos"
+            FrmConsulta.cTipoConsulta = "Grupos"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             ' nRetorno and cRetorno belong to ModuloInicial, so they are still readable after the
@@ -50,7 +50,7 @@ Partial Public Class FrmPrincipal
         Dim nome As String = "Relatórios"
         Dim formulario As String = "Vendas por funcionário"
         If possuiPermissao(nome, formulario) Then
-            FrmConsulta.cTipoConsula = "Funcionarios"
+            FrmConsulta.cTipoConsulta = "Funcionarios"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             If nRetorno = 0 Then Exit Sub
@@ -179,7 +179,7 @@ Partial Public Class FrmPrincipal
         Dim nome As String = "Relatórios"
         Dim formulario As String = "Relatório geral do estoque com valores por coleção e marca"
         If possuiPermissao(nome, formulario) Then
-            FrmConsulta.cTipoConsula = "Marcas"
+            FrmConsulta.cTipoConsulta = "Marcas"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             ' Both picks are copied into locals before the second lookup, because opening
@@ -188,9 +188,9 @@ Partial Public Class FrmPrincipal
             Dim idMarca As Integer = nRetorno
             Dim cMarca As String = ModuloInicial.cRetorno
             If nRetorno = 0 Then Exit Sub
-            ' cTipoConsula must be set again: the Dispose above discarded the default instance, so
+            ' cTipoConsulta must be set again: the Dispose above discarded the default instance, so
             ' this ShowDialog runs on a new form that never saw the earlier "Marcas" value.
-            FrmConsulta.cTipoConsula = "Colecoes"
+            FrmConsulta.cTipoConsulta = "Colecoes"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             Dim idColecao As Integer = nRetorno
@@ -306,7 +306,7 @@ Partial Public Class FrmPrincipal
         Dim nome As String = "Relatórios"
         Dim formulario As String = "Vendas por marcas"
         If possuiPermissao(nome, formulario) Then
-            FrmConsulta.cTipoConsula = "Marcas"
+            FrmConsulta.cTipoConsulta = "Marcas"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             ' The brand lookup must return a non-zero code before the period is asked for. Its
@@ -325,7 +325,7 @@ Partial Public Class FrmPrincipal
         Dim nome As String = "Relatórios"
         Dim formulario As String = "Vendas por marca e cliente"
         If possuiPermissao(nome, formulario) Then
-            FrmConsulta.cTipoConsula = "Marcas"
+            FrmConsulta.cTipoConsulta = "Marcas"
             FrmConsulta.ShowDialog()
             FrmConsulta.Dispose()
             ' Same order as the brand sales report: the brand is picked first and a zero skips the

@@ -59,7 +59,7 @@ Public Class RelatoriosMenusTests
             comPeriodo = comPeriodo OrElse achado.Length > 0
         Next
         If TypeOf j Is FrmConsulta Then
-            digitar(j, "Text1", escolhas(CType(j, FrmConsulta).cTipoConsula))
+            digitar(j, "Text1", escolhas(CType(j, FrmConsulta).cTipoConsulta))
             apertar(j, "Command1")
             apertar(j, "CmdOk")
         ElseIf j.GetType() Is GetType(Form) Then
