@@ -198,7 +198,7 @@ Public Class VendasTests
     End Sub
 
     <Fact>
-    Public Sub VendaAPrazoRecusaClienteSemLimiteEDescontoProibido()
+    Public Sub VendaAPrazoRecusaClienteSemLimiteDescontoProibidoECreditoInsuficiente()
         Dim cliente = inserir("cliente", "cfantasia, ncidade, nlimite", "'Cliente Do Limite', 1, 100")
         Dim p = peca("LIMITE-A", 5, 150)
         inserir("condicao_pagto", "cdescricao, ncorrecao, nsituacao", "'45', 0, 0")
@@ -220,17 +220,24 @@ Public Class VendasTests
                 digitar(j, "Text3", "500,00")
                 apertar(j, "CmdOk")
             End Sub).Quando("FrmFechamentoVendaPrazo", Sub(j)
-                Roteiro.Controle(Of DataGridView)(j, "Grid1").Rows(0).Cells(2).Value = FormatCurrency(120)
+                Dim g = Roteiro.Controle(Of DataGridView)(j, "Grid1")
+                g.Rows(0).Cells(2).Value = FormatCurrency(120)
                 digitar(j, "Text6", FormatCurrency(120))
                 apertar(j, "CmdOk")
+                ' Paid in full with a credit the client doesn't have.
+                g.Rows(0).Cells(2).Value = FormatCurrency(150)
+                g.Rows(0).Cells(4).Value = ModuloInicial.config.formaDePagamentoCredito
+                digitar(j, "Text6", FormatCurrency(150))
+                apertar(j, "CmdOk")
                 j.Close()
-            End Sub))
+            End Sub).Quando("FrmImpressosVenda", Sub(j) j.Close()))
         Finally
             BancoDeTeste.consultar("update config set cvalor = 'Sim' where ncodigo = 11")
             carregarParametrosUsuario()
         End Try
-        Assert.Equal({"O cliente não possui limite de crédito suficiente!", "Confirma o fechamento desta venda?", "Não é permitido dar descontos no valor total da venda!"}, mensagens)
-        ' Neither refusal closed the sale: no receivable, the condition still the opening one.
+        Assert.Equal({"O cliente não possui limite de crédito suficiente!", "Confirma o fechamento desta venda?", "Não é permitido dar descontos no valor total da venda!",
+                      "Confirma o fechamento desta venda?", "O saldo credor do cliente não é suficiente para essa operação!"}, mensagens)
+        ' No refusal closed the sale: no receivable, the condition still the opening one.
         Assert.Equal("0|1", valor("select count(c.ncodigo) || '|' || v.ncondicao from venda v left join conta_receber c on c.nvenda = v.ncodigo where v.ncliente = " & cliente & " group by v.ncondicao"))
     End Sub
 
