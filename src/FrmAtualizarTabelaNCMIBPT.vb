@@ -110,6 +110,7 @@ Public Class FrmAtualizarTabelaNCMIBPT
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Controle de lojas")
+            progressBar.Value = 0
             If con IsNot Nothing Then
                 con.Close()
             End If
