@@ -277,17 +277,13 @@ Partial Public Class FrmCadClientes
     End Sub
 
     Public Sub _Toolbar1_Button2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Toolbar1_Button2.Click
-        Try
-            ' An empty first cell means there is no reference to edit.
-            If Grid1.CurrentRow.Cells(0).Value.ToString <> "" Then
-                FrmCadReferencia.nCodigo = Grid1.CurrentRow.Cells(0).Value.ToString
-                FrmCadReferencia.binclusao = False
-                FrmCadReferencia.ShowDialog()
-                FrmCadReferencia.Dispose()
-            End If
-        Catch ex As Exception
-            mostrarErro(ex)
-        End Try
+        ' An empty grid or first cell means there is no reference to edit.
+        If Grid1.CurrentRow IsNot Nothing AndAlso Grid1.CurrentRow.Cells(0).Value.ToString <> "" Then
+            FrmCadReferencia.nCodigo = Grid1.CurrentRow.Cells(0).Value.ToString
+            FrmCadReferencia.binclusao = False
+            FrmCadReferencia.ShowDialog()
+            FrmCadReferencia.Dispose()
+        End If
     End Sub
 
     Public Sub _Toolbar1_Button3Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Toolbar1_Button3.Click
@@ -319,7 +315,7 @@ Partial Public Class FrmCadClientes
     End Sub
 
     Public Sub _Toolbar2_Button2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Toolbar2_Button2.Click
-        If Grid2.CurrentRow.Cells(0).Value.ToString <> "" Then
+        If Grid2.CurrentRow IsNot Nothing AndAlso Grid2.CurrentRow.Cells(0).Value.ToString <> "" Then
             FrmCadAutorizado.nCodigo = Grid2.CurrentRow.Cells(0).Value.ToString
             FrmCadAutorizado.binclusao = False
             FrmCadAutorizado.ShowDialog()
