@@ -314,7 +314,7 @@ Public Module ModuloGeradorXmlSAT
             End If
 
         Catch ex As Exception
-            ModuloValidacoes.mostrarErro(ex)
+            ' gerarXMLSat shows the error once and hands it on.
             If consulta IsNot Nothing Then consulta.Close
             Throw ex
         End Try
@@ -337,7 +337,7 @@ Public Module ModuloGeradorXmlSAT
             End If
 
         Catch ex As Exception
-            ModuloValidacoes.mostrarErro(ex)
+            ' gerarXMLSat shows the error once and hands it on.
             If consulta IsNot Nothing Then consulta.Close
             Throw ex
         End Try
@@ -426,7 +426,7 @@ Public Module ModuloGeradorXmlSAT
             End If
 
         Catch ex As Exception
-            ModuloValidacoes.mostrarErro(ex)
+            ' gerarXMLSat shows the error once and hands it on.
             If consulta IsNot Nothing Then consulta.Close
             Throw ex
         End Try
@@ -443,7 +443,7 @@ Public Module ModuloGeradorXmlSAT
             consulta.Close
 
         Catch ex As Exception
-            ModuloValidacoes.mostrarErro(ex)
+            ' gerarXMLSat shows the error once and hands it on.
             If consulta IsNot Nothing Then consulta.Close
             Throw ex
         End Try
