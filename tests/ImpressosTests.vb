@@ -108,6 +108,8 @@ Public Class ImpressosTests
         For Each parte In {"1/2", "2/2", "R$ 125,00", "10/06/24", "RUA B 20", "BOA VISTA"}
             Assert.Contains(parte, matricial(0))
         Next
+        ' Each slip ends with the paper cut GS V 1, with no line break inside the command.
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(matricial(0), ChrW(29) & "V1").Count)
         ' The label printer: one job per instalment, each with its own due date and bar code.
         Assert.Equal(2, zebra.Count)
         For Each parte In {"N,""1/2""", "N,""10/06/24""", "N,""MARIA IMPRESSA""", "B200,1050,0,1,4,4,80,N,""6101"""}
