@@ -55,9 +55,10 @@ Public Class FrmAtualizarTabelaNCMIBPT
             Dim arq As StreamReader
             arq = New StreamReader(arquivo)
 
-            ' The table is emptied before any row is parsed, so an exception later leaves only the
-            ' rows already inserted.
-            executarSQL("delete from tabelancmibpt")
+            ' The table is emptied in the same transaction as the inserts, so an exception later
+            ' closes the connection uncommitted and the old rows stay.
+            Dim transacao As DbTransaction = con.BeginTransaction()
+            criarComando(con, "delete from tabelancmibpt").ExecuteNonQuery()
 
             Dim linha As String
             Dim aux() As String
@@ -101,6 +102,7 @@ Public Class FrmAtualizarTabelaNCMIBPT
 
             Loop
 
+            transacao.Commit()
             con.Close()
             arq.Close()
 

@@ -184,21 +184,32 @@ Public Class EstoqueRelatoriosTests
     <Fact>
     Public Sub TabelaNcmIbptCarregadaDoArquivoSemAsLinhasDeExcecao()
         Dim arquivo = Path.Combine(Path.GetTempPath(), "ncm_ibpt_teste.csv")
-        File.WriteAllLines(arquivo, {"codigo;ex;tipo;descricao;nacionalfederal;importadosfederal;estadual;municipal",
-                                     "61091000;;0;Camisetas de malha;13.45;20.10;18.00;0",
-                                     "61091000;01;0;Excecao;99;99;99;99",
-                                     "64029990;;0;Calcados;15.20;21.00;17.50;1.25"})
-        Dim mensagens = clicar(principal.menuAtualizarTabelaNCMIBPT, New Roteiro().Quando("FrmAtualizarTabelaNCMIBPT", Sub(j)
-            apertar(j, "Command1")
-            apertar(j, "CmdAtualizar")
-        End Sub).Quando("DialogForm", Sub(j)
-            Dim dialogo = jalrovan.My.MyProject.Forms.FrmAtualizarTabelaNCMIBPT.cdOpen
-            Dim campo = Function(nome As String) CType(GetType(FileDialog).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogo), Control)
-            campo("fileNameComboBox").Text = arquivo
-            CType(campo("openSaveButton"), Button).PerformClick()
-        End Sub))
+        Dim carregar = Function(linhas As String())
+            File.WriteAllLines(arquivo, linhas)
+            Return clicar(principal.menuAtualizarTabelaNCMIBPT, New Roteiro().Quando("FrmAtualizarTabelaNCMIBPT", Sub(j)
+                apertar(j, "Command1")
+                apertar(j, "CmdAtualizar")
+                j.Close()
+            End Sub).Quando("DialogForm", Sub(j)
+                Dim dialogo = jalrovan.My.MyProject.Forms.FrmAtualizarTabelaNCMIBPT.cdOpen
+                Dim campo = Function(nome As String) CType(GetType(FileDialog).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogo), Control)
+                campo("fileNameComboBox").Text = arquivo
+                CType(campo("openSaveButton"), Button).PerformClick()
+            End Sub))
+        End Function
+        Dim tabela = "select string_agg(cncm || ' ' || naliqnac || ' ' || naliqest || ' ' || naliqmun, '|' order by ncodigo) from tabelancmibpt"
+        Dim mensagens = carregar({"codigo;ex;tipo;descricao;nacionalfederal;importadosfederal;estadual;municipal",
+                                  "61091000;;0;Camisetas de malha;13.45;20.10;18.00;0",
+                                  "61091000;01;0;Excecao;99;99;99;99",
+                                  "64029990;;0;Calcados;15.20;21.00;17.50;1.25"})
         Assert.Equal({"Atualização realizada com sucesso!"}, mensagens)
-        Assert.Equal("61091000 13.45 18.00 0.00|64029990 15.20 17.50 1.25", valor("select string_agg(cncm || ' ' || naliqnac || ' ' || naliqest || ' ' || naliqmun, '|' order by ncodigo) from tabelancmibpt"))
+        Assert.Equal("61091000 13.45 18.00 0.00|64029990 15.20 17.50 1.25", valor(tabela))
+        ' A number that fails to parse on the second row stops the load and leaves the table as it was.
+        mensagens = carregar({"codigo;ex;tipo;descricao;nacionalfederal;importadosfederal;estadual;municipal",
+                              "62034200;;0;Calcas;31.45;0;0;0",
+                              "62046200;;0;Saias;trinta;0;0;0"})
+        Assert.DoesNotContain("Atualização realizada com sucesso!", mensagens)
+        Assert.Equal("61091000 13.45 18.00 0.00|64029990 15.20 17.50 1.25", valor(tabela))
     End Sub
 
     <Fact>
