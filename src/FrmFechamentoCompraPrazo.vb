@@ -25,6 +25,7 @@ Public Class FrmFechamentoCompraPrazo
     End Sub
 
     Private Sub CmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOk.Click
+        Dim conexao As Common.DbConnection = Nothing
         Try
             If validacao(Me) Then
                 If MsgBox("Confirma o fechamento desta compra?", MsgBoxStyle.YesNo, "Controle de lojas") = MsgBoxResult.Yes Then
@@ -33,9 +34,12 @@ Public Class FrmFechamentoCompraPrazo
                     nRetorno = FrmCompra.Text14.Text
 
                     ' Existing entries for this purchase are deleted before the rows are inserted,
-                    ' so saving again replaces them instead of adding duplicates.
+                    ' so saving again replaces them instead of adding duplicates. Both run in one
+                    ' transaction, so a row that fails leaves the old entries as they were.
+                    conexao = getConexao()
+                    Dim transacao As Common.DbTransaction = conexao.BeginTransaction()
                     instrucaoSQL = "delete from conta_pagar_compra where ncompra = " & CLng(nRetorno)
-                    executarSQL(instrucaoSQL)
+                    criarComando(conexao, instrucaoSQL).ExecuteNonQuery()
 
                     For ni = 0 To Grid1.Rows.Count - 1
                         ' The first row with an empty installment number ends the list. Blank
@@ -48,7 +52,7 @@ Public Class FrmFechamentoCompraPrazo
                         ' by its description, so a type that matches no tipo_documento row inserts
                         ' NULL.
                         instrucaoSQL = "insert into conta_pagar_compra values(" _
-                        & nextId("conta_pagar_compra") & "," _
+                        & "(select coalesce(max(ncodigo), 0) + 1 from conta_pagar_compra)," _
                         & CLng(nRetorno) & ",'" _
                         & Replace(Grid1.Rows.Item(ni).Cells(0).Value.ToString, "'", "''") & "','" _
                         & Replace(CvMoedaFB(Grid1.Rows.Item(ni).Cells(2).Value.ToString), "'", "''") & "',0,'" _
@@ -57,14 +61,17 @@ Public Class FrmFechamentoCompraPrazo
                         & "select ncodigo from tipo_documento where cdescricao = '" _
                         & Replace(Grid1.Rows.Item(ni).Cells(4).Value.ToString, "'", "''") & "'));"
 
-                        executarSQL(instrucaoSQL)
+                        criarComando(conexao, instrucaoSQL).ExecuteNonQuery()
                     Next
+                    transacao.Commit()
 
                     Me.Close()
                 End If
             End If
         Catch eFechar As Exception
             mostrarErro(eFechar)
+        Finally
+            If conexao IsNot Nothing Then conexao.Close()
         End Try
 
     End Sub

@@ -22,7 +22,7 @@ Public Class ComprasCaixaTests
         Dim grupo = inserir("grupo", "cdescricao", "'Grupo Das Compras'")
         Dim codigos = {inserir("subgrupo", "ngrupo, cdescricao", grupo & ", 'Subgrupo Das Compras'"), inserir("marca", "cnome", "'Marca Das Compras'"),
                        inserir("colecao", "cnome", "'Colecao Das Compras'"), inserir("unidade", "cdescricao, cabreviacao", "'Unidade Das Compras', 'UC'")}
-        Dim parcelas As String = ""
+        Dim parcelas As String = "", anteriores As String = ""
         Dim mensagens = clicar(principal.menuIncluirCompras, New Roteiro With {.respostaMensagem = DialogResult.Yes}.Quando("FrmAberturaCompra", Sub(j)
             digitar(j, "Text4", CStr(forn), "Text8", "Fornecedor Das Compras", "Text6", CStr(condicao), "Text7", "30\45", "Text1", "NF-COMPRAS", "Text3", FormatCurrency(90, 2))
             apertar(j, "CmdOk")
@@ -44,10 +44,23 @@ Public Class ComprasCaixaTests
             apertar(j, "CmdOk")
         End Sub).Quando("FrmFechamentoCompraPrazo", Sub(j)
             parcelas = Roteiro.Controle(Of TextBox)(j, "Text4").Text
+            ' An amount too large for its column fails on the second row and keeps the entries the
+            ' purchase already had.
+            Dim compraAberta = jalrovan.My.MyProject.Forms.FrmCompra.Text14.Text
+            inserir("conta_pagar_compra", "ncompra, cparcela", compraAberta & ", 'ANTERIOR'")
+            Dim valorParcela = Roteiro.Controle(Of DataGridView)(j, "Grid1").Rows(1).Cells(2)
+            Dim digitado = valorParcela.Value
+            valorParcela.Value = FormatCurrency(100000000000000.0, 2)
+            apertar(j, "CmdOk")
+            anteriores = valor("select count(*) || ' ' || bool_and(cparcela = 'ANTERIOR') from conta_pagar_compra where ncompra = " & compraAberta)
+            valorParcela.Value = digitado
             apertar(j, "CmdOk")
         End Sub))
         Assert.Equal("2", parcelas)
-        Assert.Equal({"Deseja gerar o contas a pagar dessa compra?", "Confirma o fechamento desta compra?"}, mensagens)
+        Assert.Equal("1 true", anteriores)
+        Assert.Equal(4, mensagens.Count)
+        Assert.Contains("numeric field overflow", mensagens(2))
+        Assert.Equal({"Deseja gerar o contas a pagar dessa compra?", "Confirma o fechamento desta compra?", "Confirma o fechamento desta compra?"}, mensagens.Where(Function(m, i) i <> 2))
         Dim compra = valor("select ncodigo from compra where cnumero = 'NF-COMPRAS'")
         Dim peca = valor("select p.ncodigo from peca p join produto pr on pr.ncodigo = p.nproduto where pr.cmodelo = 'Modelo Das Compras'")
         Assert.Equal("3.00", valor("select nqtde_atual::text from peca where ncodigo = " & peca))
