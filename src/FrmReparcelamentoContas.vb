@@ -82,6 +82,7 @@ Public Class FrmReparcelamentoContas
         Dim contas_receber As String
         Dim nmr_parcelamento As String
         Dim todas_contas_receber As IList = New ArrayList
+        Dim conexao As Common.DbConnection = Nothing
         Try
             If validacao(Me) = True Then
                 If Not config.permitirParctoValorInfFichaCliente Then
@@ -93,33 +94,38 @@ Public Class FrmReparcelamentoContas
                 End If
 
                 nmr_parcelamento = nextId("reparcelamento")
+                ' Every write below runs in one transaction, so a failing row leaves no part of
+                ' the renegotiation behind.
+                conexao = getConexao()
+                Dim transacao As Common.DbTransaction = conexao.BeginTransaction()
 
                 instrucaoSQL = "insert into " &
                                 "reparcelamento(ncodigo,ddata,nvalor,cobs,cusuario,ntaxa,cregime,ncliente) " &
                                 "values (" & nmr_parcelamento & ",'" & CvDataFB(Text2.Text) & " " & TimeOfDay & "'," & CvMoedaFB(Text8.Text) & ",'" & Text4.Text.Replace("'", "''") & "','" & user.cNome.Replace("'", "''") & "'," & CvMoedaFB(Text13.Text) & ",'" & regime & "'," & FrmFichaDoCliente.Text1.Text & "); "
-                executarSQL(instrucaoSQL)
+                criarComando(conexao, instrucaoSQL).ExecuteNonQuery()
 
                 'verificar se uma conta foi marcada para entrar no parcelamento
                 For ni = 0 To FrmFichaDoCliente.Grid1.Rows.Count - 1
                     If FrmFichaDoCliente.Grid1.Rows.Item(ni).Cells(1).Value.ToString = "Sim" Then
                         instrucaoSQL = "update conta_receber set npago = 2 where ncodigo = " & FrmFichaDoCliente.Grid1.Rows.Item(ni).Cells(0).Value.ToString
-                        executarSQL(instrucaoSQL)
-                        instrucaoSQL = "insert into conta_reparcelamento (ncodigo,nconta_receber,nreparcelamento,ctipo) values (" & nextId("conta_reparcelamento") & "," & FrmFichaDoCliente.Grid1.Rows.Item(ni).Cells(0).Value.ToString & "," & nmr_parcelamento & ",'E');"
-                        executarSQL(instrucaoSQL)
+                        criarComando(conexao, instrucaoSQL).ExecuteNonQuery()
+                        instrucaoSQL = "insert into conta_reparcelamento (ncodigo,nconta_receber,nreparcelamento,ctipo) values ((select coalesce(max(ncodigo), 0) + 1 from conta_reparcelamento)," & FrmFichaDoCliente.Grid1.Rows.Item(ni).Cells(0).Value.ToString & "," & nmr_parcelamento & ",'E');"
+                        criarComando(conexao, instrucaoSQL).ExecuteNonQuery()
                     End If
                 Next
                 For ni = 0 To Grid1.Rows.Count - 1
                     If Grid1.Rows.Item(ni).Cells(0).Value.ToString = "" Then Exit For
-                    contas_receber = nextId("conta_receber")
+                    contas_receber = criarComando(conexao, "select coalesce(max(ncodigo), 0) + 1 from conta_receber").ExecuteScalar().ToString
 
                     instrucaoSQL = "insert into " &
                                     "conta_receber (ncodigo,nvenda,cparcela,nvalor,npago,dvencimento,nvalor_pago,cobs,nvalor_atual,ncliente,cnumero,nautorizado,demissao,ddata_ultimo_pagamento) " &
                                     "values (" & contas_receber & ",null,' " & Grid1.Rows.Item(ni).Cells(0).Value.ToString & "'," & CvMoedaFB(Grid1.Rows.Item(ni).Cells(2).Value.ToString) & ",0,'" & CvDataFB(Grid1.Rows.Item(ni).Cells(1).Value.ToString) & "',0,''," & CvMoedaFB(Grid1.Rows.Item(ni).Cells(2).Value.ToString) & "," & codigoCliente & ",'" & Text1.Text.Replace("'", "''") & "',null,'" & CvDataFB(Text2.Text) & "',null)"
-                    executarSQL(instrucaoSQL)
-                    instrucaoSQL = "insert into conta_reparcelamento (ncodigo,nconta_receber,nreparcelamento,ctipo) values (" & nextId("conta_reparcelamento") & "," & contas_receber & "," & nmr_parcelamento & ",'S');"
-                    executarSQL(instrucaoSQL)
+                    criarComando(conexao, instrucaoSQL).ExecuteNonQuery()
+                    instrucaoSQL = "insert into conta_reparcelamento (ncodigo,nconta_receber,nreparcelamento,ctipo) values ((select coalesce(max(ncodigo), 0) + 1 from conta_reparcelamento)," & contas_receber & "," & nmr_parcelamento & ",'S');"
+                    criarComando(conexao, instrucaoSQL).ExecuteNonQuery()
                     todas_contas_receber.Add(contas_receber)
                 Next
+                transacao.Commit()
 
                 If MsgBox("O processo de reparcelamento foi realizado com sucesso! Deseja imprimir as promissórias?", MsgBoxStyle.YesNo, "Controle de lojas") = MsgBoxResult.Yes Then
                     Me.Close()
@@ -134,6 +140,8 @@ Public Class FrmReparcelamentoContas
 
         Catch ex As Exception
             mostrarErro(ex)
+        Finally
+            If conexao IsNot Nothing Then conexao.Close()
         End Try
     End Sub
     Private Sub CmdSair_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdSair.Click

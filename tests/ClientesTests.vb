@@ -159,7 +159,7 @@ Public Class ClientesTests
                                    " select coalesce(max(ncodigo), 0) + 1, '1/1', 45, current_date + 10, 45, " & cliente & ", '" & numero & "', current_date from conta_receber")
         Next
         Dim roteiro As New Roteiro With {.respostaMensagem = DialogResult.No}
-        Dim notificacoes As New List(Of String)
+        Dim notificacoes As New List(Of String), escritas As String = ""
         Dim mensagens = abrirFicha("cliente do reparcelamento", roteiro.Quando("FrmFichaDoCliente", Sub(j)
             Dim ficha = CType(j, FrmFichaDoCliente)
             marcar(ficha, "REPARC-A", "REPARC-B")
@@ -174,6 +174,14 @@ Public Class ClientesTests
             digitar(j, "Text1", "NOVO")
             reparcelamento.Option1.Checked = True
             reparcelamento.Combo2.SelectedIndex = 3
+            ' An amount too large for its column fails on the second instalment and writes no part
+            ' of the renegotiation.
+            Dim valorParcela = reparcelamento.Grid1.Rows(1).Cells(2)
+            Dim digitado = valorParcela.Value
+            valorParcela.Value = FormatCurrency(100000000000000.0, 2)
+            apertar(j, "CmdOk")
+            escritas = valor("select (select count(*) from reparcelamento where ncliente = " & cliente & ") || ' ' || (select max(npago) from conta_receber where cnumero like 'REPARC-_') || ' ' || (select count(*) from conta_receber where cnumero = 'NOVO')")
+            valorParcela.Value = digitado
             apertar(j, "CmdOk")
         End Sub).Quando("FrmNotificacaoDeCobranca", Sub(j)
             digitar(j, "Text3", "avisado por telefone")
@@ -182,9 +190,11 @@ Public Class ClientesTests
             notificacoes.AddRange(grade(j))
             j.Close()
         End Sub))
-        Assert.Equal("O processo de reparcelamento foi realizado com sucesso! Deseja imprimir as promissórias?", mensagens(0))
-        Assert.StartsWith("A parcela nº", mensagens(1))
-        Assert.Equal(2, mensagens.Count)
+        Assert.Equal("0 0 0", escritas)
+        Assert.Contains("numeric field overflow", mensagens(0))
+        Assert.Equal("O processo de reparcelamento foi realizado com sucesso! Deseja imprimir as promissórias?", mensagens(1))
+        Assert.StartsWith("A parcela nº", mensagens(2))
+        Assert.Equal(3, mensagens.Count)
         ' The two bills close as reparcelled and three new ones share their 90,00.
         Assert.Equal("2 2", valor("select min(npago) || ' ' || max(npago) from conta_receber where cnumero like 'REPARC-_'"))
         Assert.Equal("3 90.00", valor("select count(*) || ' ' || sum(nvalor_atual) from conta_receber where cnumero = 'NOVO' and npago = 0 and ncliente = " & cliente))
