@@ -91,7 +91,7 @@ Public Module ModuloUteisExtratoSAT
 
             For r = 0 To aux.Length - 1
                 For c = 0 To aux(r).Length - 1
-                    If aux(c)(r) = 0 Then
+                    If aux(c)(r) <> 0 Then
                         grafico.FillRectangle(Brushes.Black, r, c, 1, 1)
                     Else
                         grafico.FillRectangle(Brushes.White, r, c, 1, 1)

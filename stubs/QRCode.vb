@@ -8,7 +8,7 @@ Namespace Global.iTextSharp.text.pdf.qrcode
         ERROR_CORRECTION
     End Enum
 
-    ''' <summary>A grid of pixels, one row per array: 0 is a dark module, 1 is light.</summary>
+    ''' <summary>A grid of pixels, one row per array: 1 is a dark module, 0 is light.</summary>
     Public Class ByteMatrix
         Private ReadOnly linhas As SByte()()
 
@@ -58,7 +58,7 @@ Namespace Global.iTextSharp.text.pdf.qrcode
                         Dim my As Integer = (y - margemY) \ escala
                         Dim mx As Integer = (x - margemX) \ escala
                         Dim escuro As Boolean = y >= margemY AndAlso x >= margemX AndAlso my < n AndAlso mx < n AndAlso modulos(my)(mx)
-                        linhas(y)(x) = If(escuro, CSByte(0), CSByte(1))
+                        linhas(y)(x) = If(escuro, CSByte(1), CSByte(0))
                     Next
                 Next
                 Return resultado

@@ -93,7 +93,10 @@ Public Class SatTests
         Assert.Contains("<b>160,00</b>", html)
         Assert.Contains("codigobarras_venda.png", html)
         Assert.Contains("qrcode_venda.png", html)
-        Assert.True(File.Exists(Path.Combine("relatorio", "qrcode_venda.png")))
+        ' The quiet zone around the QR code is white.
+        Using qr As New Drawing.Bitmap(Path.Combine("relatorio", "qrcode_venda.png"))
+            Assert.Equal(Drawing.Color.White.ToArgb(), qr.GetPixel(0, 0).ToArgb())
+        End Using
     End Sub
 
     <Fact>
