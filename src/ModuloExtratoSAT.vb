@@ -730,7 +730,7 @@ Module ModuloExtratoSAT
                 Dim xmlSat As String = getCampo(retornoVendaSat, 6)
 
                 Dim arquivoXml As IO.StreamWriter = IO.File.CreateText(caminho & "\" & chaveSat & ".xml")
-                arquivoXml.Write(System.Text.Encoding.ASCII.GetString(Convert.FromBase64String(xmlSat)))
+                arquivoXml.Write(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(xmlSat)))
                 arquivoXml.Close()
 
             End While
@@ -774,14 +774,14 @@ Module ModuloExtratoSAT
 
             While drSat.Read
 
-                sqlSat = "select cretorno_venda_sat from venda where ncodigo = " & drSat.Item("ncodigo").ToString
+                sqlSat = "select cretorno_cancelamento_sat from venda where ncodigo = " & drSat.Item("ncodigo").ToString
 
                 Dim cmdRetorno As Common.DbCommand = conexao.CreateCommand
                 cmdRetorno.CommandText = sqlSat
                 Dim drRetorno As Common.DbDataReader = cmdRetorno.ExecuteReader
                 drRetorno.Read()
 
-                Dim retornoVendaSat As String = drRetorno.Item("cretorno_venda_sat").ToString
+                Dim retornoVendaSat As String = drRetorno.Item("cretorno_cancelamento_sat").ToString
 
                 drRetorno.Close()
 
@@ -789,7 +789,7 @@ Module ModuloExtratoSAT
                 Dim xmlSat As String = getCampo(retornoVendaSat, 6)
 
                 Dim arquivoXml As IO.StreamWriter = IO.File.CreateText(caminho & "\" & chaveSat & ".xml")
-                arquivoXml.Write(System.Text.Encoding.ASCII.GetString(Convert.FromBase64String(xmlSat)))
+                arquivoXml.Write(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(xmlSat)))
                 arquivoXml.Close()
 
             End While

@@ -152,7 +152,8 @@ Public Class SatTests
         Assert.Contains("<vCFe>160.00</vCFe>", File.ReadAllText(emitido))
         Assert.False(File.Exists(Path.Combine(pasta, campos("cretorno_venda_sat", 7321)(8) & ".xml")))
         Assert.Equal({"Processo de exportação concluído com sucesso!"}, periodo(principal.toolStripMenuItem9, pasta))
-        Assert.True(File.Exists(Path.Combine(pasta, campos("cretorno_venda_sat", 7321)(8) & ".xml")))
+        ' A cancelled sale's file is its cancellation CF-e, named by the cancellation's key.
+        Assert.Contains("chCanc=""" & campos("cretorno_venda_sat", 7321)(8) & """", File.ReadAllText(Path.Combine(pasta, campos("cretorno_cancelamento_sat", 7321)(8) & ".xml")))
         Dim html As String = ""
         Assert.Empty(periodo(principal.toolStripMenuItem8, pasta, html))
         Assert.Contains("Ana Do Cupom", html)
