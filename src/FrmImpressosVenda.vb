@@ -227,32 +227,24 @@ Public Class FrmImpressosVenda
 
             While (reader.Read)
 
+                ' The fields start at fixed columns after the margin (here 0, 12, 30, 47, 63 and
+                ' 93): each one is padded to the next field's column.
                 sw.WriteLine(esp(coluna + 2) & Chr(15) & _
-                formatarData(reader("ddata").ToString, "dd/MM/yy") & _
-                esp(12) & _
-                reader("codcli").ToString & _
-                esp(30) & _
-                reader("nCodigo").ToString & _
-                esp(47) & _
-                formatarData(reader("ddata").ToString, "dd/MM/yy") & _
-                esp(63) & _
-                reader("codcli").ToString & _
-                esp(93) & _
+                formatarData(reader("ddata").ToString, "dd/MM/yy").PadRight(12) & _
+                reader("codcli").ToString.PadRight(18) & _
+                reader("nCodigo").ToString.PadRight(17) & _
+                formatarData(reader("ddata").ToString, "dd/MM/yy").PadRight(16) & _
+                reader("codcli").ToString.PadRight(30) & _
                 reader("nCodigo").ToString)
 
                 sw.WriteLine("")
 
                 sw.WriteLine(esp(coluna + 2) & Chr(15) & _
-                reader("cparcela").ToString & _
-                esp(17) & _
-                FormatNumber(reader("nvalor_atual").ToString, 2) & _
-                esp(28) & _
-                formatarData(reader("dvencimento").ToString, "dd/MM/yy") & _
-                esp(58) & _
-                reader("cparcela").ToString & _
-                esp(77) & _
-                FormatNumber(reader("nvalor_atual"), 2) & _
-                esp(97) & _
+                reader("cparcela").ToString.PadRight(17) & _
+                FormatNumber(reader("nvalor_atual").ToString, 2).PadRight(11) & _
+                formatarData(reader("dvencimento").ToString, "dd/MM/yy").PadRight(30) & _
+                reader("cparcela").ToString.PadRight(19) & _
+                FormatNumber(reader("nvalor_atual"), 2).PadRight(20) & _
                 formatarData(reader("dvencimento").ToString, "dd/MM/yy"))
 
                 sw.WriteLine("")
@@ -261,23 +253,17 @@ Public Class FrmImpressosVenda
                 ' Mid cuts the fields to 35, 38 and 23 characters; shorter values are kept whole.
                 ' Everything is printed in upper case.
                 sw.WriteLine(esp(coluna + 2) & Chr(15) & _
-                UCase(Mid(reader("cfantasia").ToString, 1, 35)) & _
-                esp(48) & _
-                UCase(Mid(reader("cfantasia").ToString, 1, 38)) & _
-                esp(86) & _
+                UCase(Mid(reader("cfantasia").ToString, 1, 35)).PadRight(48) & _
+                UCase(Mid(reader("cfantasia").ToString, 1, 38)).PadRight(38) & _
                 UCase(Mid(reader("cendereco").ToString, 1, 23)))
 
                 sw.WriteLine("")
 
                 sw.WriteLine(esp(coluna + 2) & Chr(15) & _
-                UCase(Mid(reader("cendereco").ToString & " " & reader("numerocliente").ToString, 1, 35)) & _
-                esp(48) & _
-                UCase(Mid(reader("cbairro").ToString, 1, 22)) & _
-                esp(72) & _
-                UCase(Mid(reader("cidade").ToString, 1, 17)) & _
-                esp(90) & _
-                UCase(reader("cuf").ToString) & _
-                esp(95) & _
+                UCase(Mid(reader("cendereco").ToString & " " & reader("numerocliente").ToString, 1, 35)).PadRight(48) & _
+                UCase(Mid(reader("cbairro").ToString, 1, 22)).PadRight(24) & _
+                UCase(Mid(reader("cidade").ToString, 1, 17)).PadRight(18) & _
+                UCase(reader("cuf").ToString).PadRight(5) & _
                 reader("ccep").ToString)
 
                 sw.WriteLine("")

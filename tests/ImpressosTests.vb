@@ -81,12 +81,17 @@ Public Class ImpressosTests
 
     <Fact>
     Public Sub VendaImprimeDemonstrativoCarnesPorLPT1ECarneTermicoPorCmd()
-        Dim html As String = "", matricial As List(Of String) = Nothing, zebra As List(Of String) = Nothing, termico As String = ""
+        Dim html As String = "", matricial As List(Of String) = Nothing, jeans As List(Of String) = Nothing, zebra As List(Of String) = Nothing, termico As String = ""
         Dim mensagens = impressosDaVenda(Sub(j)
             imprimir(j, "radioButton2")
             Dim antes = trabalhos()
             imprimir(j, "radioButton3")
             matricial = copiados(antes)
+            antes = trabalhos()
+            config.modeloCarneMatricial = "Jeans"
+            imprimir(j, "radioButton3")
+            config.modeloCarneMatricial = "Toka"
+            jeans = copiados(antes)
             antes = trabalhos()
             imprimir(j, "radioButton9")
             zebra = copiados(antes)
@@ -110,6 +115,8 @@ Public Class ImpressosTests
         Next
         ' Each slip ends with the paper cut GS V 1, with no line break inside the command.
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(matricial(0), ChrW(29) & "V1").Count)
+        ' Jeans: each field starts at its column, the client's code at column 12 after the date.
+        Assert.Matches(ChrW(15) & "\d\d/\d\d/\d\d {4}6101 ", jeans.Single())
         ' The label printer: one job per instalment, each with its own due date and bar code.
         Assert.Equal(2, zebra.Count)
         For Each parte In {"N,""1/2""", "N,""10/06/24""", "N,""MARIA IMPRESSA""", "B200,1050,0,1,4,4,80,N,""6101"""}
