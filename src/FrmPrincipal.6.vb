@@ -371,6 +371,7 @@ Partial Public Class FrmPrincipal
                     chamarMensagemSefaz()
                 End If
             End If
+            leitor.Close()
 
 
         Catch ex As Exception
