@@ -216,7 +216,7 @@ Public Class FrmConsulta
                 ' accounts are listed, and account 1 is excluded.
                 instrucaoSQL = "select conta_bancaria.ncodigo,banco.cnome||' - '||conta_bancaria.cnumero_conta as cnome from banco,conta_bancaria where conta_bancaria.nativo = 1 and nbanco = banco.ncodigo and banco.cnome like E'" & StrConv(textoPesquisa, vbProperCase) & "%' and conta_bancaria.ncodigo <> 1 order by conta_bancaria.ncodigo "
 
-            Case "Funcionarios"
+            Case "Funcionarios", "Usuarios"
                 instrucaoSQL = "select ncodigo,cnome from funcionario where cnome" + " like " + "E'%" + StrConv(textoPesquisa, vbProperCase) + "%' " + "and nsituacao=0  order by ncodigo"
 
             Case "TipoDocumentos"
