@@ -49,13 +49,10 @@ Partial Public Class FrmCadClientes
                 ' forms can use. The row takes the next code (highest 41 gives 42), city 1,
                 ' today's date, situation 'T' and a zero credit balance.
                 instrucaoSQL = "insert into cliente (ncodigo,ncidade,ddata_cadastro,csituacao_registro,nsaldo_credor) values " _
-               & "((select max(ncodigo) + 1  from cliente),1,'" + CvDataFB(Today) + "','T',0);"
+               & "((select max(ncodigo) + 1  from cliente),1,'" + CvDataFB(Today) + "','T',0) returning ncodigo as max;"
 
-                executarSQL(instrucaoSQL)
-
-                ' Reads the code back. PostgreSQL names an unaliased max() column "max", which is
-                ' the field name read below.
-                instrucaoSQL = "select max(ncodigo) from cliente"
+                ' The insert returns the code it took, under the field name read below, so a row
+                ' another station inserts at the same time is not read back instead.
                 readerCliente = selecionarSQL(instrucaoSQL)
                 readerCliente.Read()
 
